@@ -1,0 +1,51 @@
+Imports System.IO
+Imports System.Media
+
+Partial Public NotInheritable Class AboutDialog
+
+    Private Sub AboutDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Set the title of the form.
+        Dim applicationTitle As String
+        If AppContext.fi().Info.Title <> String.Empty Then
+            applicationTitle = AppContext.fi().Info.Title
+        Else
+            ' A title that is empty or Nothing (VB compares both equal to String.Empty) falls back
+            ' to the assembly file name without its extension.
+            applicationTitle = System.IO.Path.GetFileNameWithoutExtension(AppContext.fi().Info.AssemblyName)
+        End If
+        Me.Text = String.Format(StringResolver.ResolveString(-1776955893), applicationTitle)
+        TitleLabel.Text = AppContext.fi().Info.ProductName
+        ' Version is passed as the only format argument.
+        VersionLabel.Text = String.Format(StringResolver.ResolveString(-1776955845), AppContext.fi().Info.Version.ToString)
+        CopyrightLabel.Text = AppContext.fi().Info.Copyright
+        CompanyLabel.Text = AppContext.fi().Info.CompanyName
+        DescriptionBox.Text = AppContext.fi().Info.Description
+    End Sub
+
+
+    Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
+        Me.Close()
+    End Sub
+
+    ' Open the corresponding URL when a user clicks on the link
+    Private Sub CloseLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles CloseLink.LinkClicked
+        Try
+            PlayAndOpenLink()
+        Catch ' An error occurred (the User is displayed a message)
+            ' Any failure in loading or playing the sound, or in starting the link, ends here with
+            ' a message; LinkVisited may already be set.
+            System.Windows.Forms.MessageBox.Show(StringResolver.ResolveString(-1776955859))
+        End Try
+    End Sub
+    Public Sub PlayAndOpenLink()
+        Dim player As SoundPlayer = New SoundPlayer With {
+            .Stream = AppResources.GetStreamResource4()
+        }
+        player.LoadAsync()
+        player.Play()
+        CloseLink.LinkVisited = True
+        Process.Start(StringResolver.ResolveString(-1776955399))
+
+    End Sub
+
+End Class

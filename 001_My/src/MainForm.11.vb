@@ -1,0 +1,304 @@
+Imports System.Globalization
+Imports System.Media
+
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region " Run Away Cart Codes "
+
+    '-------------------------------------------------------------
+    '   Dynamic Variables
+    '-------------------------------------------------------------
+
+#End Region
+
+#Region " Time Computations "
+
+    Private Sub UpdateElapsedDisplay()
+        Try
+            ' Int truncates to whole seconds before formatting.
+            _currentSample.s_tm = Me.FormatSecondsAsTime(CInt(Int(_elapsed.TotalSeconds)))
+
+            GetDialGauge().CircularGauges(StringResolver.ResolveString(-1777000812)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _elapsed.Milliseconds
+            GetDialGauge().CircularGauges(StringResolver.ResolveString(-1777000716)).Pointers(StringResolver.ResolveString(-1777000731)).Value = _elapsed.Seconds
+
+            GetDialGauge().NumericIndicators(StringResolver.ResolveString(-1777000780)).Value = Format(_elapsed.TotalSeconds, StringResolver.ResolveString(-1776977194))
+            ' Fields are read at offsets 0, 3 and 6, so s_tm needs at least 8 characters; a
+            ' shorter one throws and is logged.
+            GetTimeGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).OutOfRangeString = _currentSample.s_tm.Substring(0, 2) & StringResolver.ResolveString(-1776955327) & _currentSample.s_tm.Substring(3, 2) & StringResolver.ResolveString(-1776955327) & _currentSample.s_tm.Substring(6, 2)
+            ' Set after the string so the indicator is pushed out of its range and shows the text
+            ' assembled above.
+            GetTimeGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = 99999999.0
+            _currentSample.tps = CType(_elapsed.TotalSeconds, Single)
+            _currentSample.tp = CType(_elapsed.TotalMilliseconds, String)
+            _currentSample.tpm = CType(_elapsed.TotalMinutes, Single)
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    ' Counter for number of seconds spent running on Tapis Roulant (s_tm)
+
+    Private Sub UpdateCurrentLap()
+        Try
+            Samples(_currentIndex).s_tm = Me.FormatSecondsAsTime(CInt(Int(_intervals(_currentIndex).TotalSeconds)))
+
+            Samples(_currentIndex).tps = CType(_intervals(_currentIndex).TotalSeconds, Single)
+            Samples(_currentIndex).tp = CType(_intervals(_currentIndex).TotalMilliseconds, String)
+            Samples(_currentIndex).tpm = CType(_intervals(_currentIndex).TotalMinutes, Single)
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Update Displays Before Protocols "
+
+    Private Sub UpdatePaceDisplay()
+        Try
+            ' While hold is checked the speed indicators keep their last values.
+            If Not GetHoldCheck().Checked Then
+                GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633))
+                GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633))
+            End If
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub UpdateSpeedDisplay()
+        Try
+            ' Incline is written to both the numeric indicator and the pointer.
+            GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Incline
+            GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Incline
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Update Displays Running Protocols "
+
+    Private Sub UpdatePaceAndAlert()
+        Try
+            If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then
+                ' Alerting starts only when the distance falls below this interval's baseline, and
+                ' stops only when it rises above it. A difference of exactly zero leaves the state
+                ' as it is, so the alarm does not toggle at the boundary.
+                If _currentSample.Dist - _baselineDistances(_intervalIndex) < 0.0F And Not _isAlerting Then
+                    GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = -0.1
+                    GetAlertGauge().Refresh()
+                    If _alertActive Then
+                        StartupSound.PlayLooping()
+                        _isCalibrating = True
+                    End If
+                    _isAlerting = True
+                ElseIf _currentSample.Dist - _baselineDistances(_intervalIndex) > 0.0F And _isAlerting Then
+                    GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = 0.1
+                    GetAlertGauge().Refresh()
+                    If _alertActive Then
+                        StartupSound.Stop()
+                    End If
+                    _isCalibrating = False
+                    _isAlerting = False
+                End If
+                If _alertActive Then
+                    ' _isCalibrating records that the looping sound has been started. If the alarm
+                    ' is enabled while already behind, this starts the sound once instead of on
+                    ' every call.
+                    If _isAlerting And Not _isCalibrating Then
+                        StartupSound.PlayLooping()
+                        _isCalibrating = True
+                    End If
+                Else
+                    If _alertActive Then
+                        StartupSound.Stop()
+                    End If
+                    ' With the alarm disabled the flag is cleared, so re-enabling it during an
+                    ' alert starts the sound again.
+                    _isCalibrating = False
+                End If
+            End If
+
+            Dim auxvel As Single = 0
+            Dim valu As String = CType(0, String)
+            ' The zero test guards the divisions by speed below. It reads the displayed value,
+            ' which stays frozen while the hold box is checked.
+            If CType(Format(GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value, StringResolver.ResolveString(-1776994403)), Double) = 0 Then
+                GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = 0
+            Else
+                If GetUnitsGroup().Text = StringResolver.ResolveString(-1777004869) Then
+                    ' 60 divided by speed per hour gives minutes per unit distance. For example, 8
+                    ' per hour gives 7.5.
+                    auxvel = CType(Format(CType(60 / ToMph(CType(Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633)), Single)), Single), StringResolver.ResolveString(-1776995008)), Single)
+                Else
+                    auxvel = CType(Format(CType(60 / ToKph(CType(Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633)), Single)), Single), StringResolver.ResolveString(-1776995008)), Single)
+                End If
+                ' Whole minutes and the leftover fraction are split, and the fraction × 60 becomes
+                ' seconds. For example, 7.5 becomes 7 and 30, rebuilt as 7.30 (minutes.seconds,
+                ' not decimal minutes).
+                Dim cc As String = CType(Int(auxvel), Integer)
+                auxvel = CType(Format(auxvel - CType(cc, Double), StringResolver.ResolveString(-1776977392)), Single)
+                valu = CType(Math.Round(CType((auxvel * 60), Double)), String)
+                Dim aux As String
+
+                If CType(valu, Double) < 10 Then
+                    ' Seconds under 10 take a separate branch with an extra prefix before them.
+                    aux = cc & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & StringResolver.ResolveString(-1776956206) & valu
+                Else
+                    aux = cc & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & valu
+                End If
+                ' Parsing uses the current culture, matching the separator inserted above.
+                auxvel = CType(aux, Single)
+
+                ' Paces above 99.99 drop to one decimal place.
+                If auxvel > 99.99 Then
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 1
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(Format(auxvel, StringResolver.ResolveString(-1776995008)), Double)
+                Else
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 2
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(Format(auxvel, StringResolver.ResolveString(-1776995008)), Double)
+                End If
+            End If
+
+            ' Stays 0 when the displayed pace is zero.
+            _currentSample.RithmTapis = auxvel
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub UpdateTotals()
+
+        Try
+            ' The first two characters of the formatted value are dropped for the pointer. A
+            ' shorter string throws and is logged.
+            Dim auxvel As String = Format(_currentSample.WorkTapis, StringResolver.ResolveString(-1776977393))
+            auxvel = auxvel.Remove(0, 2)
+            ' The previous total is kept so the new distance accumulates onto it.
+            _barWidth = _current
+
+            ' The field holds the previous total here, so this turns it into the seconds since the
+            ' last call. It must run before the reset below.
+            _lastTickSeconds = CType(_elapsed.TotalSeconds - _lastTickSeconds, Single)
+            ' 0.00027777778 is 1/3600, turning a per-hour speed over a number of seconds into
+            ' distance. For example, 6 per hour for 10 s gives 6 × 10 / 3600 = 0.0167.
+            _distanceDelta = ToMph(_currentSample.velTapis) * 0.00027777778F * _lastTickSeconds
+            _current = _barWidth + Frcm(_distanceDelta)
+            _currentSample.Dist = _current
+
+            _lapCaloriesStart = _dragStartX
+            ' × 5280 converts miles to feet, and Incline × 0.01 turns the grade percent into a
+            ' fraction. For example, 0.0167 mi is 88 ft, which at 5% is 4.4.
+            _dragStartX = CType(_currentSample.Incline * 0.01 * Frcal(_distanceDelta * 5280.0F), Single)
+            _dragStartX += _lapCaloriesStart
+            _currentSample.DistBike = _dragStartX
+
+            _barHeight = _dragStartY
+            ' WalkFact × 3.5 × kg / 200 is kilocalories per minute, with 0.4536 converting pounds
+            ' to kilograms. Dividing by 60 and multiplying by the tick seconds gives this tick's
+            ' share.
+            _dragStartY = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _lastTickSeconds, Single)
+            _dragStartY = Frcw(_dragStartY) + _barHeight
+            _currentSample.WorkTapis = _dragStartY
+
+            _lastTickSeconds = CType(_elapsed.TotalSeconds, Single)
+
+            GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.Dist, StringResolver.ResolveString(-1777001431))
+            GetPressureGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.DistBike, StringResolver.ResolveString(-1776977393))
+
+            GetSecondaryGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = auxvel
+            GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.WorkTapis, StringResolver.ResolveString(-1776977352))
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+
+    End Sub
+
+    Private Sub UpdateLapTotals()
+        Try
+            ' Same delta-then-reset pattern as UpdateTotals, but tracked against the current lap's
+            ' timespan.
+            _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds - _elapsedSeconds, Single)
+            _barWidth = ToMph(_currentSample.velTapis) * 0.00027777778F * _elapsedSeconds
+            _barWidth = Frcm(_barWidth) + Samples(_currentIndex).Dist
+            Samples(_currentIndex).Dist = _barWidth
+
+            ' This reads _distanceDelta as left by UpdateTotals, not a delta computed from this
+            ' lap's own seconds.
+            _lapCaloriesStart = CType(_currentSample.Incline * 0.01 * Frcal(_distanceDelta * 5280.0F), Single)
+            _lapCaloriesStart = Samples(_currentIndex).DistBike + _lapCaloriesStart
+            Samples(_currentIndex).DistBike = _lapCaloriesStart
+
+            _barHeight = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _elapsedSeconds, Single)
+            _barHeight = Samples(_currentIndex).WorkTapis + Frcw(_barHeight)
+            Samples(_currentIndex).WorkTapis = _barHeight
+
+            _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds, Single)
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub UpdateCalorieRate()
+        Try
+            ' The per-minute rate × 60 gives a per-hour rate.
+            _currentSample.WorkBike = Frcw(CType(_currentSample.WalkFact * 3.5 * (Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
+            GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.WorkBike, StringResolver.ResolveString(-1776977352))
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+#End Region
+
+    Private Sub UpdateResistanceFactor()
+        Try
+            ' 26.822 converts miles per hour to metres per minute.
+            Dim auxiliar As Single = CType(ToMph(_currentSample.velTapis) * 26.822, Single)
+            If ToMph(_currentSample.velTapis) >= 5 Then
+                ' At 5 mph and above the running coefficients (0.2 and 0.9) apply, below it the
+                ' walking ones (0.1 and 1.8). Adding the 3.5 resting value and dividing by 3.5
+                ' gives a multiple of rest. For example, 3 mph on the flat gives (3.5 + 8.05) /
+                ' 3.5 = 3.3.
+                _currentSample.WalkFact = CType((3.5 + auxiliar * 0.2 + _currentSample.Incline * 0.01 * auxiliar * 0.9) / 3.5, Single)
+            Else
+                _currentSample.WalkFact = CType((3.5 + auxiliar * 0.1 + _currentSample.Incline * 0.01 * auxiliar * 1.8) / 3.5, Single)
+            End If
+            GetFactorGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.WalkFact
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    '-------------------------------------------------------------
+    '   Writes the activity intensity to the display
+    '-------------------------------------------------------------
+    Private Sub UpdateOutputDisplay()
+        Try
+            GetOutputGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.AcIntensity
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub HandleUnusedEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub OnRideTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' Settings are saved on every tick; any failure is logged and the timer keeps running.
+            SaveSettings()
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,317 @@
+Imports System.Runtime.InteropServices
+Imports Infragistics.Win
+Imports Infragistics.Win.UltraWinExplorerBar
+
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Class Variables"
+#End Region
+#Region "API"
+    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Long
+
+    ''' <summary>
+    ''' Wraps the user32 mouse_event call; the label-edit handlers use it to inject a mouse-button
+    ''' event.
+    ''' </summary>
+    <DllImport("user32", EntryPoint:="mouse_event")>
+    Friend Shared Function MouseEvent( _
+        ByVal dwFlags As Integer, _
+        ByVal dx As Integer, _
+        ByVal dy As Integer, _
+        ByVal cButtons As Integer, _
+        ByVal dwExtraInfo As Integer) As Integer
+    End Function
+
+    <DllImport("user32", EntryPoint:="DeleteMenu")>
+    Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
+    End Function
+
+    <DllImport("user32", EntryPoint:="GetSystemMenu")>
+    Private Shared Function GetSystemMenu(ByVal hwnd As IntPtr, ByVal bRevert As Long) As Long
+    End Function
+#End Region
+#Region "Chart Tab Related Items"
+
+    ''' <summary>
+    ''' The keys handled here also appear in OnExplorerItemSelected, so a key matched in both runs
+    ''' its action twice if both events fire for one click.
+    ''' </summary>
+    Private Sub OnExplorerItemClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.ItemEventArgs)
+        Try
+            Dim key As String
+            key = e.Item.Key
+            Select Case key
+                Case StringResolver.ResolveString(-1776997287)
+                    OpenPromptDialog()
+                Case StringResolver.ResolveString(-1776958575)
+                    ResetSelection()
+                Case StringResolver.ResolveString(-1776997423)
+                    ResetPanel()
+                Case StringResolver.ResolveString(-1776998947)
+                    ExportChartImage()
+            End Select
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub ExportChartImage()
+        Try
+            ' The report is prepared first; the series visibility set below is what the saved
+            ' image shows.
+            PrepareReport()
+
+            ' Checkboxes map to chart series 0 to 6 by position. The chart needs at least seven
+            ' series, or the indexer throws and no image is saved.
+            If m_NA_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(0).Visible = False
+            Else
+                Me.GetChart.Series(0).Visible = True
+            End If
+
+            If m_AvI_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(1).Visible = False
+            Else
+                Me.GetChart.Series(1).Visible = True
+            End If
+
+            If m_PmP_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(2).Visible = False
+            Else
+                Me.GetChart.Series(2).Visible = True
+            End If
+
+            If m_PmE_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(3).Visible = False
+            Else
+                Me.GetChart.Series(3).Visible = True
+            End If
+
+            If m_SN_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(4).Visible = False
+            Else
+                Me.GetChart.Series(4).Visible = True
+            End If
+
+            If m_MC_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(5).Visible = False
+            Else
+                Me.GetChart.Series(5).Visible = True
+            End If
+
+            If m_AP_CheckBoxSelectionEditor.Checked = False Then
+                Me.GetChart.Series(6).Visible = False
+            Else
+                Me.GetChart.Series(6).Visible = True
+            End If
+            ' Refresh before exporting so the visibility changes are drawn into the exported
+            ' image.
+            Me.GetChart.Refresh()
+            Me.GetChart.Export.Image.PNG.GrayScale = False
+            ' Fixed size of 785 by 314 pixels, regardless of the on-screen chart size.
+            Me.GetChart.Export.Image.PNG.Width = 785
+            Me.GetChart.Export.Image.PNG.Height = 314
+            Me.GetChart.Export.Image.PNG.Save(My.Application.Info.DirectoryPath & StringResolver.ResolveString(-1776976871))
+            ' The report is refreshed only after the PNG file has been written.
+            Me.CrystPhysicalEval.RefreshReport()
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub UndoChartZoom()
+        Try
+
+            ' The secondary chart is undone first; if it throws, the primary chart keeps its zoom.
+            Me.GetSecondaryChart.Page.Chart.Zoom.Undo()
+            Me.GetSecondaryChart.Refresh()
+            Me.GetPrimaryChart.Page.Chart.Zoom.Undo()
+            Me.GetPrimaryChart.Refresh()
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+    Private Sub OnExplorerItemSelected(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.ItemEventArgs)
+        Try
+            Dim key As String
+
+            key = e.Item.Key
+            Select Case key
+                Case StringResolver.ResolveString(-1776997287)
+                    OpenPromptDialog()
+                Case StringResolver.ResolveString(-1776997258)
+                    Me.UltraTree4.CollapseAll()
+                Case StringResolver.ResolveString(-1776958575)
+                    ResetSelection()
+                Case StringResolver.ResolveString(-1776997331)
+                    ExpandWorkoutTree()
+                Case StringResolver.ResolveString(-1776996867)
+                    EditRequested = True
+                    ' Needs an active node in UltraTree4; with none, this throws, the exception is
+                    ' logged and the dialog does not open.
+                    SelectedDataKey = CInt(Me.UltraTree4.ActiveNode.DataKey)
+                    My.Forms.WorkoutEditForm.ShowDialog()
+                Case StringResolver.ResolveString(-1776996981)
+                    DeleteSelectedWorkout()
+                Case StringResolver.ResolveString(-1776959465)
+                    RunWorkoutAnalysis()
+                Case StringResolver.ResolveString(-1776959428)
+                    LoadWorkoutForTab(0)
+                Case StringResolver.ResolveString(-1776959453)
+                    ExportReport()
+                Case StringResolver.ResolveString(-1776997100)
+                    PlotWorkoutChart(Me.UltraTree4)
+                Case StringResolver.ResolveString(-1776997084)
+                    SelectWorkoutNode(Me.UltraTree4)
+                    ' The tab and its dock group are only revealed when that tab is not already
+                    ' active.
+                    If Not If((Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Active), True, False) Then
+                        Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Visible = True
+                        Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Selected = True
+                        Me.UltraDockManager1.Groups(StringResolver.ResolveString(-1777000467)).Visible = True
+                        Me.UltraDockManager1.Groups(StringResolver.ResolveString(-1777000467)).EnsureGroupInView()
+                    End If
+                Case StringResolver.ResolveString(-1776997641)
+                    DeleteActiveTreeNode()
+            End Select
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+
+
+
+    End Sub
+
+#Region "Tree Events/Methods"
+    Private Sub HandleExplorerKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        Try
+            ' The ActiveNode test guards both branches; F5 below works even with no active node.
+            If e.KeyCode = Keys.Delete And Not Me.UltraTree4.ActiveNode Is Nothing Then
+                Select Case Me.UltraTree4.ActiveNode.Level
+                    Case 0
+                        ' Nodes with this caption are never deleted or expanded from the keyboard.
+                        If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else DeleteSelectedWorkout()
+                    Case 2
+                        ' Level-2 nodes are routed by their parent's key, built as a fixed prefix
+                        ' plus the parent's DataKey, so the parent key must follow that pattern to
+                        ' match either case.
+                        Dim today As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim tomorrow As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Select Case Me.UltraTree4.ActiveNode.Parent.Key
+                            Case today
+                                ' Delete is ignored while the label is being edited, so the key
+                                ' goes to the text editor instead.
+                                If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteSelectedNode()
+                            Case tomorrow
+                                If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteActiveTreeNode()
+                        End Select
+                End Select
+            End If
+            If e.KeyCode = Keys.Enter And Not Me.UltraTree4.ActiveNode Is Nothing Then
+                Select Case Me.UltraTree4.ActiveNode.Level
+                    Case 0
+                        If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else ExpandWorkoutTree()
+                    Case 2
+                        Dim today As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim tomorrow As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Select Case Me.UltraTree4.ActiveNode.Parent.Key
+                            Case today
+                                If Not Me.UltraTree4.ActiveNode.IsEditing Then RunWorkoutAnalysis()
+                            Case tomorrow
+                                If Not Me.UltraTree4.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UltraTree4)
+                        End Select
+                End Select
+            End If
+            If e.KeyCode = Keys.F5 Then RefreshTreeView()
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+#End Region 'Tree Events/Methods
+#End Region 'Chart Tab Related Items
+#Region "Tree Label Editing"
+
+    Private Sub HandleTreeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        Try
+            If e.KeyCode = Keys.Delete Then
+                ' Unlike UltraTree4's handler, this does not test ActiveNode for Nothing before
+                ' reading its level.
+                Select Case Me.UltraTree6.ActiveNode.Level()
+                    Case 1
+                        If Not Me.UltraTree6.ActiveNode.IsEditing Then DeleteTreeItem(Me.UltraTree6)
+                End Select
+            End If
+            If e.KeyCode = Keys.Enter Then
+                Select Case Me.UltraTree6.ActiveNode.Level
+                    Case 0
+                        Me.UltraTree6.ExpandAll()
+                    Case 1
+                        If Not Me.UltraTree6.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UltraTree6)
+                End Select
+            End If
+            If e.KeyCode = Keys.F5 Then ReloadWorkoutTree()
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+
+    Private Sub EnableLevel2LabelEdit(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
+        Try
+            ' Turns level-2 label editing back on after HandleLevel2MouseDown switched it off.
+            Me.UltraTree4.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.True
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+
+
+    End Sub
+
+
+    Private Sub HandleLevel2MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Try
+            ' Right-clicks on nodes with this caption keep label editing on and get no injected
+            ' button event.
+            If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                ' Label editing is turned off before the injected event, so that press cannot
+                ' start an edit; EnableLevel2LabelEdit turns it back on.
+                Me.UltraTree4.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.False
+                ' Flag 2 is MOUSEEVENTF_LEFTDOWN: a left-button press is injected at the current
+                ' cursor position.
+                MouseEvent(2, 0, 0, 0, 0)
+            End If
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+
+    Private Sub EnableLevel1LabelEdit(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
+        Try
+            ' Turns level-1 label editing back on after HandleLevel1MouseDown switched it off.
+            Me.UltraTree6.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.True
+
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+
+
+    Private Sub HandleLevel1MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Try
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                ' Same sequence as the UltraTree4 handler, without the caption check: disable
+                ' editing, then inject a left-button press.
+                Me.UltraTree6.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.False
+                MouseEvent(2, 0, 0, 0, 0)
+            End If
+        Catch ex As Exception
+            Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
+        End Try
+    End Sub
+#End Region 'Tree Label Editing
+End Class

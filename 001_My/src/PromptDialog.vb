@@ -1,0 +1,85 @@
+Public Class PromptDialog
+    Private ObjRegistry As New NGSRegistry.clsNGSRegistry
+
+#Region "Event Handlers"
+#Region "Form"
+    ''' <summary>
+    ''' Runs on every loss of focus, not just on close, so the expanded state is saved each time the
+    ''' user switches away.
+    ''' </summary>
+    Private Sub frmError_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+        'Save more shown?
+        If cmdShowMore.Tag = 1 Then
+            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 1)
+        Else
+            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
+        End If
+    End Sub
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
+
+        'Play sound
+        My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
+
+        'Query saved more
+        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", String.Empty)
+
+        'Clear values
+        txtError.Text = String.Empty
+
+        'Show or hide more
+        If cmdShowMore.Tag = 1 Then
+            ' 354 shows the whole layout; 132 ends just below the buttons, which reach y 88,
+            ' hiding the lower section.
+            Me.Height = 354
+            cmdShowMore.Image = AppResources.GetBitmapResource9()
+        Else
+            Me.Height = 132
+            cmdShowMore.Image = AppResources.GetBitmapResource5()
+        End If
+
+
+    End Sub
+#End Region
+#Region "E-Mail"
+    Private Sub txtError_AfterEnterEditMode(sender As Object, e As EventArgs) Handles txtEmail.AfterEnterEditMode
+        'Select all the text so we can easily modify it
+        txtEmail.SelectAll()
+    End Sub
+    Private Sub txtError_Enter(sender As Object, e As EventArgs) Handles txtEmail.Enter
+        'Select all the text so we can easily modify it
+        txtEmail.SelectAll()
+    End Sub
+#End Region
+#Region "Button"
+    Private Sub btnYes_Click(sender As Object, e As EventArgs) Handles btnYes.Click
+        Me.DialogResult = DialogResult.Yes
+        Me.Close()
+    End Sub
+    Private Sub btnNo_Click(sender As Object, e As EventArgs) Handles btnNo.Click
+        Me.DialogResult = DialogResult.No
+        Me.Close()
+    End Sub
+    Private Sub frmError_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            Me.DialogResult = DialogResult.Yes
+            Me.Close()
+        End If
+    End Sub
+    Private Sub btnShowMore_Click(sender As Object, e As EventArgs) Handles cmdShowMore.Click
+        'Toggle more shown
+        If cmdShowMore.Tag = 1 Then
+            ' Height and image must change with the Tag, since Load and Deactivate read only the
+            ' Tag.
+            cmdShowMore.Tag = 0
+            Me.Height = 132
+            cmdShowMore.Image = AppResources.GetBitmapResource5()
+        Else
+            cmdShowMore.Tag = 1
+            Me.Height = 354
+            cmdShowMore.Image = AppResources.GetBitmapResource9()
+        End If
+    End Sub
+#End Region
+#End Region
+
+End Class
