@@ -1,0 +1,1 @@
+' Stand-in for DragNDrop (work in progress).

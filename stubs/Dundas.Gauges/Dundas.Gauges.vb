@@ -1,0 +1,1 @@
+' Stand-in for Dundas.Gauges (work in progress).

@@ -1,0 +1,1 @@
+' Stand-in for Infragistics (work in progress).

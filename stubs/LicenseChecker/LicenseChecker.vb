@@ -1,0 +1,1 @@
+' Stand-in for LicenseChecker (work in progress).

@@ -1,0 +1,1 @@
+' Stand-in for Microsoft.Reporting.WinForms (work in progress).

@@ -1,0 +1,1 @@
+' Stand-in for NGSRegistry (work in progress).

@@ -1,0 +1,1 @@
+' Stand-in for Softgroup.NetResize (work in progress).

@@ -1,0 +1,1 @@
+' Stand-in for Steema.TeeChart (work in progress).
