@@ -4,24 +4,6 @@ Imports Infragistics.Win.UltraWinTree
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, _
-                ByVal x As Integer, ByVal y As Integer, ByVal nWidth As Integer, ByVal _
-                nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal _
-                ySrc As Integer, ByVal dwRop As Integer) As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")> Friend Shared Function MouseEvent(ByVal _
-        dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal _
-        cButtons As Integer, ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")> Private Shared Function DeleteMenu(ByVal _
-        hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")> Private Shared Function GetSystemMenu(ByVal _
-        hWnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
-
     ''' <summary>
     ''' Sets the scale, sign display and start value of the gauge from the chosen range. Each range
     ''' resets the pointer and the numeric indicator to the scale minimum. For example, the first

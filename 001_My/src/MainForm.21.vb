@@ -4,24 +4,6 @@ Imports Infragistics.Win.UltraWinTree
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y As Integer, _
-                                              ByVal nWidth As Integer, ByVal nHeight As Integer, _
-                                              ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, _
-                                              ByVal dwRop As Integer) As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")> _
-    Friend Shared Function MouseEvent(ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, _
-                                      ByVal cButtons As Integer, ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")> _
-    Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")> _
-    Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
-
     Friend Sub SaveWorkout(ByVal WorkoutName As String, ByVal FobKey As String, ByVal Description As String)
 
         Dim dvWorkouts As DataView

@@ -576,31 +576,7 @@ Partial Public NotInheritable Class MainForm
 
 #Region ":: DLL Imports"
 
-    Private Declare Function BitBlt Lib "gdi32.dll" ( _
-        ByVal hDestDC As IntPtr, ByVal x As Integer, _
-        ByVal y As Integer, ByVal nWidth As Integer, _
-        ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, _
-        ByVal xSrc As Integer, ByVal ySrc As Integer, _
-        ByVal dwRop As Integer) As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")> _
-    Friend Shared Function MouseEvent( _
-        ByVal dwFlags As Integer, ByVal dx As Integer, _
-        ByVal dy As Integer, ByVal cButtons As Integer, _
-        ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
     '" to remove the form close button
-    <DllImport("user32", EntryPoint:="DeleteMenu")> _
-    Private Shared Function DeleteMenu( _
-        ByVal hMenu As Long, ByVal nPosition As Long, _
-        ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")> _
-    Private Shared Function GetSystemMenu( _
-        ByVal hWnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
 
 #End Region
 

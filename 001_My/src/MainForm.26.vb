@@ -6,22 +6,6 @@ Imports System.Timers
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As  _
-    Integer, ByVal y As Integer, ByVal nWidth As Integer,  _
-    ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As  _
-    Integer, ByVal ySrc As Integer, ByVal dwRop As Integer)  _
-    As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")> Friend Shared Function MouseEvent(ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")> Private Shared Function DeleteMenu(ByVal hMenu As Long, _
-    ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")> Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
-
     Private Sub AdjustPrimaryWithArrowKeys(ByVal sender As Object, ByVal e As KeyEventArgs)
 
         If e.KeyCode = Keys.Up Then

@@ -19,29 +19,6 @@ Partial Public Class MainForm
 
 #Region " Api Declarations "
 
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal p0 As IntPtr, _
-                                                     ByVal p1 As Int32, _
-                                                     ByVal p2 As Int32, _
-                                                     ByVal p3 As Int32, _
-                                                     ByVal p4 As Int32, _
-                                                     ByVal p5 As IntPtr, _
-                                                     ByVal p6 As Int32, _
-                                                     ByVal p7 As Int32, _
-                                                     ByVal p8 As Int32) As Int64
-
-    <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="mouse_event")> _
-    Friend Shared Function MouseEvent(ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, _
-    ByVal cButtons As Integer, ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="DeleteMenu")> _
-    Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="GetSystemMenu")> _
-    Private Shared Function GetSystemMenu(ByVal hwnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
-
 #End Region
 
 

@@ -14,17 +14,6 @@ Partial Public NotInheritable Class MainForm
 
 #Region "Navigation"
 
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDc As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")> Friend Shared Function MouseEvent(ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")> Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")> Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
-
     ''' <summary>
     ''' Each toolbar command is matched by comparing Tool.Key with a string resolved at run time, so
     ''' a case fires only if the tool's key equals that resolved text. Select Case takes the first

@@ -8,28 +8,7 @@ Partial Public NotInheritable Class MainForm
 #Region "Class Variables"
 #End Region
 #Region "API"
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Long
 
-    ''' <summary>
-    ''' Wraps the user32 mouse_event call; the label-edit handlers use it to inject a mouse-button
-    ''' event.
-    ''' </summary>
-    <DllImport("user32", EntryPoint:="mouse_event")>
-    Friend Shared Function MouseEvent( _
-        ByVal dwFlags As Integer, _
-        ByVal dx As Integer, _
-        ByVal dy As Integer, _
-        ByVal cButtons As Integer, _
-        ByVal dwExtraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")>
-    Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")>
-    Private Shared Function GetSystemMenu(ByVal hwnd As IntPtr, ByVal bRevert As Long) As Long
-    End Function
 #End Region
 #Region "Chart Tab Related Items"
 

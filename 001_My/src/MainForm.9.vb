@@ -7,25 +7,11 @@ Imports TMCommLib
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-    Private Declare Function BitBlt Lib "gdi32.dll" _
-    Alias "BitBlt" (ByVal hdcDest As IntPtr,
     ByVal xDest As Integer, ByVal yDest As Integer,
     ByVal width As Integer, ByVal height As Integer,
     ByVal hdcSrc As IntPtr,
     ByVal xSrc As Integer, ByVal ySrc As Integer,
     ByVal rop As Integer) As Long
-
-    <DllImport("user32", EntryPoint:="mouse_event")>
-    Friend Shared Function MouseEvent(ByVal flags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal data As Integer, ByVal extraInfo As Integer) As Integer
-    End Function
-
-    <DllImport("user32", EntryPoint:="DeleteMenu")>
-    Private Shared Function DeleteMenu(ByVal menuHandle As Long, ByVal position As Long, ByVal flags As Long) As Long
-    End Function
-
-    <DllImport("user32", EntryPoint:="GetSystemMenu")>
-    Private Shared Function GetSystemMenu(ByVal windowHandle As IntPtr, ByVal revert As Long) As Long
-    End Function
 
     ''' <summary>
     ''' This turns the menu items, explorer groups, toolbar and option controls back on. Exceptions
