@@ -7,12 +7,6 @@ Imports TMCommLib
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-    ByVal xDest As Integer, ByVal yDest As Integer,
-    ByVal width As Integer, ByVal height As Integer,
-    ByVal hdcSrc As IntPtr,
-    ByVal xSrc As Integer, ByVal ySrc As Integer,
-    ByVal rop As Integer) As Long
-
     ''' <summary>
     ''' This turns the menu items, explorer groups, toolbar and option controls back on. Exceptions
     ''' are logged, not raised.

@@ -17,7 +17,7 @@ Partial Public NotInheritable Class MainForm
     ''' Public, unlike the other controls, so code outside this assembly can reach this list
     ''' directly.
     ''' </summary>
-    Public WithEvents DragListView As DragNDrop.DragAndDropListView
+    Public WithEvents DragList As DragNDrop.DragAndDropListView
     Private WithEvents NameColumn As System.Windows.Forms.ColumnHeader
     Private WithEvents ValueColumn As System.Windows.Forms.ColumnHeader
     Friend WithEvents UnitColumn As System.Windows.Forms.ColumnHeader
