@@ -19,9 +19,9 @@ Partial Public NotInheritable Class MainForm
             ' else falls back to the key check. IsLoadComplete ends up True only when the key
             ' check passes and status is not negative. It decides whether the treadmill is started
             ' here and stopped in FinishSession.
-            Dim status As Integer = LicenseChecker.Validate()
+            Dim status As Integer = LicenseChecker.CheckLicense()
             If status > 0 Then
-                status = LicenseChecker.Validate(1, CInt(ConfigValue), ConfigIndex)
+                status = LicenseChecker.CheckLicense(1, CInt(ConfigValue), ConfigIndex)
             Else
                 isValid = KeyGuard.CheckKey()
             End If

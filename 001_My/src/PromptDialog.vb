@@ -10,9 +10,9 @@ Public Class PromptDialog
     Private Sub frmError_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         'Save more shown?
         If cmdShowMore.Tag = 1 Then
-            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 1)
+            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 1)
         Else
-            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
+            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
         End If
     End Sub
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -21,7 +21,7 @@ Public Class PromptDialog
         My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
 
         'Query saved more
-        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.mCURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", String.Empty)
+        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", String.Empty)
 
         'Clear values
         txtError.Text = String.Empty
