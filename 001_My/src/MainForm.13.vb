@@ -92,14 +92,14 @@ Partial Public NotInheritable Class MainForm
             GetSeriesCheckBox8().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994783), Boolean.TrueString), Boolean)
             ' Read from the same key as the series check boxes, not the key used by the editors
             ' that follow.
-            GetNumericEditor1().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994431), String.Empty)
+            GetOutputLevelEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994431), String.Empty)
             ' MaxValue is restored before Value so the stored count is applied against the saved
             ' limit rather than the previous one. Keep this order.
             GetSeriesCountEditor().MaxValue = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), String.Empty)
             GetPresetCombo().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), String.Empty)
             GetSeriesCountEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), String.Empty)
-            GetNumericEditor2().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), String.Empty)
-            GetNumericEditor3().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), String.Empty)
+            GetAddUpToEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), String.Empty)
+            GetComputerDelayEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), String.Empty)
         Catch ex As Exception
             ' The message and stack trace are recorded before the stored settings are discarded.
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))

@@ -71,11 +71,11 @@ Partial Public NotInheritable Class MainForm
             ' after it, and SaveSettings, are then not written.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), GetStyleComboEditor().SelectedItem.DisplayText)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), GetUnitsComboBox().SelectedItem)
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), GetOptionCheck1().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977615), GetOptionCheck2().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978215), GetOptionCheck3().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978225), GetOptionCheck4().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978187), GetOptionCheck5().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), GetDisplayCheckBox1().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977615), GetDisplayCheckBox2().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978215), GetDisplayCheckBox3().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978225), GetDisplayCheckBox4().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978187), GetDisplayCheckBox5().Checked.ToString())
             ' The file name text is stored twice: here as typed, and on the next line with a fixed
             ' resolved prefix in front, under a different value name.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978275), GetFileNameEditor().Text)
@@ -98,8 +98,8 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), GetSeriesCountEditor().Value.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), GetSeriesCountEditor().MaxValue.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), GetPresetCombo().Value.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), GetRangeEditor1().Value.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), GetRangeEditor2().Value.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), GetAddUpToEditor().Value.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), GetComputerDelayEditor().Value.ToString())
 
             ' SaveSettings runs only if every registry write above succeeded.
             Me.SaveSettings()

@@ -277,19 +277,19 @@ Partial Public Class MainForm
                 GetSessionsSource().Connection.ConnectionString = DatabaseConnection
                 GetAlarmSource().Connection.ConnectionString = DatabaseConnection
                 GetDeviceProfile().Connection.ConnectionString = DatabaseConnection
-                GetSettingsSource().Connection.ConnectionString = DatabaseConnection
+                GetWorkoutsAdapter().Connection.ConnectionString = DatabaseConnection
 
                 ' The fills run only if every connection string above was set. Any failure skips
                 ' the remaining fills and LoadTreeNodes.
                 GetChannelSettingsSource().Fill(GetDatasetSource().GetExercisesTable())
                 GetDeviceProfile().Fill(GetDatasetSource().GetUsersTable())
-                GetSettingsSource().Fill(GetDatasetSource().GetSettingsTable())
+                GetWorkoutsAdapter().Fill(GetDatasetSource().GetSettingsTable())
                 GetSessionsSource().Fill(GetDatasetSource().GetSessionsTable())
                 GetReadingSource().Fill(GetDatasetSource().GetReportsTable())
 
                 LoadTreeNodes(Nothing)
 
-                GetWorkoutTree().Nodes(StringResolver.ResolveString(-1776976226)).Visible = False
+                GetUsersTree().Nodes(StringResolver.ResolveString(-1776976226)).Visible = False
 
             Catch ex As Exception
                 Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -480,8 +480,8 @@ Partial Public Class MainForm
             GetSaveFileDialog().InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & StringResolver.ResolveString(-1776976709)
 
             'Set default file name
-            If IsValidFileName(GetWorkoutTree().ActiveNode.Text) Then
-                GetSaveFileDialog().FileName = GetWorkoutTree().ActiveNode.Text
+            If IsValidFileName(GetUsersTree().ActiveNode.Text) Then
+                GetSaveFileDialog().FileName = GetUsersTree().ActiveNode.Text
             Else
                 GetSaveFileDialog().FileName = String.Empty
             End If
@@ -493,10 +493,10 @@ Partial Public Class MainForm
 
             ' Only the node's DataKey goes to the worker, and the chosen path stays on the dialog.
             ' With no matching session, nothing happens and no message is shown.
-            If Not GetDatasetSource().GetSessionsTable().FindById(CInt(GetWorkoutTree().ActiveNode.DataKey)) Is Nothing Then
+            If Not GetDatasetSource().GetSessionsTable().FindById(CInt(GetUsersTree().ActiveNode.DataKey)) Is Nothing Then
                 ' The worker starts before the modal progress dialog opens, so it runs while
                 ' ShowDialog blocks.
-                GetExportWorker().RunWorkerAsync(GetWorkoutTree().ActiveNode.DataKey)
+                GetExportWorker().RunWorkerAsync(GetUsersTree().ActiveNode.DataKey)
                 'Change Value on Form
                 My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776976813)
                 'Show Form
