@@ -419,6 +419,14 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         
         Private RowDeletedHandler As ResultsRowChangeEventHandler
         
+        Public Event ResultsRowChanging As ResultsRowChangeEventHandler
+        
+        Public Event ResultsRowChanged As ResultsRowChangeEventHandler
+        
+        Public Event ResultsRowDeleting As ResultsRowChangeEventHandler
+        
+        Public Event ResultsRowDeleted As ResultsRowChangeEventHandler
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New()

@@ -452,7 +452,7 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function FindByKey(ByVal key As Integer) As WorkoutsRow
+        Public Function FindByWorkoutsID(ByVal key As Integer) As WorkoutsRow
             Return CType(Me.Rows.Find(New Object() {key}),WorkoutsRow)
         End Function
         

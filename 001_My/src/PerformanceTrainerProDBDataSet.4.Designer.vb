@@ -79,11 +79,11 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
     Partial Public NotInheritable Class RefUsersProgramsDataTable
         Inherits Global.System.Data.TypedTableBase(Of RefUsersProgramsRow)
         
-        Private _userIdColumn As Global.System.Data.DataColumn
+        Public Property UsersIDColumn As Global.System.Data.DataColumn
         
-        Private _programIdColumn As Global.System.Data.DataColumn
+        Public Property WorkoutsIDColumn As Global.System.Data.DataColumn
         
-        Private _roleColumn As Global.System.Data.DataColumn
+        Public Property RefProgramsIDColumn As Global.System.Data.DataColumn
         
         Private _rowChangingHandler As RefUsersProgramsRowChangeEventHandler
         
@@ -97,7 +97,7 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New()
             MyBase.New
-            Me.TableName = "RefUsersPrograms"
+            Me.TableName = StringResolver.ResolveString(-1776961148)
             Me.BeginInit
             Me.InitClass
             Me.EndInit
@@ -202,6 +202,29 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
             End If
         End Sub
         
+        Friend Sub InitVars()
+            Me.BindColumns(false)
+        End Sub
+        
+        Private Sub InitClass()
+            Me.BindColumns(true)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint(New Global.System.Data.DataColumn() {Me.RefProgramsIDColumn}, true))
+            Me.RefProgramsIDColumn.AutoIncrement = true
+            Me.RefProgramsIDColumn.AutoIncrementSeed = 1
+            Me.RefProgramsIDColumn.AllowDBNull = false
+        End Sub
+        
+        '''<summary>Creates the columns (create) or finds them by name.</summary>
+        Private Sub BindColumns(ByVal create As Boolean)
+            Me.RefProgramsIDColumn = BindColumn(Me, "RefProgramsID", GetType(Integer), create)
+            Me.UsersIDColumn = BindColumn(Me, "UsersID", GetType(Integer), create)
+            Me.WorkoutsIDColumn = BindColumn(Me, "WorkoutsID", GetType(Integer), create)
+        End Sub
+        
+        Public Function NewRefUsersProgramsRow() As RefUsersProgramsRow
+            Return CType(Me.NewRow,RefUsersProgramsRow)
+        End Function
+        
     End Class
     
     '''<summary>
@@ -274,7 +297,7 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New()
             MyBase.New
-            Me.TableName = "Stages"
+            Me.TableName = StringResolver.ResolveString(-1776969140)
             Me.BeginInit
             Me.InitClass
             Me.EndInit
@@ -494,11 +517,11 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub InitVars()
             Me._workoutIdColumn = MyBase.Columns("Stage")
-            Me._stageNumberColumn = MyBase.Columns("Max")
-            Me._durationColumn = MyBase.Columns("Distance")
-            Me._distanceColumn = MyBase.Columns("Time")
-            Me._speedColumn = MyBase.Columns("Power")
-            Me._heartRateColumn = MyBase.Columns("Cadence")
+            Me._stageNumberColumn = MyBase.Columns(StringResolver.ResolveString(-1776969109))
+            Me._durationColumn = MyBase.Columns(StringResolver.ResolveString(-1776969187))
+            Me._distanceColumn = MyBase.Columns(StringResolver.ResolveString(-1776969171))
+            Me._speedColumn = MyBase.Columns(StringResolver.ResolveString(-1776969205))
+            Me._heartRateColumn = MyBase.Columns(StringResolver.ResolveString(-1776969160))
             Me._stageIdColumn = MyBase.Columns("ID")
         End Sub
         
@@ -507,15 +530,15 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         Private Sub InitClass()
             Me._workoutIdColumn = New Global.System.Data.DataColumn("Stage", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._workoutIdColumn)
-            Me._stageNumberColumn = New Global.System.Data.DataColumn("Max", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me._stageNumberColumn = New Global.System.Data.DataColumn(StringResolver.ResolveString(-1776969109), GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._stageNumberColumn)
-            Me._durationColumn = New Global.System.Data.DataColumn("Distance", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me._durationColumn = New Global.System.Data.DataColumn(StringResolver.ResolveString(-1776969187), GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._durationColumn)
-            Me._distanceColumn = New Global.System.Data.DataColumn("Time", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me._distanceColumn = New Global.System.Data.DataColumn(StringResolver.ResolveString(-1776969171), GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._distanceColumn)
-            Me._speedColumn = New Global.System.Data.DataColumn("Power", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me._speedColumn = New Global.System.Data.DataColumn(StringResolver.ResolveString(-1776969205), GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._speedColumn)
-            Me._heartRateColumn = New Global.System.Data.DataColumn("Cadence", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me._heartRateColumn = New Global.System.Data.DataColumn(StringResolver.ResolveString(-1776969160), GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._heartRateColumn)
             Me._stageIdColumn = New Global.System.Data.DataColumn("ID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me._stageIdColumn)
@@ -707,103 +730,103 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
     Partial Public NotInheritable Class ReportsDataTable
         Inherits Global.System.Data.TypedTableBase(Of ReportsRow)
         
-        Private columnUserName As Global.System.Data.DataColumn
+        Public Property AutoIDColumn As Global.System.Data.DataColumn
         
-        Private columnProgramName As Global.System.Data.DataColumn
+        Public Property UserNameColumn As Global.System.Data.DataColumn
         
-        Private columnDateTime As Global.System.Data.DataColumn
+        Public Property DateTimeCompletedColumn As Global.System.Data.DataColumn
         
-        Private columnFTP As Global.System.Data.DataColumn
+        Public Property CustomNameColumn As Global.System.Data.DataColumn
         
-        Private columnTotTime As Global.System.Data.DataColumn
+        Public Property DistanceTotalColumn As Global.System.Data.DataColumn
         
-        Private columnAvgPwr As Global.System.Data.DataColumn
+        Public Property TimeTotalColumn As Global.System.Data.DataColumn
         
-        Private columnAvgCad As Global.System.Data.DataColumn
+        Public Property WorkTotalColumn As Global.System.Data.DataColumn
         
-        Private columnWkOutName As Global.System.Data.DataColumn
+        Public Property AverageHeartRateColumn As Global.System.Data.DataColumn
         
-        Private columnWkOutDesc As Global.System.Data.DataColumn
+        Public Property AverageSpeedColumn As Global.System.Data.DataColumn
         
-        Private columnStartingFTP As Global.System.Data.DataColumn
+        Public Property AverageElevationColumn As Global.System.Data.DataColumn
         
-        Private columnPwrWAbobe As Global.System.Data.DataColumn
+        Public Property AveragePaceColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone1Count As Global.System.Data.DataColumn
+        Public Property AverageMetsColumn As Global.System.Data.DataColumn
         
-        Private columnZone1Alarm As Global.System.Data.DataColumn
+        Public Property AverageWorkColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone2Count As Global.System.Data.DataColumn
+        Public Property PeakHeartRateColumn As Global.System.Data.DataColumn
         
-        Private columnZone2Alarm As Global.System.Data.DataColumn
+        Public Property PeakSpeedColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone3Count As Global.System.Data.DataColumn
+        Public Property PeakElevationColumn As Global.System.Data.DataColumn
         
-        Private columnZone3Alarm As Global.System.Data.DataColumn
+        Public Property PeakPaceColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone4Count As Global.System.Data.DataColumn
+        Public Property PeakMetsColumn As Global.System.Data.DataColumn
         
-        Private columnZone4Alarm As Global.System.Data.DataColumn
+        Public Property PeakWorkColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone5Count As Global.System.Data.DataColumn
+        Public Property PeakHeartRateTimeColumn As Global.System.Data.DataColumn
         
-        Private columnZone5Alarm As Global.System.Data.DataColumn
+        Public Property PeakSpeedTimeColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone6Count As Global.System.Data.DataColumn
+        Public Property PeakElevationTimeColumn As Global.System.Data.DataColumn
         
-        Private columnZone6Alarm As Global.System.Data.DataColumn
+        Public Property PeakPaceTimeColumn As Global.System.Data.DataColumn
         
-        Private columnPwrZone7Count As Global.System.Data.DataColumn
+        Public Property PeakMetsTimeColumn As Global.System.Data.DataColumn
         
-        Private columnZone7Alarm As Global.System.Data.DataColumn
+        Public Property PeakWorkTimeColumn As Global.System.Data.DataColumn
         
-        Private columnCadWAbobe As Global.System.Data.DataColumn
+        Public Property NotesColumn As Global.System.Data.DataColumn
         
-        Private columnCadZone1Count As Global.System.Data.DataColumn
+        Public Property HeaderPathColumn As Global.System.Data.DataColumn
         
-        Private columnCadZone1Alarm As Global.System.Data.DataColumn
+        Public Property FooterPathColumn As Global.System.Data.DataColumn
         
-        Private columnCadZone2Count As Global.System.Data.DataColumn
+        Public Property GraphColumn As Global.System.Data.DataColumn
         
-        Private columnCadZone2Alarm As Global.System.Data.DataColumn
+        Public Property SplitName1Column As Global.System.Data.DataColumn
         
-        Private columnCadZone3Count As Global.System.Data.DataColumn
+        Public Property SplitName2Column As Global.System.Data.DataColumn
         
-        Private columnCadZone3Alarm As Global.System.Data.DataColumn
+        Public Property SplitName3Column As Global.System.Data.DataColumn
         
-        Private columnCadZone4Count As Global.System.Data.DataColumn
+        Public Property SplitName4Column As Global.System.Data.DataColumn
         
-        Private columnCadZone4Alarm As Global.System.Data.DataColumn
+        Public Property SplitName5Column As Global.System.Data.DataColumn
         
-        Private columnCadZone5Count As Global.System.Data.DataColumn
+        Public Property SplitName7Column As Global.System.Data.DataColumn
         
-        Private columnCadZone5Alarm As Global.System.Data.DataColumn
+        Public Property SplitName6Column As Global.System.Data.DataColumn
         
-        Private columnCadZone6Count As Global.System.Data.DataColumn
+        Public Property SplitName8Column As Global.System.Data.DataColumn
         
-        Private columnCadZone6Alarm As Global.System.Data.DataColumn
+        Public Property SplitName10Column As Global.System.Data.DataColumn
         
-        Private columnCadZone7Count As Global.System.Data.DataColumn
+        Public Property SplitName9Column As Global.System.Data.DataColumn
         
-        Private columnCadZone7Alarm As Global.System.Data.DataColumn
+        Public Property SplitData1Column As Global.System.Data.DataColumn
         
-        Private columnVersion As Global.System.Data.DataColumn
+        Public Property SplitData2Column As Global.System.Data.DataColumn
         
-        Private columnLanguage As Global.System.Data.DataColumn
+        Public Property SplitData4Column As Global.System.Data.DataColumn
         
-        Private columnpowerRange As Global.System.Data.DataColumn
+        Public Property SplitData3Column As Global.System.Data.DataColumn
         
-        Private columncadenceRange As Global.System.Data.DataColumn
+        Public Property SplitData5Column As Global.System.Data.DataColumn
         
-        Private columnExtra1 As Global.System.Data.DataColumn
+        Public Property SplitData6Column As Global.System.Data.DataColumn
         
-        Private columnExtra2 As Global.System.Data.DataColumn
+        Public Property SplitData7Column As Global.System.Data.DataColumn
         
-        Private columnExtra3 As Global.System.Data.DataColumn
+        Public Property SplitData8Column As Global.System.Data.DataColumn
         
-        Private columnExtra4 As Global.System.Data.DataColumn
+        Public Property SplitData9Column As Global.System.Data.DataColumn
         
-        Private columnExtra5 As Global.System.Data.DataColumn
+        Public Property SplitData10Column As Global.System.Data.DataColumn
         
         Private _reportsRowChangingHandler As ReportsRowChangeEventHandler
         
@@ -817,7 +840,7 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New()
             MyBase.New
-            Me.TableName = "Reports"
+            Me.TableName = StringResolver.ResolveString(-1776961930)
             Me.BeginInit
             Me.InitClass
             Me.EndInit
@@ -873,6 +896,77 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(ReportsRow)
         End Function
+        
+        Friend Sub InitVars()
+            Me.BindColumns(false)
+        End Sub
+        
+        Private Sub InitClass()
+            Me.BindColumns(true)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint(New Global.System.Data.DataColumn() {Me.AutoIDColumn}, true))
+            Me.AutoIDColumn.AutoIncrement = true
+            Me.AutoIDColumn.AutoIncrementSeed = 1
+            Me.AutoIDColumn.AllowDBNull = false
+        End Sub
+        
+        '''<summary>Creates the columns (create) or finds them by name.</summary>
+        Private Sub BindColumns(ByVal create As Boolean)
+            Me.AutoIDColumn = BindColumn(Me, "AutoID", GetType(Integer), create)
+            Me.UserNameColumn = BindColumn(Me, "UserName", GetType(String), create)
+            Me.DateTimeCompletedColumn = BindColumn(Me, "DateTimeCompleted", GetType(String), create)
+            Me.CustomNameColumn = BindColumn(Me, "CustomName", GetType(String), create)
+            Me.DistanceTotalColumn = BindColumn(Me, "DistanceTotal", GetType(String), create)
+            Me.TimeTotalColumn = BindColumn(Me, "TimeTotal", GetType(String), create)
+            Me.WorkTotalColumn = BindColumn(Me, "WorkTotal", GetType(String), create)
+            Me.AverageHeartRateColumn = BindColumn(Me, "AverageHeartRate", GetType(String), create)
+            Me.AverageSpeedColumn = BindColumn(Me, "AverageSpeed", GetType(String), create)
+            Me.AverageElevationColumn = BindColumn(Me, "AverageElevation", GetType(String), create)
+            Me.AveragePaceColumn = BindColumn(Me, "AveragePace", GetType(String), create)
+            Me.AverageMetsColumn = BindColumn(Me, "AverageMets", GetType(String), create)
+            Me.AverageWorkColumn = BindColumn(Me, "AverageWork", GetType(String), create)
+            Me.PeakHeartRateColumn = BindColumn(Me, "PeakHeartRate", GetType(String), create)
+            Me.PeakSpeedColumn = BindColumn(Me, "PeakSpeed", GetType(String), create)
+            Me.PeakElevationColumn = BindColumn(Me, "PeakElevation", GetType(String), create)
+            Me.PeakPaceColumn = BindColumn(Me, "PeakPace", GetType(String), create)
+            Me.PeakMetsColumn = BindColumn(Me, "PeakMets", GetType(String), create)
+            Me.PeakWorkColumn = BindColumn(Me, "PeakWork", GetType(String), create)
+            Me.PeakHeartRateTimeColumn = BindColumn(Me, "PeakHeartRateTime", GetType(String), create)
+            Me.PeakSpeedTimeColumn = BindColumn(Me, "PeakSpeedTime", GetType(String), create)
+            Me.PeakElevationTimeColumn = BindColumn(Me, "PeakElevationTime", GetType(String), create)
+            Me.PeakPaceTimeColumn = BindColumn(Me, "PeakPaceTime", GetType(String), create)
+            Me.PeakMetsTimeColumn = BindColumn(Me, "PeakMetsTime", GetType(String), create)
+            Me.PeakWorkTimeColumn = BindColumn(Me, "PeakWorkTime", GetType(String), create)
+            Me.NotesColumn = BindColumn(Me, "Notes", GetType(String), create)
+            Me.HeaderPathColumn = BindColumn(Me, "HeaderPath", GetType(String), create)
+            Me.FooterPathColumn = BindColumn(Me, "FooterPath", GetType(String), create)
+            Me.GraphColumn = BindColumn(Me, "Graph", GetType(String), create)
+            Me.SplitName1Column = BindColumn(Me, "SplitName1", GetType(String), create)
+            Me.SplitName2Column = BindColumn(Me, "SplitName2", GetType(String), create)
+            Me.SplitName3Column = BindColumn(Me, "SplitName3", GetType(String), create)
+            Me.SplitName4Column = BindColumn(Me, "SplitName4", GetType(String), create)
+            Me.SplitName5Column = BindColumn(Me, "SplitName5", GetType(String), create)
+            Me.SplitName7Column = BindColumn(Me, "SplitName7", GetType(String), create)
+            Me.SplitName6Column = BindColumn(Me, "SplitName6", GetType(String), create)
+            Me.SplitName8Column = BindColumn(Me, "SplitName8", GetType(String), create)
+            Me.SplitName10Column = BindColumn(Me, "SplitName10", GetType(String), create)
+            Me.SplitName9Column = BindColumn(Me, "SplitName9", GetType(String), create)
+            Me.SplitData1Column = BindColumn(Me, "SplitData1", GetType(String), create)
+            Me.SplitData2Column = BindColumn(Me, "SplitData2", GetType(String), create)
+            Me.SplitData4Column = BindColumn(Me, "SplitData4", GetType(String), create)
+            Me.SplitData3Column = BindColumn(Me, "SplitData3", GetType(String), create)
+            Me.SplitData5Column = BindColumn(Me, "SplitData5", GetType(String), create)
+            Me.SplitData6Column = BindColumn(Me, "SplitData6", GetType(String), create)
+            Me.SplitData7Column = BindColumn(Me, "SplitData7", GetType(String), create)
+            Me.SplitData8Column = BindColumn(Me, "SplitData8", GetType(String), create)
+            Me.SplitData9Column = BindColumn(Me, "SplitData9", GetType(String), create)
+            Me.SplitData10Column = BindColumn(Me, "SplitData10", GetType(String), create)
+        End Sub
+        
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ReportsRow
+            Get
+                Return CType(Me.Rows(index),ReportsRow)
+            End Get
+        End Property
         
     End Class
     

@@ -76,6 +76,74 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
     '''<summary>
     '''Represents strongly named DataRow class.
     '''</summary>
+    Public Class StagesRow
+        Inherits Global.System.Data.DataRow
+        
+        Private _stagesTable As ResultsDetailsDataTable
+        
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me._stagesTable = CType(Me.Table,ResultsDetailsDataTable)
+        End Sub
+        
+        Public Property StagesTag() As Integer
+            Get
+                Return CType(Me(Me._stagesTable.WorkoutIdColumn),Integer)
+            End Get
+            Set
+                Me(Me._stagesTable.WorkoutIdColumn) = value
+            End Set
+        End Property
+        
+        Public Property StageNumber() As Integer
+            Get
+                Return CType(Me(Me._stagesTable.StageNumberColumn),Integer)
+            End Get
+            Set
+                Me(Me._stagesTable.StageNumberColumn) = value
+            End Set
+        End Property
+        
+        Public Property lngTime() As Double
+            Get
+                Return CType(Me(Me._stagesTable.DurationColumn),Double)
+            End Get
+            Set
+                Me(Me._stagesTable.DurationColumn) = value
+            End Set
+        End Property
+        
+        Public Property sngSpeed() As Double
+            Get
+                Return CType(Me(Me._stagesTable.SpeedColumn),Double)
+            End Get
+            Set
+                Me(Me._stagesTable.SpeedColumn) = value
+            End Set
+        End Property
+        
+        Public Property sngElevation() As Double
+            Get
+                Return CType(Me(Me._stagesTable.HeartRateColumn),Double)
+            End Get
+            Set
+                Me(Me._stagesTable.HeartRateColumn) = value
+            End Set
+        End Property
+        
+        Public Property sngDistance() As Double
+            Get
+                Return CType(Me(Me._stagesTable.DistanceColumn),Double)
+            End Get
+            Set
+                Me(Me._stagesTable.DistanceColumn) = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
     Public Class DataResultsRow
         Inherits Global.System.Data.DataRow
         
@@ -283,10 +351,10 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ResultsRow() As ResultsRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_DataResults_Results")),ResultsRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(StringResolver.ResolveString(-1776961123))),ResultsRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_DataResults_Results"))
+                Me.SetParentRow(value, Me.Table.ParentRelations(StringResolver.ResolveString(-1776961123)))
             End Set
         End Property
         
@@ -495,10 +563,10 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WorkoutsRow() As WorkoutsRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("RefUsersPrograms_Workouts")),WorkoutsRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(StringResolver.ResolveString(-1776961875))),WorkoutsRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("RefUsersPrograms_Workouts"))
+                Me.SetParentRow(value, Me.Table.ParentRelations(StringResolver.ResolveString(-1776961875)))
             End Set
         End Property
         
@@ -506,10 +574,10 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property UsersRow() As UsersRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("RefUsersPrograms_Users")),UsersRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(StringResolver.ResolveString(-1776961974))),UsersRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("RefUsersPrograms_Users"))
+                Me.SetParentRow(value, Me.Table.ParentRelations(StringResolver.ResolveString(-1776961974)))
             End Set
         End Property
         

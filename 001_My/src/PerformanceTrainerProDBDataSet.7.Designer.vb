@@ -6,6 +6,56 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         
         Private _resultsTable As ResultsDataTable
         
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me._resultsTable = CType(Me.Table,ResultsDataTable)
+        End Sub
+        
+        Public Property ResultsID() As Integer
+            Get
+                Return CType(Me(Me._resultsTable.ResultsColumn01()),Integer)
+            End Get
+            Set
+                Me(Me._resultsTable.ResultsColumn01()) = value
+            End Set
+        End Property
+        
+        Public Property ResultTables() As Integer
+            Get
+                Return CType(Me(Me._resultsTable.ResultsColumn02()),Integer)
+            End Get
+            Set
+                Me(Me._resultsTable.ResultsColumn02()) = value
+            End Set
+        End Property
+        
+        Public Property UserName() As String
+            Get
+                Return CType(Me(Me._resultsTable.ResultsColumn03()),String)
+            End Get
+            Set
+                Me(Me._resultsTable.ResultsColumn03()) = value
+            End Set
+        End Property
+        
+        Public Property Weight() As Integer
+            Get
+                Return CType(Me(Me._resultsTable.ResultsColumn04()),Integer)
+            End Get
+            Set
+                Me(Me._resultsTable.ResultsColumn04()) = value
+            End Set
+        End Property
+        
+        Public Property TargetHeartRate() As Double
+            Get
+                Return CType(Me(Me._resultsTable.ResultsColumn05()),Double)
+            End Get
+            Set
+                Me(Me._resultsTable.ResultsColumn05()) = value
+            End Set
+        End Property
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DateTimeCompleted() As String
@@ -490,10 +540,10 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property UsersRow() As UsersRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("UsersResults")),UsersRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(StringResolver.ResolveString(-1776969125))),UsersRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("UsersResults"))
+                Me.SetParentRow(value, Me.Table.ParentRelations(StringResolver.ResolveString(-1776969125)))
             End Set
         End Property
         

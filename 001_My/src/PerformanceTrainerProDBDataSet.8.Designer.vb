@@ -9,6 +9,92 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         
         Private _usersColumns As UsersDataTable
         
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me._usersColumns = CType(Me.Table,UsersDataTable)
+        End Sub
+        
+        Public Property UsersID() As Integer
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn01()),Integer)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn01()) = value
+            End Set
+        End Property
+        
+        Public Property IdentificationNumber() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn02()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn02()) = value
+            End Set
+        End Property
+        
+        Public Property LastName() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn03()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn03()) = value
+            End Set
+        End Property
+        
+        Public Property FirstName() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn04()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn04()) = value
+            End Set
+        End Property
+        
+        Public Property UserId() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn05()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn05()) = value
+            End Set
+        End Property
+        
+        Public Property Password() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn06()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn06()) = value
+            End Set
+        End Property
+        
+        Public Property Weight() As Integer
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn07()),Integer)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn07()) = value
+            End Set
+        End Property
+        
+        Public Property Height() As Double
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn08()),Double)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn08()) = value
+            End Set
+        End Property
+        
+        Public Property DateofBirth() As String
+            Get
+                Return CType(Me(Me._usersColumns.GetColumn09()),String)
+            End Get
+            Set
+                Me(Me._usersColumns.GetColumn09()) = value
+            End Set
+        End Property
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Sex() As String
@@ -647,6 +733,24 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
             End Get
             Set
                 Me(Me._workoutsColumns.GetTextColumn10()) = value
+            End Set
+        End Property
+        
+        Public Property FobKey() As String
+            Get
+                Return CType(Me(Me._workoutsColumns.GetTextColumn11()),String)
+            End Get
+            Set
+                Me(Me._workoutsColumns.GetTextColumn11()) = value
+            End Set
+        End Property
+        
+        Public Property WeightUnits() As String
+            Get
+                Return CType(Me(Me._workoutsColumns.GetTextColumn12()),String)
+            End Get
+            Set
+                Me(Me._workoutsColumns.GetTextColumn12()) = value
             End Set
         End Property
         

@@ -131,6 +131,26 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         Return Me._settingsTable
     End Function
     
+    Public Delegate Sub UsersRowChangeEventHandler(ByVal sender As Object, ByVal e As UsersRowChangeEvent)
+    
+    Public Delegate Sub ResultsRowChangeEventHandler(ByVal sender As Object, ByVal e As ResultsRowChangeEvent)
+    
+    Public Delegate Sub WorkoutsRowChangeEventHandler(ByVal sender As Object, ByVal e As WorkoutsRowChangeEvent)
+    
+    Public Delegate Sub StagesRowChangeEventHandler(ByVal sender As Object, ByVal e As StagesRowChangeEvent)
+    
+    Public Delegate Sub RefUsersProgramsRowChangeEventHandler(ByVal sender As Object, ByVal e As RefUsersProgramsRowChangeEvent)
+    
+    Public Delegate Sub ReportsRowChangeEventHandler(ByVal sender As Object, ByVal e As ReportsRowChangeEvent)
+    
+    Public Delegate Sub DataResultsRowChangeEventHandler(ByVal sender As Object, ByVal e As DataResultsRowChangeEventArgs)
+    
+    '''<summary>Adds a column to the table (create) or finds it by name, for the tables whose columns are bound by name.</summary>
+    Private Shared Function BindColumn(ByVal table As Global.System.Data.DataTable, ByVal name As String, ByVal type As Global.System.Type, ByVal create As Boolean) As Global.System.Data.DataColumn
+        If create Then Return table.Columns.Add(name, type)
+        Return table.Columns(name)
+    End Function
+    
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0"),  _
      Global.System.ComponentModel.BrowsableAttribute(true),  _
@@ -312,17 +332,17 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         MyBase.Tables.Add(Me._usersTable)
         Me._settingsTable = New SettingsDataTable
         MyBase.Tables.Add(Me._settingsTable)
-        Dim fkc As Global.System.Data.ForeignKeyConstraint = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961123), New Global.System.Data.DataColumn() {Me._sessionsTable.ResultsColumn02()}, New Global.System.Data.DataColumn() {Me._dataResultsTable.GetColumn01()})
+        Dim fkc As Global.System.Data.ForeignKeyConstraint = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961123), New Global.System.Data.DataColumn() {Me._sessionsTable.ResultsColumn02()}, New Global.System.Data.DataColumn() {Me._dataResultsTable.DataResultsIDColumn})
         Me._dataResultsTable.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
         fkc.UpdateRule = Global.System.Data.Rule.None
-        fkc = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961875), New Global.System.Data.DataColumn() {Me._settingsTable.GetKeyColumn()}, New Global.System.Data.DataColumn() {Me._reportsTable.WorkoutIdColumn()})
+        fkc = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961875), New Global.System.Data.DataColumn() {Me._settingsTable.GetKeyColumn()}, New Global.System.Data.DataColumn() {Me._reportsTable.WorkoutsIDColumn})
         Me._reportsTable.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
         fkc.UpdateRule = Global.System.Data.Rule.None
-        fkc = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961974), New Global.System.Data.DataColumn() {Me._usersTable.GetColumn01()}, New Global.System.Data.DataColumn() {Me._reportsTable.UserIdColumn()})
+        fkc = New Global.System.Data.ForeignKeyConstraint(StringResolver.ResolveString(-1776961974), New Global.System.Data.DataColumn() {Me._usersTable.GetColumn01()}, New Global.System.Data.DataColumn() {Me._reportsTable.UsersIDColumn})
         Me._reportsTable.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
@@ -337,11 +357,11 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
         fkc.UpdateRule = Global.System.Data.Rule.None
-        Me._dataResultsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961123), New Global.System.Data.DataColumn() {Me._sessionsTable.ResultsColumn02()}, New Global.System.Data.DataColumn() {Me._dataResultsTable.GetColumn01()}, false)
+        Me._dataResultsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961123), New Global.System.Data.DataColumn() {Me._sessionsTable.ResultsColumn02()}, New Global.System.Data.DataColumn() {Me._dataResultsTable.DataResultsIDColumn}, false)
         Me.GetRelationCollection().Add(Me._dataResultsRelation)
-        Me._reportsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961875), New Global.System.Data.DataColumn() {Me._settingsTable.GetKeyColumn()}, New Global.System.Data.DataColumn() {Me._reportsTable.WorkoutIdColumn()}, false)
+        Me._reportsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961875), New Global.System.Data.DataColumn() {Me._settingsTable.GetKeyColumn()}, New Global.System.Data.DataColumn() {Me._reportsTable.WorkoutsIDColumn}, false)
         Me.GetRelationCollection().Add(Me._reportsRelation)
-        Me._usersReportsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961974), New Global.System.Data.DataColumn() {Me._usersTable.GetColumn01()}, New Global.System.Data.DataColumn() {Me._reportsTable.UserIdColumn()}, false)
+        Me._usersReportsRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776961974), New Global.System.Data.DataColumn() {Me._usersTable.GetColumn01()}, New Global.System.Data.DataColumn() {Me._reportsTable.UsersIDColumn}, false)
         Me.GetRelationCollection().Add(Me._usersReportsRelation)
         Me._sessionsUsersRelation = New Global.System.Data.DataRelation(StringResolver.ResolveString(-1776969125), New Global.System.Data.DataColumn() {Me._usersTable.GetColumn01()}, New Global.System.Data.DataColumn() {Me._sessionsTable.ResultsColumn01()}, false)
         Me.GetRelationCollection().Add(Me._sessionsUsersRelation)
@@ -457,31 +477,31 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
     Partial Public NotInheritable Class DataResultsDataTable
         Inherits Global.System.Data.TypedTableBase(Of DataResultsRow)
         
-        Private _column01 As Global.System.Data.DataColumn
+        Public Property DataResultsIDColumn As Global.System.Data.DataColumn
         
-        Private _column02 As Global.System.Data.DataColumn
+        Public Property LoggedInUserIDColumn As Global.System.Data.DataColumn
         
-        Private _column03 As Global.System.Data.DataColumn
+        Public Property TimeColumn As Global.System.Data.DataColumn
         
-        Private _column04 As Global.System.Data.DataColumn
+        Public Property SpeedColumn As Global.System.Data.DataColumn
         
-        Private _column05 As Global.System.Data.DataColumn
+        Public Property METsColumn As Global.System.Data.DataColumn
         
-        Private _column06 As Global.System.Data.DataColumn
+        Public Property VertDistColumn As Global.System.Data.DataColumn
         
-        Private _column07 As Global.System.Data.DataColumn
+        Public Property WorkColumn As Global.System.Data.DataColumn
         
-        Private _column08 As Global.System.Data.DataColumn
+        Public Property ElevationColumn As Global.System.Data.DataColumn
         
-        Private _column09 As Global.System.Data.DataColumn
+        Public Property DistanceColumn As Global.System.Data.DataColumn
         
-        Private _column10 As Global.System.Data.DataColumn
+        Public Property PaceColumn As Global.System.Data.DataColumn
         
-        Private _column11 As Global.System.Data.DataColumn
+        Public Property WorkPerHourColumn As Global.System.Data.DataColumn
         
-        Private _column12 As Global.System.Data.DataColumn
+        Public Property HeartRateColumn As Global.System.Data.DataColumn
         
-        Private _column13 As Global.System.Data.DataColumn
+        Public Property DumbKeyColumn As Global.System.Data.DataColumn
         
         Private _rowChangingHandler As DataResultsRowChangeEventHandler
         
@@ -587,6 +607,39 @@ Partial Public NotInheritable Class PerformanceTrainerProDBDataSet
                 Me._rowDeletingHandler.Invoke(Me, New DataResultsRowChangeEventArgs(CType(e.Row,DataResultsRow), e.Action))
             End If
         End Sub
+        
+        Friend Sub InitVars()
+            Me.BindColumns(false)
+        End Sub
+        
+        Private Sub InitClass()
+            Me.BindColumns(true)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint(New Global.System.Data.DataColumn() {Me.DumbKeyColumn}, true))
+            Me.DumbKeyColumn.AutoIncrement = true
+            Me.DumbKeyColumn.AutoIncrementSeed = 1
+            Me.DumbKeyColumn.AllowDBNull = false
+        End Sub
+        
+        '''<summary>Creates the columns (create) or finds them by name. The reading order column is named by the id the views sort by.</summary>
+        Private Sub BindColumns(ByVal create As Boolean)
+            Me.DataResultsIDColumn = BindColumn(Me, "DataResultsID", GetType(Integer), create)
+            Me.LoggedInUserIDColumn = BindColumn(Me, "LoggedInUserID", GetType(Integer), create)
+            Me.TimeColumn = BindColumn(Me, "Time", GetType(Double), create)
+            Me.SpeedColumn = BindColumn(Me, "Speed", GetType(Double), create)
+            Me.METsColumn = BindColumn(Me, "METs", GetType(Double), create)
+            Me.VertDistColumn = BindColumn(Me, "VertDist", GetType(Double), create)
+            Me.WorkColumn = BindColumn(Me, "Work", GetType(Double), create)
+            Me.ElevationColumn = BindColumn(Me, "Elevation", GetType(Double), create)
+            Me.DistanceColumn = BindColumn(Me, "Distance", GetType(Double), create)
+            Me.PaceColumn = BindColumn(Me, "Pace", GetType(Double), create)
+            Me.WorkPerHourColumn = BindColumn(Me, "WorkPerHour", GetType(Double), create)
+            Me.HeartRateColumn = BindColumn(Me, "HeartRate", GetType(Integer), create)
+            Me.DumbKeyColumn = BindColumn(Me, StringResolver.ResolveString(-1776960414), GetType(Integer), create)
+        End Sub
+        
+        Public Function NewDataResultsRow() As DataResultsRow
+            Return CType(Me.NewRow,DataResultsRow)
+        End Function
         
     End Class
     
