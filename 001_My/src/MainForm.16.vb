@@ -518,7 +518,7 @@ Partial Public NotInheritable Class MainForm
     Private Function GetLastLoggedIn(ByVal key As Integer) As String
         Try
             Dim lUserRow As PerformanceTrainerProDBDataSet.UsersRow
-            lUserRow = GetDatasetSource().GetUsersTable().FindByUsersID(key)
+            lUserRow = GetDatasetSource().GetUsersTable().FindByUserID(key)
 
             If lUserRow.LastLoggedIn Is DBNull.Value Then
                 GetLastLoggedIn = String.Empty
@@ -583,7 +583,7 @@ Partial Public NotInheritable Class MainForm
 
         Try
             Dim lDataRow As DataRow
-            lDataRow = GetDatasetSource().GetUsersTable().FindByUsersID(key)
+            lDataRow = GetDatasetSource().GetUsersTable().FindByUserID(key)
             GetUserRow = lDataRow
 
         Catch ex As Exception

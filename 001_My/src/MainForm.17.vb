@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm
 
         Try
             ' CInt throws on a key that is not numeric, and that also ends with False.
-            Dim resultRow As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource().GetSessionsTable().FindByResultsId(CInt(GetUserTree().ActiveNode.DataKey))
+            Dim resultRow As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetUserTree().ActiveNode.DataKey))
 
             If resultRow Is Nothing Then
                 Return False

@@ -55,10 +55,10 @@ Partial Public NotInheritable Class MainForm
                 ' Format followed by CDbl rounds through a string. "###0.##" keeps up to two
                 ' decimals, so 12.346 becomes 12.35. "#####" rounds to a whole number, so 4.6
                 ' becomes 5.
-                _intervalSeconds(j) = CDbl(Format(drg("fltDistance"), "###0.##"))
-                _intervalSpeeds(j) = CDbl(Format(drg("fltPace"), "###0.00"))
-                _inclineProfile(j) = CDbl(Format(drg("fltElevation"), "###0.00"))
-                _intervalDistances(j) = CDbl(Format(CSng(drg("fltWork")), "#####"))
+                _intervalSeconds(j) = CDbl(Format(CType(drg, PerformanceTrainerProDBDataSet.StagesRow).lngTime, "###0.##"))
+                _intervalSpeeds(j) = CDbl(Format(CType(drg, PerformanceTrainerProDBDataSet.StagesRow).sngSpeed, "###0.00"))
+                _inclineProfile(j) = CDbl(Format(CType(drg, PerformanceTrainerProDBDataSet.StagesRow).sngElevation, "###0.00"))
+                _intervalDistances(j) = CDbl(Format(CSng(CType(drg, PerformanceTrainerProDBDataSet.StagesRow).sngDistance), "#####"))
                 splt(j) = j + 1
             Next
             ' The first stage supplies the starting value shown in both aux labels.
@@ -120,8 +120,8 @@ Partial Public NotInheritable Class MainForm
                 xvalueD2(j) = 0
             End If
             Dim drw As DataRow = dv(j).Row
-            ydata(j) = CDbl(Format(drw("fltPace"), "###0.00"))
-            ydata2(j) = CDbl(Format(drw("fltElevation"), "###0.00"))
+            ydata(j) = CDbl(Format(CType(drw, PerformanceTrainerProDBDataSet.StagesRow).sngSpeed, "###0.00"))
+            ydata2(j) = CDbl(Format(CType(drw, PerformanceTrainerProDBDataSet.StagesRow).sngElevation, "###0.00"))
             For Each drv As DataRowView In dv
                 ' The first stage's start point is set before the loop, so for k = 0 only its end
                 ' point is written. Each later stage starts at the previous end x, which makes a
@@ -133,8 +133,8 @@ Partial Public NotInheritable Class MainForm
                         Else
                             xvalueD2(j) = xvalueD2(j - 1)
                         End If
-                        ydata(j) = CDbl(Format(drv("fltPace"), "###0.00"))
-                        ydata2(j) = CDbl(Format(drv("fltElevation"), "###0.00"))
+                        ydata(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngSpeed, "###0.00"))
+                        ydata2(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngElevation, "###0.00"))
                         xvalue(j) = k + 1
                     Else
                         If _isLoaded = True Then
@@ -142,8 +142,8 @@ Partial Public NotInheritable Class MainForm
                         Else
                             xvalueD2(j) = SumDistanceUpTo(k + 1)
                         End If
-                        ydata(j) = CDbl(Format(drv("fltPace"), "###0.00"))
-                        ydata2(j) = CDbl(Format(drv("fltElevation"), "###0.00"))
+                        ydata(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngSpeed, "###0.00"))
+                        ydata2(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngElevation, "###0.00"))
                         xvalue(j) = k + 1
                     End If
                 End If
@@ -155,8 +155,8 @@ Partial Public NotInheritable Class MainForm
                 Else
                     xvalueD2(j) = SumDistanceUpTo(k + 1)
                 End If
-                ydata(j) = CDbl(Format(drv("fltPace"), "###0.00"))
-                ydata2(j) = CDbl(Format(drv("fltElevation"), "###0.00"))
+                ydata(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngSpeed, "###0.00"))
+                ydata2(j) = CDbl(Format(CType(drv.Row, PerformanceTrainerProDBDataSet.StagesRow).sngElevation, "###0.00"))
                 xvalue(j) = k + 1
                 j = j + 1
                 k = k + 1
@@ -268,7 +268,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="ID">row id</param>
     Private Sub UpdateReportFromResult(ID As Integer)
         Try
-            Dim rr As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource().GetSessionsTable().FindByResultsID(ID)
+            Dim rr As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource().GetSessionsTable().FindByResultID(ID)
             If rr Is Nothing Then Return
             ' The first row of the default view is reused as the single report row. An empty table
             ' is logged and skips the report fill.
@@ -345,7 +345,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub FillSplitValues()
         ' Split slots are written to the first report row.
-        Dim rr As PerformanceTrainerProDBDataSet.ReportsRow = GetDatasetSource().GetExercisesTable().GetRow(0)
+        Dim rr As PerformanceTrainerProDBDataSet.ReportsRow = GetDatasetSource().GetExercisesTable().Item(0)
         ' Slots 1 to 10 are used and slot 0 never is. Slots that are never reached stay 0, and
         ' they still go into the report as zero text.
         Dim ServiceInfo(10) As Double

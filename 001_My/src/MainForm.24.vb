@@ -135,7 +135,7 @@ Partial Public NotInheritable Class MainForm
             ' The rows are read through DefaultView so they come in ReadingNumber order. The Rows
             ' collection itself stays in fill order, so any loop indexing into it directly would
             ' break that order.
-            dsDeleteCourses.DefaultView.Sort = "ReadingNumber"
+            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
             Dim row As PerformanceTrainerProDBDataSet.DataResultsRow
             ' With zero rows, the bounds 0 To -1 give empty arrays and the loop below does not
             ' run.
@@ -309,7 +309,7 @@ Partial Public NotInheritable Class MainForm
             ' Load the results data
             intCourseID = CInt(e.Argument)
             Call GetThresholdSource().FillByResultID(dsDeleteCourses, intCourseID)
-            dsDeleteCourses.DefaultView.Sort = "ReadingNumber"
+            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
 
             ' Clear the data arrays
             _sampleTimes = Nothing
@@ -386,7 +386,7 @@ Partial Public NotInheritable Class MainForm
             ' Load the results data
             intCourseID = CInt(e.Argument)
             Call GetThresholdSource().FillByResultID(dsDeleteCourses, intCourseID)
-            dsDeleteCourses.DefaultView.Sort = "ReadingNumber"
+            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
 
             _sampleTimes = Nothing
             _distances = Nothing

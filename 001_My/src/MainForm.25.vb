@@ -30,7 +30,7 @@ Partial Public NotInheritable Class MainForm
 
             ' The session comes from the active toolbox node's DataKey. With no active node the
             ' exception is logged and nothing loads.
-            r = GetDatasetSource().GetSessionsTable().FetchRow(CInt(GetToolboxTree().ActiveNode.DataKey))
+            r = GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetToolboxTree().ActiveNode.DataKey))
 
             ' Exiting here, before the arrays are cleared, leaves the previous session's data in
             ' place.
@@ -173,7 +173,7 @@ Partial Public NotInheritable Class MainForm
                 Next
 
                 GetWorkoutNameEditor().Text = workoutName
-                GetDatasetSource().GetSettingsTable().FetchRow(CInt(GetWorkoutTree().ActiveNode.DataKey)).WorkoutName = workoutName
+                GetDatasetSource().GetSettingsTable().FindByWorkoutsID(CInt(GetWorkoutTree().ActiveNode.DataKey)).WorkoutName = workoutName
 
                 GetWorkoutPropertiesGroup().EndEdit()
 
@@ -252,7 +252,7 @@ Partial Public NotInheritable Class MainForm
                     Case nodeValidate
                         'this is a route pending change
 
-                        GetDatasetSource().GetSessionsTable().FetchRow(CInt(GetToolboxTree().ActiveNode.DataKey)).CustomName = workoutName
+                        GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetToolboxTree().ActiveNode.DataKey)).CustomName = workoutName
 
                         GetScanSource().EndEdit()
 
@@ -301,7 +301,7 @@ Partial Public NotInheritable Class MainForm
                         Next
 
                         GetRouteWorkoutNameEditor().Text = workoutName
-                        GetDatasetSource().GetSettingsTable().FetchRow(CInt(GetToolboxTree().ActiveNode.DataKey)).WorkoutName = workoutName
+                        GetDatasetSource().GetSettingsTable().FindByWorkoutsID(CInt(GetToolboxTree().ActiveNode.DataKey)).WorkoutName = workoutName
 
                         GetWorkoutPropertiesGroup().EndEdit()
 

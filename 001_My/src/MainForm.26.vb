@@ -341,7 +341,7 @@ Partial Public NotInheritable Class MainForm
         Me.Validate()
 
         Me.GetChannelSource().EndEdit()
-        Me.GetThresholdSource().UpdateTable(Me.GetDatasetSource().GetResultsTable())
+        Me.GetThresholdSource().UpdateTable(Me.GetDatasetSource().GetDataResultsTable())
 
     End Sub
 

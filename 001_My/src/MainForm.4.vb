@@ -516,7 +516,7 @@ Partial Public Class MainForm
 
             ' Only the node's DataKey goes to the worker, and the chosen path stays on the dialog.
             ' With no matching session, nothing happens and no message is shown.
-            If Not GetDatasetSource().GetSessionsTable().FindById(CInt(GetWorkoutTree().ActiveNode.DataKey)) Is Nothing Then
+            If Not GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetWorkoutTree().ActiveNode.DataKey)) Is Nothing Then
                 ' The worker starts before the modal progress dialog opens, so it runs while
                 ' ShowDialog blocks.
                 GetExportWorker().RunWorkerAsync(GetWorkoutTree().ActiveNode.DataKey)
