@@ -222,12 +222,12 @@ Partial Public NotInheritable Class MainForm
                         Dim detailRow As PerformanceTrainerProDBDataSet.DataResultsRow = _resultsTable.NewDataResultsRow()
                         detailRow.DataResultsID = _columnIndex
                         detailRow.LoggedInUserID = _userId
-                        detailRow.VertDist = _currentSample.VertDist
+                        detailRow.VertDist = _currentSample.DistBike
                         detailRow.Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
                         detailRow.Elevation = Format(_currentSample.Elevation, StringResolver.ResolveString(-1776996633))
                         detailRow.Time = _currentSample.Time
                         detailRow.Pace = _currentSample.Pace
-                        detailRow.METs = _currentSample.METs
+                        detailRow.METs = _currentSample.WalkFact
                         detailRow.Work = _currentSample.Work
                         detailRow.WorkPerHour = _currentSample.WorkPerHour
                         detailRow.Distance = _currentSample.Distance

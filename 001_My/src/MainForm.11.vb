@@ -10,6 +10,77 @@ Partial Public NotInheritable Class MainForm
     '   Dynamic Variables
     '-------------------------------------------------------------
 
+    ' The formulas and the treadmill work in mph, miles, feet, pounds and kcal. With the metric
+    ' item of the mode combo (Settings.Metricsystem) the values are shown in km/h, km, metres, kg
+    ' and kJ; with any other item they are shown in the English units unchanged.
+    Private Const KmPerMile As Single = 1.609344F
+
+    Private Function IsMetric() As Boolean
+        Return Settings.Metricsystem = StringResolver.ResolveString(-1776957731)
+    End Function
+
+    ' Shown speed to mph.
+    Private Function ToMph(ByVal speed As Single) As Single
+        If IsMetric() Then Return speed / KmPerMile
+        Return speed
+    End Function
+
+    ' Shown speed to km/h.
+    Private Function ToKph(ByVal speed As Single) As Single
+        If IsMetric() Then Return speed
+        Return speed * KmPerMile
+    End Function
+
+    ' Miles to the shown distance.
+    Private Function Frcm(ByVal miles As Single) As Single
+        If IsMetric() Then Return miles * KmPerMile
+        Return miles
+    End Function
+
+    ' The shown distance back to miles; the recorder turns it into a time at the row's speed.
+    Private Function ConvTime(ByVal distance As Single) As Single
+        If IsMetric() Then Return distance / KmPerMile
+        Return distance
+    End Function
+
+    ' Feet climbed to the shown vertical distance.
+    Private Function Frcal(ByVal feet As Single) As Single
+        If IsMetric() Then Return feet * 0.3048F
+        Return feet
+    End Function
+
+    ' Kilocalories to the shown work.
+    Private Function Frcw(ByVal kcal As Single) As Single
+        If IsMetric() Then Return kcal * 4.184F
+        Return kcal
+    End Function
+
+    ' Shown weight to pounds.
+    Private Function Oxyp(ByVal weight As Single) As Single
+        If IsMetric() Then Return weight / 0.45359237F
+        Return weight
+    End Function
+
+    ' The belt speed goes to a treadmill set to mph (SpeedToMotorConverter) or to km/h
+    ' (KPHConverter), and its reading comes back the same way to the shown speed.
+    Private Function SpeedToMotorConverter(ByVal speed As Single) As Single
+        Return ToMph(speed)
+    End Function
+
+    Private Function KPHConverter(ByVal speed As Single) As Single
+        Return ToKph(speed)
+    End Function
+
+    Private Function MotorToSpeedConverter(ByVal mph As Single) As Single
+        If IsMetric() Then Return mph * KmPerMile
+        Return mph
+    End Function
+
+    Private Function KPHtoMPHConverter(ByVal kph As Single) As Single
+        If IsMetric() Then Return kph
+        Return kph / KmPerMile
+    End Function
+
 #End Region
 
 #Region " Time Computations "
@@ -29,7 +100,7 @@ Partial Public NotInheritable Class MainForm
             ' Set after the string so the indicator is pushed out of its range and shows the text
             ' assembled above.
             GetTimeGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = 99999999.0
-            _currentSample.tps = CType(_elapsed.TotalSeconds, Single)
+            _currentSample.Time = CType(_elapsed.TotalSeconds, Single)
             _currentSample.tp = CType(_elapsed.TotalMilliseconds, String)
             _currentSample.tpm = CType(_elapsed.TotalMinutes, Single)
         Catch ex As Exception
@@ -43,7 +114,7 @@ Partial Public NotInheritable Class MainForm
         Try
             Samples(_currentIndex).s_tm = Me.FormatSecondsAsTime(CInt(Int(_intervals(_currentIndex).TotalSeconds)))
 
-            Samples(_currentIndex).tps = CType(_intervals(_currentIndex).TotalSeconds, Single)
+            Samples(_currentIndex).Time = CType(_intervals(_currentIndex).TotalSeconds, Single)
             Samples(_currentIndex).tp = CType(_intervals(_currentIndex).TotalMilliseconds, String)
             Samples(_currentIndex).tpm = CType(_intervals(_currentIndex).TotalMinutes, Single)
         Catch ex As Exception
@@ -89,7 +160,7 @@ Partial Public NotInheritable Class MainForm
                 ' Alerting starts only when the distance falls below this interval's baseline, and
                 ' stops only when it rises above it. A difference of exactly zero leaves the state
                 ' as it is, so the alarm does not toggle at the boundary.
-                If _currentSample.Dist - _baselineDistances(_intervalIndex) < 0.0F And Not _isAlerting Then
+                If _currentSample.Distance - _baselineDistances(_intervalIndex) < 0.0F And Not _isAlerting Then
                     GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = -0.1
                     GetAlertGauge().Refresh()
                     If _alertActive Then
@@ -97,7 +168,7 @@ Partial Public NotInheritable Class MainForm
                         _isCalibrating = True
                     End If
                     _isAlerting = True
-                ElseIf _currentSample.Dist - _baselineDistances(_intervalIndex) > 0.0F And _isAlerting Then
+                ElseIf _currentSample.Distance - _baselineDistances(_intervalIndex) > 0.0F And _isAlerting Then
                     GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = 0.1
                     GetAlertGauge().Refresh()
                     If _alertActive Then
@@ -166,7 +237,7 @@ Partial Public NotInheritable Class MainForm
             End If
 
             ' Stays 0 when the displayed pace is zero.
-            _currentSample.RithmTapis = auxvel
+            _currentSample.Pace = auxvel
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -178,7 +249,7 @@ Partial Public NotInheritable Class MainForm
         Try
             ' The first two characters of the formatted value are dropped for the pointer. A
             ' shorter string throws and is logged.
-            Dim auxvel As String = Format(_currentSample.WorkTapis, StringResolver.ResolveString(-1776977393))
+            Dim auxvel As String = Format(_currentSample.Work, StringResolver.ResolveString(-1776977393))
             auxvel = auxvel.Remove(0, 2)
             ' The previous total is kept so the new distance accumulates onto it.
             _barWidth = _current
@@ -190,7 +261,7 @@ Partial Public NotInheritable Class MainForm
             ' distance. For example, 6 per hour for 10 s gives 6 × 10 / 3600 = 0.0167.
             _distanceDelta = ToMph(_currentSample.velTapis) * 0.00027777778F * _lastTickSeconds
             _current = _barWidth + Frcm(_distanceDelta)
-            _currentSample.Dist = _current
+            _currentSample.Distance = _current
 
             _lapCaloriesStart = _dragStartX
             ' × 5280 converts miles to feet, and Incline × 0.01 turns the grade percent into a
@@ -205,15 +276,15 @@ Partial Public NotInheritable Class MainForm
             ' share.
             _dragStartY = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _lastTickSeconds, Single)
             _dragStartY = Frcw(_dragStartY) + _barHeight
-            _currentSample.WorkTapis = _dragStartY
+            _currentSample.Work = _dragStartY
 
             _lastTickSeconds = CType(_elapsed.TotalSeconds, Single)
 
-            GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.Dist, StringResolver.ResolveString(-1777001431))
+            GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.Distance, StringResolver.ResolveString(-1777001431))
             GetPressureGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.DistBike, StringResolver.ResolveString(-1776977393))
 
             GetSecondaryGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = auxvel
-            GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.WorkTapis, StringResolver.ResolveString(-1776977352))
+            GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.Work, StringResolver.ResolveString(-1776977352))
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -227,8 +298,8 @@ Partial Public NotInheritable Class MainForm
             ' timespan.
             _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds - _elapsedSeconds, Single)
             _barWidth = ToMph(_currentSample.velTapis) * 0.00027777778F * _elapsedSeconds
-            _barWidth = Frcm(_barWidth) + Samples(_currentIndex).Dist
-            Samples(_currentIndex).Dist = _barWidth
+            _barWidth = Frcm(_barWidth) + Samples(_currentIndex).Distance
+            Samples(_currentIndex).Distance = _barWidth
 
             ' This reads _distanceDelta as left by UpdateTotals, not a delta computed from this
             ' lap's own seconds.
@@ -237,8 +308,8 @@ Partial Public NotInheritable Class MainForm
             Samples(_currentIndex).DistBike = _lapCaloriesStart
 
             _barHeight = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _elapsedSeconds, Single)
-            _barHeight = Samples(_currentIndex).WorkTapis + Frcw(_barHeight)
-            Samples(_currentIndex).WorkTapis = _barHeight
+            _barHeight = Samples(_currentIndex).Work + Frcw(_barHeight)
+            Samples(_currentIndex).Work = _barHeight
 
             _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds, Single)
 
@@ -250,8 +321,8 @@ Partial Public NotInheritable Class MainForm
     Private Sub UpdateCalorieRate()
         Try
             ' The per-minute rate × 60 gives a per-hour rate.
-            _currentSample.WorkBike = Frcw(CType(_currentSample.WalkFact * 3.5 * (Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
-            GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.WorkBike, StringResolver.ResolveString(-1776977352))
+            _currentSample.WorkPerHour = Frcw(CType(_currentSample.WalkFact * 3.5 * (Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
+            GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.WorkPerHour, StringResolver.ResolveString(-1776977352))
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

@@ -52,13 +52,13 @@ Partial Public NotInheritable Class MainForm
             ' All seven display flags are stored as strings under a single key. DisplayFlags must
             ' already be assigned when this runs, or the first line throws and the following
             ' values are not saved.
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960034), DisplayFlags.Option1.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960481), DisplayFlags.Option2.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960466), DisplayFlags.Option3.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960022), DisplayFlags.Option4.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960049), DisplayFlags.Option5.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960501), DisplayFlags.Option6.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1777001649), DisplayFlags.Option7.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960034), DisplayFlags.ShowSeries1.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960481), DisplayFlags.ShowSeries2.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960466), DisplayFlags.ShowSeries3.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960022), DisplayFlags.ShowSeries4.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960049), DisplayFlags.ShowSeries5.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960501), DisplayFlags.ShowSeries6.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1777001649), DisplayFlags.ShowSeries7.ToString())
             ' Reading My.Forms.OptionsForm creates the default instance of that form if it does
             ' not exist yet. If the selector's Tag is Nothing, the ToString call throws.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKeyCurrentUser, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), My.Forms.OptionsForm.GetTaggedSelector().Tag.ToString())

@@ -22,12 +22,12 @@ Partial Public NotInheritable Class MainForm
 
             _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978665), GetModeCombo().Text)
 
-            Settings.Cap1 = GetCaption1Editor().Text
-            Settings.Cap2 = GetCaption2Editor().Text
-            Settings.Cap3 = GetCaption3Editor().Text
-            Settings.Cap4 = GetCaption4Editor().Text
-            Settings.Cap5 = GetCaption5Editor().Text
-            Settings.Cap6 = GetNumericEditor3().Text
+            Settings.DistanceUnits = GetCaption1Editor().Text
+            Settings.PaceUnits = GetCaption2Editor().Text
+            Settings.VertDistUnits = GetCaption3Editor().Text
+            Settings.SpeedUnits = GetCaption4Editor().Text
+            Settings.WorkUnits = GetCaption5Editor().Text
+            Settings.SampPerSecUnit = GetNumericEditor3().Text
             Settings.Metricsystem = GetModeCombo().Text
             ' ApplyRangeLimits branches on DefaultDuration, so this must be set before the calls
             ' at the end of this method.
@@ -152,12 +152,12 @@ Partial Public NotInheritable Class MainForm
                 GetCaption4Editor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978571), String.Empty)
                 GetCaption5Editor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978590), String.Empty)
                 GetModeCombo().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978665), String.Empty)
-                Settings.Cap1 = GetCaption1Editor().Text
-                Settings.Cap2 = GetCaption2Editor().Text
-                Settings.Cap3 = GetCaption3Editor().Text
-                Settings.Cap4 = GetCaption4Editor().Text
-                Settings.Cap5 = GetCaption5Editor().Text
-                Settings.Cap6 = GetNumericEditor3().Text
+                Settings.DistanceUnits = GetCaption1Editor().Text
+                Settings.PaceUnits = GetCaption2Editor().Text
+                Settings.VertDistUnits = GetCaption3Editor().Text
+                Settings.SpeedUnits = GetCaption4Editor().Text
+                Settings.WorkUnits = GetCaption5Editor().Text
+                Settings.SampPerSecUnit = GetNumericEditor3().Text
                 Settings.Metricsystem = GetModeCombo().Text
                 Settings.DefaultDuration = GetPresetCombo().Text
                 GetHeaderEditor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), String.Empty)

@@ -109,7 +109,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub ApplyDecimalSettings()
         Try
-            If Settings.DecimalMode = StringResolver.ResolveString(-1777004555) Then
+            If Settings.DistanceUnit = StringResolver.ResolveString(-1777004555) Then
                 Me.GetTempGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 3
                 Me.GetBackupGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 3
                 Me.GetDeviationGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776996225)).Decimals = 3
@@ -119,7 +119,7 @@ Partial Public NotInheritable Class MainForm
                 ' Maximum.
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).StartValue = -0.05
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).EndValue = 0.05
-            ElseIf Settings.DecimalMode = StringResolver.ResolveString(-1777004803) Then
+            ElseIf Settings.DistanceUnit = StringResolver.ResolveString(-1777004803) Then
                 Me.GetTempGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 2
                 Me.GetBackupGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 1
                 Me.GetDeviationGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776996225)).Decimals = 1
@@ -127,7 +127,7 @@ Partial Public NotInheritable Class MainForm
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Scales.Item(StringResolver.ResolveString(-1776996160)).Minimum = -5
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).StartValue = -5
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).EndValue = 5
-            ElseIf Settings.DecimalMode = StringResolver.ResolveString(-1777004575) Then
+            ElseIf Settings.DistanceUnit = StringResolver.ResolveString(-1777004575) Then
                 Me.GetTempGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 3
                 Me.GetBackupGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 3
                 Me.GetDeviationGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776996225)).Decimals = 3
@@ -135,7 +135,7 @@ Partial Public NotInheritable Class MainForm
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Scales.Item(StringResolver.ResolveString(-1776996160)).Minimum = -0.05
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).StartValue = -0.05
                 Me.GetDeviationGauge().LinearGauges.Item(StringResolver.ResolveString(-1776996160)).Ranges.Item(StringResolver.ResolveString(-1776996169)).EndValue = 0.05
-            ElseIf Settings.DecimalMode = StringResolver.ResolveString(-1776979354) Then
+            ElseIf Settings.DistanceUnit = StringResolver.ResolveString(-1776979354) Then
                 Me.GetTempGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 2
                 Me.GetBackupGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776995547)).Decimals = 1
                 Me.GetDeviationGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776996225)).Decimals = 1

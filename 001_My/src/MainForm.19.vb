@@ -154,29 +154,29 @@ Partial Public Class MainForm
             End Select
 
             '-- Set the check boxes correctly... --
-            GetCheckBox5.Checked = DisplayFlags.ShowDistance
-            GetCheckBox1.Checked = DisplayFlags.ShowFiltered
-            GetCheckBox4.Checked = DisplayFlags.ShowElevation
-            GetCheckBox9.Checked = DisplayFlags.ShowHeartRate
-            GetCheckBox8.Checked = DisplayFlags.ShowPace
-            GetCheckBox2.Checked = DisplayFlags.ShowMets
-            GetCheckBox3.Checked = DisplayFlags.ShowResampled
+            GetCheckBox5.Checked = DisplayFlags.ShowSeries1
+            GetCheckBox1.Checked = DisplayFlags.ShowSeries2
+            GetCheckBox4.Checked = DisplayFlags.ShowSeries3
+            GetCheckBox9.Checked = DisplayFlags.ShowSeries4
+            GetCheckBox8.Checked = DisplayFlags.ShowSeries5
+            GetCheckBox2.Checked = DisplayFlags.ShowSeries6
+            GetCheckBox3.Checked = DisplayFlags.ShowSeries7
             ' Visibility is applied to both charts from the same flags, so a measure hidden in one
             ' chart is hidden in the other.
-            GetPrimaryChart.Series(0).Visible = DisplayFlags.ShowDistance
-            GetPrimaryChart.Series(1).Visible = DisplayFlags.ShowFiltered
-            GetPrimaryChart.Series(2).Visible = DisplayFlags.ShowElevation
-            GetPrimaryChart.Series(3).Visible = DisplayFlags.ShowHeartRate
-            GetPrimaryChart.Series(4).Visible = DisplayFlags.ShowPace
-            GetPrimaryChart.Series(5).Visible = DisplayFlags.ShowMets
-            GetPrimaryChart.Series(6).Visible = DisplayFlags.ShowResampled
-            GetSecondaryChart.Series(0).Visible = DisplayFlags.ShowDistance
-            GetSecondaryChart.Series(1).Visible = DisplayFlags.ShowFiltered
-            GetSecondaryChart.Series(2).Visible = DisplayFlags.ShowElevation
-            GetSecondaryChart.Series(3).Visible = DisplayFlags.ShowHeartRate
-            GetSecondaryChart.Series(4).Visible = DisplayFlags.ShowPace
-            GetSecondaryChart.Series(5).Visible = DisplayFlags.ShowMets
-            GetSecondaryChart.Series(6).Visible = DisplayFlags.ShowResampled
+            GetPrimaryChart.Series(0).Visible = DisplayFlags.ShowSeries1
+            GetPrimaryChart.Series(1).Visible = DisplayFlags.ShowSeries2
+            GetPrimaryChart.Series(2).Visible = DisplayFlags.ShowSeries3
+            GetPrimaryChart.Series(3).Visible = DisplayFlags.ShowSeries4
+            GetPrimaryChart.Series(4).Visible = DisplayFlags.ShowSeries5
+            GetPrimaryChart.Series(5).Visible = DisplayFlags.ShowSeries6
+            GetPrimaryChart.Series(6).Visible = DisplayFlags.ShowSeries7
+            GetSecondaryChart.Series(0).Visible = DisplayFlags.ShowSeries1
+            GetSecondaryChart.Series(1).Visible = DisplayFlags.ShowSeries2
+            GetSecondaryChart.Series(2).Visible = DisplayFlags.ShowSeries3
+            GetSecondaryChart.Series(3).Visible = DisplayFlags.ShowSeries4
+            GetSecondaryChart.Series(4).Visible = DisplayFlags.ShowSeries5
+            GetSecondaryChart.Series(5).Visible = DisplayFlags.ShowSeries6
+            GetSecondaryChart.Series(6).Visible = DisplayFlags.ShowSeries7
 
             '-- Decide whether the right axis starts at 0, or below it... --
             If GetPrimaryChart.Series(2).MinYValue < 0 Then

@@ -260,7 +260,7 @@ Partial Public Class MainForm
             GetDurationLabel().Text = Me.AddAllExerciseTime()
             ' After the loop j equals the row count, so this is the points total for all rows.
             GetIntervalLabel().Text = Format(AccumilatedTIMEstrength(j), StringResolver.ResolveString(-1777001431))
-            GetThresholdLabel().Text = Format(ConvKcal(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
+            GetThresholdLabel().Text = Format(Frcw(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
             GetSecondaryChart2().Refresh()
             EnableMainPanel()
         Catch ex As Exception
@@ -271,8 +271,8 @@ Partial Public Class MainForm
     Public Sub AdjustIntensityHR()
         Dim totzpoints As Single = 0
         ' Example: a converted intensity of 6 for 1800 seconds gives 6 / 3600 * 1800 = 3.
-        totzpoints = ConvIntens(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(pro_ComboEx_cls.Text))
-        IntensityBase.Value = Format(ConvPoints(totzpoints), StringResolver.ResolveString(-1777001431))
+        totzpoints = ToMph(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(pro_ComboEx_cls.Text))
+        IntensityBase.Value = Format(Frcm(totzpoints), StringResolver.ResolveString(-1777001431))
         IntensityBase.Update()
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class MainForm
         ' Points below 0.01 give zero time.
         If CSng(IntensityBase.Value) >= 0.01 Then
             'do this if value to high for value
-            finlzpwr = (3600 / (ConvIntens(CSng(IntensityHR.Value)))) * ConvTime(CSng(IntensityBase.Value))
+            finlzpwr = (3600 / (ToMph(CSng(IntensityHR.Value)))) * ConvTime(CSng(IntensityBase.Value))
         Else
             'do this if value is under minimum
             finlzpwr = 0
@@ -301,11 +301,10 @@ Partial Public Class MainForm
         r = New ListViewItem
         Try
             For Each r In lst
-                minsin = ConvIntens(CSng(r.SubItems(2).Text)) * 26.822
+                minsin = ToMph(CSng(r.SubItems(2).Text)) * 26.822
 
-                ' The converted value of 5 is the threshold that selects between the two
-                ' coefficient sets below.
-                If r.SubItems(2).Text >= (ConvIntens(5)) Then
+                ' 5 mph is the threshold that selects between the two coefficient sets below.
+                If ToMph(CSng(r.SubItems(2).Text)) >= 5 Then
                     Fdat = (3.5 + (minsin * 0.2) + (CDbl(r.SubItems(3).Text) * 0.01 * minsin * 0.9)) / 3.5
                 Else
                     Fdat = (3.5 + (minsin * 0.1) + (CDbl(r.SubItems(3).Text) * 0.01 * minsin * 1.8)) / 3.5
@@ -313,7 +312,7 @@ Partial Public Class MainForm
 
                 ' Each row adds Fdat * 3.5 * weight * 0.4536 / 200 * minutes, with minutes taken
                 ' from the row's time in seconds / 60.
-                kCalsRevBase = Fdat * 3.5 * (ConvWeight(CSng(txtBodyWeight.Value)) * 0.4536) / 200 * (ParseTimeToSeconds(r.SubItems(1).Text) / 60)
+                kCalsRevBase = Fdat * 3.5 * (Oxyp(CSng(txtBodyWeight.Value)) * 0.4536) / 200 * (ParseTimeToSeconds(r.SubItems(1).Text) / 60)
                 TotKcal += kCalsRevBase
             Next
             ' If any row fails to parse, the whole total is 0 rather than a partial sum.

@@ -116,7 +116,7 @@ Partial Public NotInheritable Class MainForm
                 drWorkoutSaved.SpeedUnits = Settings.SpeedUnits
                 drWorkoutSaved.WorkUnits = Settings.WorkUnits
                 drWorkoutSaved.FobKey = FobKey
-                drWorkoutSaved.WeightUnits = Settings.WeightUnits
+                drWorkoutSaved.WeightUnits = Settings.Metricsystem
                 GetDatasetSource().GetSettingsTable().Rows.Add(drWorkoutSaved)
                 GetWorkoutsAdapter().UpdateWorkouts(GetDatasetSource().GetSettingsTable())
                 ' The new ID is read back by name, so this relies on the name being unique. This

@@ -166,7 +166,7 @@ Partial Public NotInheritable Class MainForm
             _currentResult.VertDistUnits = Settings.VertDistUnits
             _currentResult.SpeedUnits = Settings.SpeedUnits
             _currentResult.WorkUnits = Settings.WorkUnits
-            _currentResult.WeightUnits = Settings.WeightUnits
+            _currentResult.WeightUnits = Settings.Metricsystem
             _currentResult.SampPerSecUnit = Settings.SampPerSecUnit
             GetDatasetSource.GetSessionsTable.Rows.Add(_currentResult)
             GetScanSource.EndEdit()
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MainForm
                 _results(_currentIndex).VertDistUnits = Settings.VertDistUnits
                 _results(_currentIndex).SpeedUnits = Settings.SpeedUnits
                 _results(_currentIndex).WorkUnits = Settings.WorkUnits
-                _results(_currentIndex).WeightUnits = Settings.WeightUnits
+                _results(_currentIndex).WeightUnits = Settings.Metricsystem
                 _results(_currentIndex).SampPerSecUnit = Settings.SampPerSecUnit
                 _results(_currentIndex).UserName = user.FirstName + StringResolver.ResolveString(-1776976606) + user.LastName
                 _results(_currentIndex).Weight = CInt(WeightEditor.Value)
@@ -436,7 +436,7 @@ Partial Public NotInheritable Class MainForm
                     ' from 0 to the current chart time, to mark progress along the profile.
                     GetPrimaryChart2.Series(2).Clear()
                     GetPrimaryChart2.Series(2).Add(0.0, GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
-                    GetPrimaryChart2.Series(2).Add(CDbl(_currentSample.ChartTime), GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
+                    GetPrimaryChart2.Series(2).Add(CDbl(_currentSample.tpm), GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
 
                     If percentDone.ToString = Double.NaN.ToString Then
                         IsShuttingDown = False

@@ -66,7 +66,7 @@ Partial Public NotInheritable Class MainForm
         ' Repainting is held off while points are added, then the chart is redrawn once at the
         ' end.
         trgtChart.AutoRepaint = False
-        Dim dblX As Double = _currentSample.ReadingNumber
+        Dim dblX As Double = _currentSample.tpm
         Dim dblY As Double
         ' Series 0 receives the sample interval editor's value rather than a reading from the
         ' current sample.

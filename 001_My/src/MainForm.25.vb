@@ -620,18 +620,18 @@ Partial Public NotInheritable Class MainForm
             End If
 
 
-            ' MaxSpeed keeps only the magnitude, so -3.5 is stored as 3.5, while the gauges below
+            ' Speed keeps only the magnitude, so -3.5 is stored as 3.5, while the gauges below
             ' get the signed value.
             If GetSampleIntervalEditor().Value < 0 Then
 
                 Dim temp As String
                 temp = GetSampleIntervalEditor().Value.ToString()
 
-                _currentSample.MaxSpeed = Format(CSng(temp.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = Format(CSng(temp.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
 
             Else
 
-                _currentSample.MaxSpeed = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
 
             End If
 
@@ -687,10 +687,10 @@ Partial Public NotInheritable Class MainForm
 
             ' Here the stored value keeps its sign, and both gauges read back the stored,
             ' formatted value rather than the editor's.
-            _currentSample.MinimumSpeed = CSng(Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633)))
+            _currentSample.Elevation = CSng(Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633)))
 
-            GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CDbl(_currentSample.MinimumSpeed)
-            GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CDbl(_currentSample.MinimumSpeed)
+            GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CDbl(_currentSample.Elevation)
+            GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CDbl(_currentSample.Elevation)
 
 
         End If

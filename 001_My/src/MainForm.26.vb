@@ -40,9 +40,9 @@ Partial Public NotInheritable Class MainForm
 
                 If GetSampleIntervalEditor().Value < 0 Then
                     Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.PrimaryValue = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
                 Else
-                    _currentSample.PrimaryValue = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
                 End If
 
                 GetSampleIntervalEditor().Value = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
@@ -68,9 +68,9 @@ Partial Public NotInheritable Class MainForm
 
                 If GetSampleIntervalEditor().Value < 0 Then
                     Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.PrimaryValue = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
                 Else
-                    _currentSample.PrimaryValue = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
                 End If
 
                 GetSampleIntervalEditor().Value = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
@@ -98,8 +98,8 @@ Partial Public NotInheritable Class MainForm
             'Setting the global variable to change pointer move value------------------------
 
             Try
-                _currentSample.SecondaryValue = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
-                GetSampleCountEditor().Value = _currentSample.SecondaryValue
+                _currentSample.Elevation = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                GetSampleCountEditor().Value = _currentSample.Elevation
             Catch
                 Exit Sub
             End Try
@@ -108,7 +108,7 @@ Partial Public NotInheritable Class MainForm
 
             ' The value is read back from the editor so the sample holds what the editor kept, in
             ' the same format.
-            _currentSample.SecondaryValue = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
             RefreshGauges()
         End If
         If e.KeyCode = Keys.Down Then
@@ -123,15 +123,15 @@ Partial Public NotInheritable Class MainForm
             End If
             'Setting the global variable to change pointer move value------------------------
             Try
-                _currentSample.SecondaryValue = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
-                GetSampleCountEditor().Value = _currentSample.SecondaryValue
+                _currentSample.Elevation = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                GetSampleCountEditor().Value = _currentSample.Elevation
             Catch
                 Exit Sub
             End Try
 
             GetSampleCountEditor().SelectAll()
 
-            _currentSample.SecondaryValue = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
             RefreshGauges()
         End If
     End Sub
@@ -166,15 +166,15 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub CommitPrimaryValue(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
-        ' On Enter, PrimaryValue keeps only the magnitude, so -2.5 is stored as 2.5. The gauge
+        ' On Enter, Speed keeps only the magnitude, so -2.5 is stored as 2.5. The gauge
         ' readout and pointer get the signed value.
         If e.KeyChar = ControlChars.Cr Then
             'Setting the variable to appropriate value-------------------------------------------
             If GetSampleIntervalEditor().Value < 0 Then
                 Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                _currentSample.PrimaryValue = Format(CSng(valueText.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
             Else
-                _currentSample.PrimaryValue = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
             End If
 
             Me.GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633)), Double)
@@ -187,11 +187,11 @@ Partial Public NotInheritable Class MainForm
 
         If e.KeyChar = ControlChars.Cr Then
             'Setting the variable to appropriate value-------------------------------------------
-            _currentSample.SecondaryValue = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
             ' Secondary values go to the gauge container, while the primary ones go to the level
             ' gauge.
-            Me.GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(_currentSample.SecondaryValue, Double)
-            Me.GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CType(_currentSample.SecondaryValue, Double)
+            Me.GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(_currentSample.Elevation, Double)
+            Me.GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CType(_currentSample.Elevation, Double)
         End If
     End Sub
     Private Sub ToggleGaugeVisibility(ByVal sender As Object, ByVal e As EventArgs)
@@ -324,7 +324,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub UpdateChartAxisMinimum()
         ' The left axis starts at -10 for these units and at 0 for all others.
-        If Settings.Units.Contains(StringResolver.ResolveString(-1777000361)) Then
+        If Settings.DefaultDuration.Contains(StringResolver.ResolveString(-1777000361)) Then
             GetLiveChart().Chart.Axes.Left.Minimum = -10
         Else
             GetLiveChart().Chart.Axes.Left.Minimum = 0

@@ -78,36 +78,36 @@ Partial Public Class MainForm
                     GetSampleCountEditor().Value = Format(GetSampleCountEditor().Value + GetQuickStepEditor().Value, StringResolver.ResolveString(-1776996633))
                     ' The sample is read back from the editor so that it and both gauges hold the
                     ' formatted value.
-                    _currentSample.PrimaryValue = GetSampleCountEditor().Value
-                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.PrimaryValue
-                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.PrimaryValue
+                    _currentSample.Elevation = GetSampleCountEditor().Value
+                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
+                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                 End If
                 'F9 Quick Step Down
             Case Keys.F9
                 ' Unlike F8, a step below MinValue clamps to MinValue instead of being ignored.
                 If GetSampleCountEditor().Value - GetQuickStepEditor().Value >= GetSampleCountEditor().MinValue Then
                     GetSampleCountEditor().Value = Format(GetSampleCountEditor().Value - GetQuickStepEditor().Value, StringResolver.ResolveString(-1776996633))
-                    _currentSample.PrimaryValue = GetSampleCountEditor().Value
-                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.PrimaryValue
-                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.PrimaryValue
+                    _currentSample.Elevation = GetSampleCountEditor().Value
+                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
+                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                 Else
                     GetSampleCountEditor().Value = Format(GetSampleCountEditor().MinValue, StringResolver.ResolveString(-1776996633))
-                    _currentSample.PrimaryValue = GetSampleCountEditor().Value
-                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.PrimaryValue
-                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.PrimaryValue
+                    _currentSample.Elevation = GetSampleCountEditor().Value
+                    GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
+                    GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                 End If
                 'F11 - Continuous Step Up
             Case Keys.F11
                 ' Continuous stepping is blocked while the mode toggle is checked.
                 If GetSampleIntervalEditor().Value + GetContinuousStepEditor().Value <= GetSampleIntervalEditor().MaxValue And Not GetModeToggle().Checked Then
                     GetSampleIntervalEditor().Value = Format(GetSampleIntervalEditor().Value + GetContinuousStepEditor().Value, StringResolver.ResolveString(-1776996633))
-                    ' SecondaryValue keeps only the magnitude, so an editor value of -2.5 is
+                    ' Speed keeps only the magnitude, so an editor value of -2.5 is
                     ' stored as 2.5. The gauges below still show the signed value.
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepup As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.SecondaryValue = Format(CSng(Stepup.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = Format(CSng(Stepup.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
                     Else
-                        _currentSample.SecondaryValue = GetSampleIntervalEditor().Value
+                        _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If
                     GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = GetSampleIntervalEditor().Value
                     GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = GetSampleIntervalEditor().Value
@@ -118,9 +118,9 @@ Partial Public Class MainForm
                     GetSampleIntervalEditor().Value = Format(GetSampleIntervalEditor().Value - GetContinuousStepEditor().Value, StringResolver.ResolveString(-1776996633))
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepdown As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.SecondaryValue = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
                     Else
-                        _currentSample.SecondaryValue = GetSampleIntervalEditor().Value
+                        _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If
 
                     GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = GetSampleIntervalEditor().Value
@@ -129,9 +129,9 @@ Partial Public Class MainForm
                     GetSampleIntervalEditor().Value = GetSampleIntervalEditor().MinValue
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepdown As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.SecondaryValue = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
                     Else
-                        _currentSample.SecondaryValue = GetSampleIntervalEditor().Value
+                        _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If
                     GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = GetSampleIntervalEditor().Value
                     GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = GetSampleIntervalEditor().Value
@@ -329,7 +329,7 @@ Partial Public Class MainForm
             LoadSettings()
 
             ' Settings is read here, so LoadSettings must run first.
-            If Settings.PositionMode = StringResolver.ResolveString(-1776957731) Then GetPositionEditor().Value = 70
+            If Settings.Metricsystem = StringResolver.ResolveString(-1776957731) Then GetPositionEditor().Value = 70
 
             keyValid = True
             ' A positive result triggers a second check with ConfigValue and ConfigIndex, whose

@@ -167,12 +167,12 @@ Partial Public NotInheritable Class MainForm
 
                     NewDataRow.DataResultsID = _columnIndex
                     NewDataRow.LoggedInUserID = _userId
-                    NewDataRow.VertDist = _currentSample.VertDist
+                    NewDataRow.VertDist = _currentSample.DistBike
                     NewDataRow.Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
                     NewDataRow.Elevation = Format(_currentSample.Elevation, StringResolver.ResolveString(-1776996633))
                     NewDataRow.Time = _currentSample.Time
                     NewDataRow.Pace = _currentSample.Pace
-                    NewDataRow.METs = _currentSample.Mets
+                    NewDataRow.METs = _currentSample.WalkFact
                     NewDataRow.Work = _currentSample.Work
                     NewDataRow.WorkPerHour = _currentSample.WorkPerHour
                     NewDataRow.Distance = _currentSample.HorzDist
@@ -190,7 +190,7 @@ Partial Public NotInheritable Class MainForm
                         NewDataRow.DataResultsID = _dataResultsId
                         NewDataRow.LoggedInUserID = _userId
                         NewDataRow.Time = _currentSample.Time
-                        NewDataRow.VertDist = Samples(_currentIndex).VertDist
+                        NewDataRow.VertDist = Samples(_currentIndex).DistBike
 
                         Samples(_currentIndex).Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
                         NewDataRow.Speed = Samples(_currentIndex).Speed
@@ -201,8 +201,8 @@ Partial Public NotInheritable Class MainForm
 
                         Samples(_currentIndex).Pace = _currentSample.Pace
                         NewDataRow.Pace = _currentSample.Pace
-                        Samples(_currentIndex).Mets = _currentSample.Mets
-                        NewDataRow.METs = Samples(_currentIndex).Mets
+                        Samples(_currentIndex).WalkFact = _currentSample.WalkFact
+                        NewDataRow.METs = Samples(_currentIndex).WalkFact
 
                         NewDataRow.Work = Samples(_currentIndex).Work
                         Samples(_currentIndex).WorkPerHour = _currentSample.WorkPerHour

@@ -485,6 +485,7 @@ Partial Public NotInheritable Class MainForm
     Friend _currentSample As AppSettings
     Friend Samples As AppSettings()
     Friend DisplayFlags As ChartOptions
+    Friend TrainerState As TrainerStatus
     Friend Logger As New LogWriter()
     Private TmCommClient As TMCommLib.TMComm
     ''' <summary>
