@@ -1,1 +1,0 @@
-' Stand-in for Infragistics (work in progress).
