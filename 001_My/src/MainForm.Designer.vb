@@ -550,7 +550,7 @@ Partial Class MainForm
         Me.StatusBar.Panels.Add("Workout")
         Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007246))
         Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007257))
-        Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007193))
+        Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007193)).Style = Infragistics.Win.UltraWinStatusBar.PanelStyle.Progress
         '
         'Controls and components
         '
@@ -971,12 +971,10 @@ Partial Class MainForm
         'NavigationBar: users, workouts, the content groups and the shortcuts
         '
         Dim gUsers As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776969708), StringResolver.ResolveString(-1776969708))
-        Me.NavigationBar.Controls.Add(Me.ExplorerContainer)
         gUsers.Container = Me.ExplorerContainer
         Me.ExplorerContainer.Controls.Add(Me.NavigationTree)
         Me.ExplorerContainer.Controls.Add(Me.SecondaryExplorerBar)
         Dim gWorkouts As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776958615), StringResolver.ResolveString(-1776958615))
-        Me.NavigationBar.Controls.Add(Me.ExplorerBarHost)
         gWorkouts.Container = Me.ExplorerBarHost
         Me.ExplorerBarHost.Controls.Add(Me.DeviceTree)
         Me.ExplorerBarHost.Controls.Add(Me.PrimaryExplorerBar)
@@ -987,7 +985,6 @@ Partial Class MainForm
         programButton.Text = StringResolver.ResolveString(-1776999716)
         Dim raceButton As New System.Windows.Forms.Button()
         raceButton.Text = StringResolver.ResolveString(-1776999744)
-        Me.NavigationBar.Controls.Add(Me.SummaryContainer)
         gRun.Container = Me.SummaryContainer
         Dim gRunFlow As New System.Windows.Forms.FlowLayoutPanel()
         gRunFlow.Dock = System.Windows.Forms.DockStyle.Fill
@@ -995,11 +992,9 @@ Partial Class MainForm
         Me.SummaryContainer.Controls.Add(gRunFlow)
         gRunFlow.Controls.AddRange(New System.Windows.Forms.Control() {freeButton, programButton, raceButton})
         Dim gDesigner As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1777000467), StringResolver.ResolveString(-1777000467))
-        Me.NavigationBar.Controls.Add(Me.DetailContainer)
         gDesigner.Container = Me.DetailContainer
         Me.DetailContainer.Controls.Add(Me.TertiaryExplorerBar)
         Dim gCharts As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1777001176), StringResolver.ResolveString(-1777001176))
-        Me.NavigationBar.Controls.Add(Me.HistoryContainer)
         gCharts.Container = Me.HistoryContainer
         Me.HistoryContainer.Controls.Add(Me.HistoryBar)
         Dim gReport As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776961930), StringResolver.ResolveString(-1776961930))
@@ -1027,7 +1022,6 @@ Partial Class MainForm
         gUserCommands.Items.Add(StringResolver.ResolveString(-1776997084), StringResolver.ResolveString(-1776997084))
         gUserCommands.Items.Add(StringResolver.ResolveString(-1776997641), StringResolver.ResolveString(-1776997641))
         Dim gUserDetails As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.SecondaryExplorerBar.Groups.Add(StringResolver.ResolveString(-1776997788), StringResolver.ResolveString(-1776997788))
-        Me.SecondaryExplorerBar.Controls.Add(Me.LegendContainer)
         gUserDetails.Container = Me.LegendContainer
         Dim dUsers As New System.Windows.Forms.FlowLayoutPanel()
         dUsers.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1048,7 +1042,6 @@ Partial Class MainForm
         gWorkoutCommands.Items.Add(StringResolver.ResolveString(-1776997451), StringResolver.ResolveString(-1776997451))
         gWorkoutCommands.Items.Add(StringResolver.ResolveString(-1776997423), StringResolver.ResolveString(-1776997423))
         Dim gWorkoutDetails As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.PrimaryExplorerBar.Groups.Add(StringResolver.ResolveString(-1776997788), StringResolver.ResolveString(-1776997788))
-        Me.PrimaryExplorerBar.Controls.Add(Me.AlarmContainer)
         gWorkoutDetails.Container = Me.AlarmContainer
         Dim dWorkouts As New System.Windows.Forms.FlowLayoutPanel()
         dWorkouts.Dock = System.Windows.Forms.DockStyle.Fill
