@@ -469,7 +469,6 @@ Partial Class MainForm
         '
         'ToolbarsManager: the tools the tool handler knows, two toolbars and the tree context menus
         '
-        Me.ToolbarsManager.DockWithinContainer = Me
         For Each toolKey As Integer In New Integer() {-1776969708, -1776958615, -1776958618, -1776958712, -1776958714, -1776959283, -1776958678, -1776959269, -1776958575, -1776959064, -1776959065, -1776959148, -1776959168, -1776959106, -1776992528, -1776992619, -1776992541, -1776992561, -1776992635, -1776959333, -1776959338, -1776959357, -1776959453, -1776959428, -1776992586, -1776992604, -1776959204, -1776959465, -1776959031, -1776958979, -1776958993, -1776959088, -1776959099, -1776959298, -1776959322, -1776959423, -1776959382, -1776959195, -1776959221, -1776959237}
             Dim tool As New Infragistics.Win.UltraWinToolbars.ButtonTool(StringResolver.ResolveString(toolKey))
             tool.SharedProps.Caption = StringResolver.ResolveString(toolKey)
@@ -564,10 +563,10 @@ Partial Class MainForm
         Me.CloseButton.Text = StringResolver.ResolveString(-1776958470)
         Me.NavigationTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.SecondaryExplorerBar.Height = 300
+        Me.SecondaryExplorerBar.Height = 220
         Me.DeviceTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PrimaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.PrimaryExplorerBar.Height = 260
+        Me.PrimaryExplorerBar.Height = 200
         Me.TertiaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.HistoryBar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryTabs.Size = New System.Drawing.Size(640, 230)
@@ -966,15 +965,19 @@ Partial Class MainForm
         Me.OptionsGroup.Controls.Add(Me.ModeCheck)
         Me.OptionsGroup.Controls.Add(Me.TmCheck)
         Me.UnitsGroup.Controls.Add(Me.EnglishUnitsOption)
+        Me.NavPanel.Controls.Add(Me.NavigationBar)
+        Me.ContentPanel.Controls.Add(Me.MainTabs)
         Me.OptionsGroup.Size = New System.Drawing.Size(200, 72)
         '
         'NavigationBar: users, workouts, the content groups and the shortcuts
         '
         Dim gUsers As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776969708), StringResolver.ResolveString(-1776969708))
+        Me.ExplorerContainer.Height = 420
         gUsers.Container = Me.ExplorerContainer
         Me.ExplorerContainer.Controls.Add(Me.NavigationTree)
         Me.ExplorerContainer.Controls.Add(Me.SecondaryExplorerBar)
         Dim gWorkouts As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776958615), StringResolver.ResolveString(-1776958615))
+        Me.ExplorerBarHost.Height = 400
         gWorkouts.Container = Me.ExplorerBarHost
         Me.ExplorerBarHost.Controls.Add(Me.DeviceTree)
         Me.ExplorerBarHost.Controls.Add(Me.PrimaryExplorerBar)
@@ -985,6 +988,7 @@ Partial Class MainForm
         programButton.Text = StringResolver.ResolveString(-1776999716)
         Dim raceButton As New System.Windows.Forms.Button()
         raceButton.Text = StringResolver.ResolveString(-1776999744)
+        Me.SummaryContainer.Height = 40
         gRun.Container = Me.SummaryContainer
         Dim gRunFlow As New System.Windows.Forms.FlowLayoutPanel()
         gRunFlow.Dock = System.Windows.Forms.DockStyle.Fill
@@ -992,9 +996,11 @@ Partial Class MainForm
         Me.SummaryContainer.Controls.Add(gRunFlow)
         gRunFlow.Controls.AddRange(New System.Windows.Forms.Control() {freeButton, programButton, raceButton})
         Dim gDesigner As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1777000467), StringResolver.ResolveString(-1777000467))
+        Me.DetailContainer.Height = 200
         gDesigner.Container = Me.DetailContainer
         Me.DetailContainer.Controls.Add(Me.TertiaryExplorerBar)
         Dim gCharts As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1777001176), StringResolver.ResolveString(-1777001176))
+        Me.HistoryContainer.Height = 130
         gCharts.Container = Me.HistoryContainer
         Me.HistoryContainer.Controls.Add(Me.HistoryBar)
         Dim gReport As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776961930), StringResolver.ResolveString(-1776961930))
@@ -1022,6 +1028,7 @@ Partial Class MainForm
         gUserCommands.Items.Add(StringResolver.ResolveString(-1776997084), StringResolver.ResolveString(-1776997084))
         gUserCommands.Items.Add(StringResolver.ResolveString(-1776997641), StringResolver.ResolveString(-1776997641))
         Dim gUserDetails As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.SecondaryExplorerBar.Groups.Add(StringResolver.ResolveString(-1776997788), StringResolver.ResolveString(-1776997788))
+        Me.LegendContainer.Height = 220
         gUserDetails.Container = Me.LegendContainer
         Dim dUsers As New System.Windows.Forms.FlowLayoutPanel()
         dUsers.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1042,6 +1049,7 @@ Partial Class MainForm
         gWorkoutCommands.Items.Add(StringResolver.ResolveString(-1776997451), StringResolver.ResolveString(-1776997451))
         gWorkoutCommands.Items.Add(StringResolver.ResolveString(-1776997423), StringResolver.ResolveString(-1776997423))
         Dim gWorkoutDetails As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.PrimaryExplorerBar.Groups.Add(StringResolver.ResolveString(-1776997788), StringResolver.ResolveString(-1776997788))
+        Me.AlarmContainer.Height = 140
         gWorkoutDetails.Container = Me.AlarmContainer
         Dim dWorkouts As New System.Windows.Forms.FlowLayoutPanel()
         dWorkouts.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1071,6 +1079,7 @@ Partial Class MainForm
         Me.Controls.Add(Me.Splitter)
         Me.Controls.Add(Me.NavPanel)
         Me.Controls.Add(Me.StatusBar)
+        Me.ToolbarsManager.DockWithinContainer = Me
         Me.ClientSize = New System.Drawing.Size(1024, 720)
         Me.KeyPreview = True
         Me.Name = "MainForm"
