@@ -1,10 +1,11 @@
 Namespace My
 
-    ''' <summary>Gives My.Settings: the module that the settings designer writes beside MySettings.</summary>
-    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
     Friend Module MySettingsProperty
 
-        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
         Friend ReadOnly Property Settings() As Global.My.MySettings
             Get
                 Return Global.My.MySettings.Default
