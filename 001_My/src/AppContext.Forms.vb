@@ -55,17 +55,17 @@ Partial Friend NotInheritable Class AppContext
             Return My.Forms.SaveWorkoutDialog
         End Function
 
-        Public Function GetProgressDialog() As ProgressDialog
-            Return My.Forms.ProgressDialog
+        Public Function GetProgressDialog() As SplashForm
+            Return My.Forms.SplashForm
         End Function
 
-        Public Function GetWaitForm() As ProgressDialog
-            Return My.Forms.ProgressDialog
+        Public Function GetWaitForm() As SplashForm
+            Return My.Forms.SplashForm
         End Function
 
-        Public ReadOnly Property ProgressForm As ProgressDialog
+        Public ReadOnly Property ProgressForm As SplashForm
             Get
-                Return My.Forms.ProgressDialog
+                Return My.Forms.SplashForm
             End Get
         End Property
     End Class

@@ -53,7 +53,7 @@ Partial Public NotInheritable Class MainForm
             End If
 
             If GetPreStartDialogCheckBox().Checked Then
-                My.Forms.PreStartDialog.ShowDialog()
+                My.Forms.CountdownForm.ShowDialog()
             End If
 
             If IsLoadComplete Then
@@ -186,13 +186,13 @@ Partial Public NotInheritable Class MainForm
                 If IsDirty2 And GetApplyButton().Enabled Then
                     ' The dialog's name editor is filled before the branch, so an auto-save
                     ' without the dialog keeps the existing custom name.
-                    My.Forms.SaveSessionDialog.GetNameEditor().Text = _currentResult.CustomName
+                    My.Forms.PromptDialog.GetNameEditor().Text = _currentResult.CustomName
                     Dim answer As DialogResult
                     ' The auto-save box has three states. Unchecked asks the user, Indeterminate
                     ' always discards through the delete worker, and Checked saves without asking,
                     ' using whatever name and notes are still in the dialog's editors.
                     If GetAutoSaveCheckBox().CheckState = CheckState.Unchecked Then
-                        answer = My.Forms.SaveSessionDialog.ShowDialog()
+                        answer = My.Forms.PromptDialog.ShowDialog()
                     ElseIf GetAutoSaveCheckBox().CheckState = CheckState.Indeterminate Then
                         answer = DialogResult.No
                     Else
@@ -206,11 +206,11 @@ Partial Public NotInheritable Class MainForm
                         _currentResult.DistanceTotal = Format(_currentSample.Distance, StringResolver.ResolveString(-1777001431))
                         _currentResult.TimeTotal = Format(_currentSample.Time, StringResolver.ResolveString(-1776995008))
                         _currentResult.WorkTotal = Format(_currentSample.Work, StringResolver.ResolveString(-1776977194))
-                        _currentResult.Notes = My.Forms.SaveSessionDialog.GetNotesEditor().Text
+                        _currentResult.Notes = My.Forms.PromptDialog.GetNotesEditor().Text
                         ' If FindByUserID found no row, user is Nothing and this line throws,
                         ' which sends control to the rollback in the Catch below.
                         _currentResult.UserName = user.FirstName & StringResolver.ResolveString(-1776976606) & user.LastName
-                        _currentResult.CustomName = My.Forms.SaveSessionDialog.GetNameEditor().Text
+                        _currentResult.CustomName = My.Forms.PromptDialog.GetNameEditor().Text
                         _currentResult.Weight = GetWeightEditor().Value ' sets the current weight
                         If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776958712) Then
                             _currentResult.TargetHeartRate = GetTargetHeartRateEditor().Value
@@ -246,8 +246,8 @@ Partial Public NotInheritable Class MainForm
                                 extResult.DistanceTotal = Format(Samples(index).Distance, StringResolver.ResolveString(-1777001431))
                                 extResult.TimeTotal = Format(Samples(index).Time, StringResolver.ResolveString(-1776995008))
                                 extResult.WorkTotal = Format(Samples(index).Work, StringResolver.ResolveString(-1776977194))
-                                extResult.Notes = My.Forms.SaveSessionDialog.GetNotesEditor().Text
-                                extResult.CustomName = My.Forms.SaveSessionDialog.GetNameEditor().Text
+                                extResult.Notes = My.Forms.PromptDialog.GetNotesEditor().Text
+                                extResult.CustomName = My.Forms.PromptDialog.GetNameEditor().Text
                                 If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776958712) Then
                                     extResult.TargetHeartRate = GetTargetHeartRateEditor().Value
                                 Else
@@ -280,21 +280,21 @@ Partial Public NotInheritable Class MainForm
                         GetSaveWorker().RunWorkerAsync()
                         ' The status label is set before the dialog is shown, so the first text
                         ' the user sees is correct.
-                        My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776959746)
+                        My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776959746)
                         ' ShowDialog throws if the form is already visible, so it is hidden first.
                         ' The save worker is started before the modal dialog opens.
-                        My.Forms.ProgressDialog.Visible = False
-                        My.Forms.ProgressDialog.ShowDialog()
+                        My.Forms.SplashForm.Visible = False
+                        My.Forms.SplashForm.ShowDialog()
 
                         ' Printing and export happen only when the dialog was actually shown,
                         ' never on auto-save.
-                        If My.Forms.SaveSessionDialog.GetPrintReportCheckBox().Checked And GetAutoSaveCheckBox().CheckState = CheckState.Unchecked Then
+                        If My.Forms.PromptDialog.GetPrintReportCheckBox().Checked And GetAutoSaveCheckBox().CheckState = CheckState.Unchecked Then
                             GetResultsTabControl().Cursor = Cursors.WaitCursor
                             GetReportViewer().Visible = False
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1776961930)).Visible = True
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1776961930)).Selected = True
                             GetExplorerBar().Groups(StringResolver.ResolveString(-1776961930)).Visible = True
-                            My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776977211)
+                            My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776977211)
                             ' Uses the ID saved earlier because _currentResult is cleared below.
                             UpdateReportFromResult(newResultID)
                             GetChart().Export.Image.PNG.GrayScale = False
@@ -309,10 +309,10 @@ Partial Public NotInheritable Class MainForm
                             GetResultsTabControl().Cursor = Cursors.Default
                         End If
 
-                        If My.Forms.SaveSessionDialog.GetExportCheckBox().Checked And GetAutoSaveCheckBox().CheckState = CheckState.Unchecked Then
+                        If My.Forms.PromptDialog.GetExportCheckBox().Checked And GetAutoSaveCheckBox().CheckState = CheckState.Unchecked Then
                             GetPrimaryChart().Cursor = Cursors.WaitCursor
                             GetSecondaryChart().Cursor = Cursors.WaitCursor
-                            My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776977170)
+                            My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776977170)
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Visible = True
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Selected = True
                             GetExplorerBar().Groups(StringResolver.ResolveString(-1777001176)).Visible = True
@@ -328,9 +328,9 @@ Partial Public NotInheritable Class MainForm
                     Else
                         ' A declined save removes the session through the delete worker instead.
                         GetDeleteWorker().RunWorkerAsync()
-                        My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776959855)
-                        My.Forms.ProgressDialog.Visible = False
-                        My.Forms.ProgressDialog.ShowDialog()
+                        My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776959855)
+                        My.Forms.SplashForm.Visible = False
+                        My.Forms.SplashForm.ShowDialog()
                     End If
 
                 End If

@@ -45,9 +45,9 @@ Partial Public NotInheritable Class MainForm
                 ' My.Forms gives the default OptionsForm instance and creates it on first access.
                 ' A Nothing item or Tag makes ToString throw, and the catch below logs the
                 ' exception.
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), My.Forms.OptionsForm.GetSelectedOptionItem().Tag.ToString)
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977416), My.Forms.OptionsForm.GetRelaunchGeneratorCheck().Checked.ToString)
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977427), My.Forms.OptionsForm.GetRelaunchRegressionCheck().Checked.ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), My.Forms.OptionsForm.GetSettingsPanel().Tag.ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977416), My.Forms.OptionsForm.GetFirstOptionCheck().Checked.ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977427), My.Forms.OptionsForm.GetSecondOptionCheck().Checked.ToString)
 
                 ' The editors are filled first and then read back, so the form and the registry
                 ' start with the same path. The path is plain string concatenation and no

@@ -58,8 +58,8 @@ Partial Public NotInheritable Class MainForm
             ' Tag takes the raw value with no conversion, so a missing entry gives an empty string
             ' rather than an exception.
             AppContext.GetForms().GetCommanderForm().GetSettingsPanel().Tag = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), String.Empty)
-            AppContext.GetForms().GetCommanderForm().GetCommanderOption1CheckBox().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977416), Boolean.TrueString), Boolean)
-            AppContext.GetForms().GetCommanderForm().GetCommanderOption2CheckBox().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977427), Boolean.TrueString), Boolean)
+            AppContext.GetForms().GetCommanderForm().GetFirstOptionCheck().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977416), Boolean.TrueString), Boolean)
+            AppContext.GetForms().GetCommanderForm().GetSecondOptionCheck().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977427), Boolean.TrueString), Boolean)
             DisplayFlags.ShowSeries1 = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960034), String.Empty), Boolean)
             DisplayFlags.ShowSeries2 = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960481), String.Empty), Boolean)
             ' Unlike the other display flags, this one falls back to True when absent.

@@ -61,7 +61,7 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1777001649), DisplayFlags.ShowSeries7.ToString())
             ' Reading My.Forms.OptionsForm creates the default instance of that form if it does
             ' not exist yet. If the selector's Tag is Nothing, the ToString call throws.
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), My.Forms.OptionsForm.GetTaggedSelector().Tag.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977463), My.Forms.OptionsForm.GetSettingsPanel().Tag.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977416), My.Forms.OptionsForm.GetFirstOptionCheck().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977828), StringResolver.ResolveString(-1776977427), My.Forms.OptionsForm.GetSecondOptionCheck().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), GetCaptionEditor().Text)

@@ -498,9 +498,9 @@ Partial Public Class MainForm
                 ' ShowDialog blocks.
                 GetExportWorker().RunWorkerAsync(GetWorkoutTree().ActiveNode.DataKey)
                 'Change Value on Form
-                My.Forms.ProgressDialog.GetStatusLabel().Text = StringResolver.ResolveString(-1776976813)
+                My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776976813)
                 'Show Form
-                My.Forms.ProgressDialog.ShowDialog()
+                My.Forms.SplashForm.ShowDialog()
             End If
 
         Catch ex As Exception

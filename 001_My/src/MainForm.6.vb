@@ -132,7 +132,7 @@ Partial Public NotInheritable Class MainForm
                     ' Needs an active node in UltraTree4; with none, this throws, the exception is
                     ' logged and the dialog does not open.
                     SelectedDataKey = CInt(Me.UltraTree4.ActiveNode.DataKey)
-                    My.Forms.WorkoutEditForm.ShowDialog()
+                    My.Forms.UserEditForm.ShowDialog()
                 Case StringResolver.ResolveString(-1776996981)
                     DeleteSelectedWorkout()
                 Case StringResolver.ResolveString(-1776959465)

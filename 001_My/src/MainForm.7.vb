@@ -13,7 +13,7 @@ Partial Public NotInheritable Class MainForm
     ''' Level 0 separates one node identified by its text from ordinary user nodes. Level 1 shows
     ''' the parent user, and level 2 depends on the parent's key.
     ''' </summary>
-    Private Sub ShowSelectedNodeDetails(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs)
+    Friend Sub ShowSelectedNodeDetails(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs)
         Try
             Dim Node As Infragistics.Win.UltraWinTree.UltraTreeNode = GetProgramTree().ActiveNode
             ' With no active node the panel and commands keep whatever the last selection set.

@@ -20,6 +20,9 @@ Public NotInheritable Class MessageDialog
 #End Region
 
 #Region "Methods"
+    Friend Function GetMessageLabel() As Label
+        Return MessageLabel
+    End Function
 
 #End Region
 

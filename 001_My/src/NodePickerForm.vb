@@ -3,7 +3,7 @@ Public Class NodePickerForm
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
         ' Read once, so every checked record attaches under the same node.
-        Dim tNode As Integer = frmMain.uTreeView1.ActiveNode.DataKey
+        Dim tNode As Integer = MainForm.GetTreeConfiguration().ActiveNode.DataKey
 
         For i = 0 To PagesGrid.Rows.Count - 1
             ' Checked cells hold "1", the column's TrueValue, which compares equal to 1; unchecked
@@ -11,7 +11,7 @@ Public Class NodePickerForm
             If PagesGrid.Rows(i).Cells("Select").Value = 1 Then
                 ' The key passed on comes from the hidden LongDescription column and must convert
                 ' to Integer.
-                frmMain.DgNode(CInt(PagesGrid.Rows(i).Cells("LongDescription").Value), tNode)
+                MainForm.AssignUserToWorkout(CInt(PagesGrid.Rows(i).Cells("LongDescription").Value), tNode)
             End If
         Next
 
@@ -26,7 +26,7 @@ Public Class NodePickerForm
 
     End Sub
 
-    Private Sub NodePickerForm_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NodePickerForm_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
 
         Me.Validate()
         Me.BindingSource.EndEdit()

@@ -1,6 +1,22 @@
 Public Class PromptDialog
     Private ObjRegistry As New NGSRegistry.clsNGSRegistry
 
+    Friend Function GetNameEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
+        Return txtEmail
+    End Function
+
+    Friend Function GetNotesEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
+        Return txtError
+    End Function
+
+    Friend Function GetPrintReportCheckBox() As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+        Return chkSaveInternal
+    End Function
+
+    Friend Function GetExportCheckBox() As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+        Return chkSendEmail
+    End Function
+
 #Region "Event Handlers"
 #Region "Form"
     ''' <summary>
@@ -21,7 +37,7 @@ Public Class PromptDialog
         My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
 
         'Query saved more
-        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", String.Empty)
+        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
 
         'Clear values
         txtError.Text = String.Empty

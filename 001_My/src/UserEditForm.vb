@@ -19,20 +19,20 @@ Public NotInheritable Class UserEditForm
     'blnExclusive is set to true when this dialog is loaded and
     'set to false when this dialog is closed
     Private Sub UserEditForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If mainform.editmode Then
+        If MainForm.EditRequested Then
             'Show original value if form is closed without updating
-            If us <> mainform.trunk.ActiveNode.Text Then mainform.DefaultDisplayEmpInfo()
+            If us <> MainForm.GetTreeAdmin().ActiveNode.Text Then MainForm.ShowSelectedNodeDetails(Nothing, Nothing)
         End If
 
-        mainform.editmode = False
+        MainForm.EditRequested = False
         user = 0
-        mainform.blnExclusive = False
+        MainForm.InputLocked = False
     End Sub
 
     Private Sub UserEditForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        mainform.blnExclusive = True
+        MainForm.InputLocked = True
 
-        If mainform.current_environment.env_type = StringResolver.ResolveString(-1776957731) Then
+        If MainForm.Settings.Metricsystem = StringResolver.ResolveString(-1776957731) Then
             WeightEditor.Value = 70
             HeightEditor.Value = 170
 
@@ -41,8 +41,8 @@ Public NotInheritable Class UserEditForm
         End If
 
 
-        If mainform.editmode Then
-            us = mainform.trunk.ActiveNode.Text
+        If MainForm.EditRequested Then
+            us = MainForm.GetTreeAdmin().ActiveNode.Text
             DisplayEmpInfo()
 
             ui = FirstNameEditor.Text
@@ -66,7 +66,7 @@ Public NotInheritable Class UserEditForm
         ToOptions()
     End Sub
     Private Sub ToOptions()
-        If mainform.editmode Then
+        If MainForm.EditRequested Then
             UpdateUser()
         Else
             AddUser()
@@ -76,7 +76,7 @@ Public NotInheritable Class UserEditForm
     Private Sub UpdateUser()
 
         Try
-            Dim dv As New DataView(mainform.dsMain.GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
+            Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
 
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
 
@@ -94,7 +94,7 @@ Public NotInheritable Class UserEditForm
 
             Dim row As PerformanceTrainerProDBDataSet.UsersRow
 
-            row = DirectCast(mainform.dsMain.GetUsersTable().Rows.Find(mainform.cu), PerformanceTrainerProDBDataSet.UsersRow)
+            row = DirectCast(MainForm.GetDatasetSource().GetUsersTable().Rows.Find(MainForm.SelectedDataKey), PerformanceTrainerProDBDataSet.UsersRow)
             row.UsersID = user
             row.IdentificationNumber = CStr(IdentificationNumberEditor.Value)
             row.LastName = LastNameEditor.Text
@@ -117,20 +117,20 @@ Public NotInheritable Class UserEditForm
             row.MobileNum = MobileEditor.Text
             row.OtherInfo = OtherInfoEditor.Text
 
-            mainform.UsersBindingSource.EndEdit()
+            MainForm.GetUsersBindingSource().EndEdit()
 
-            mainform.rdc_Users1.Update(mainform.dsMain.GetUsersTable())
-            mainform.dsMain.GetUsersTable().AcceptChanges()
-            mainform.DisplayEmpInfo(row)
+            MainForm.GetDeviceProfile().Update(MainForm.GetDatasetSource().GetUsersTable())
+            MainForm.GetDatasetSource().GetUsersTable().AcceptChanges()
+            MainForm.UpdateUserNode(row)
 
             'display the new user info
-            mainform.cu_tasklbl.Text = LastNameEditor.Text & ", " & FirstNameEditor.Text
-            mainform.label5.Text = "State:"
-            mainform.txtOtherInfo.Text = row.OtherInfo
-            mainform.label6.Text = "Last Logged In:"
-            mainform.cu_tasklbl.Text = mainform.cu_tasklbl.Text
-            mainform.txtLastLogin.Text = row.LastLoggedIn
-            mainform.label7.Text = "Profile Summary"
+            MainForm.GetDataKeyLabel().Text = LastNameEditor.Text & ", " & FirstNameEditor.Text
+            MainForm.GetLiveValueLabel().Text = "State:"
+            MainForm.GetNotesLabel().Text = row.OtherInfo
+            MainForm.GetRepsLabel().Text = "Last Logged In:"
+            MainForm.GetDataKeyLabel().Text = MainForm.GetDataKeyLabel().Text
+            MainForm.GetProgramTypeLabel().Text = row.LastLoggedIn
+            MainForm.GetAthleteIdLabel().Text = "Profile Summary"
 
             Close()
 
@@ -142,10 +142,10 @@ Public NotInheritable Class UserEditForm
     Private Sub AddUser()
 
         Dim row As PerformanceTrainerProDBDataSet.UsersRow
-        Dim dv As New DataView(mainform.dsMain.GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
+        Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
 
 
-        Dim check_id As New DataView(mainform.dsMain.GetUsersTable(), String.Empty, "IdentificationNumber", DataViewRowState.CurrentRows)
+        Dim check_id As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "IdentificationNumber", DataViewRowState.CurrentRows)
 
         Try
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
@@ -166,7 +166,7 @@ Public NotInheritable Class UserEditForm
                 End If
 
 
-                row = mainform.dsMain.GetUsersTable().NewUsersRow()
+                row = MainForm.GetDatasetSource().GetUsersTable().NewUsersRow()
 
                 row.IdentificationNumber = CStr(IdentificationNumberEditor.Value)
                 row.LastName = LastNameEditor.Text
@@ -189,29 +189,29 @@ Public NotInheritable Class UserEditForm
                 row.MobileNum = MobileEditor.Text
                 row.OtherInfo = OtherInfoEditor.Text
                 row.LastLoggedIn = String.Empty
-                mainform.dsMain.GetUsersTable().Rows.Add(row)
+                MainForm.GetDatasetSource().GetUsersTable().Rows.Add(row)
 
-                mainform.UsersBindingSource.EndEdit()
+                MainForm.GetUsersBindingSource().EndEdit()
 
-                mainform.rdc_Users1.Update(mainform.dsMain.GetUsersTable())
-                row.UsersID = mainform.rdc_Users1.LoginQuery(FirstNameEditor.Text, LastNameEditor.Text).Value
-                mainform.dsMain.GetUsersTable().AcceptChanges()
+                MainForm.GetDeviceProfile().Update(MainForm.GetDatasetSource().GetUsersTable())
+                row.UsersID = MainForm.GetDeviceProfile().LoginQuery(FirstNameEditor.Text, LastNameEditor.Text).Value
+                MainForm.GetDatasetSource().GetUsersTable().AcceptChanges()
 
-                If (mainform.trunk.CanFocus) Then mainform.trunk.Focus()
-                mainform.DisplayEmpInfo2(row)
+                If (MainForm.GetTreeAdmin().CanFocus) Then MainForm.GetTreeAdmin().Focus()
+                MainForm.AddUserNode(row)
                 Close()
             End If
         Catch ex As Exception
             MsgBox("Error: " + ex.TargetSite.ToString())
 
             'Or may be need to cancel changes to be safe
-            mainform.dsMain.RejectChanges()
+            MainForm.GetDatasetSource().RejectChanges()
         End Try
     End Sub
 
     Private Sub DisplayEmpInfo()
         Try
-            Dim row As PerformanceTrainerProDBDataSet.UsersRow = DirectCast(mainform.dsMain.GetUsersTable().Rows.Find(mainform.cu), PerformanceTrainerProDBDataSet.UsersRow)
+            Dim row As PerformanceTrainerProDBDataSet.UsersRow = DirectCast(MainForm.GetDatasetSource().GetUsersTable().Rows.Find(MainForm.SelectedDataKey), PerformanceTrainerProDBDataSet.UsersRow)
             user = row.UsersID
             IdentificationNumberEditor.Text = row.IdentificationNumber
             LastNameEditor.Text = row.LastName
@@ -233,7 +233,7 @@ Public NotInheritable Class UserEditForm
             EmailEditor.Text = row.EmailAddr
             MobileEditor.Text = row.MobileNum
             OtherInfoEditor.Text = row.OtherInfo
-            mainform.editmode = True
+            MainForm.EditRequested = True
         Catch ex As Exception
             MsgBox("Error: " + ex.TargetSite.ToString())
         End Try

@@ -13,11 +13,11 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.frmMain_DR
+            Me.MainForm = My.Forms.MainForm
         End Sub
 
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = My.Forms.frmSplash
+            Me.SplashScreen = My.Forms.AboutForm
         End Sub
     End Class
 End Namespace

@@ -1,0 +1,23 @@
+''' <summary>
+''' The options dialog: the settings panel, whose Tag keeps the selected option, and the two option
+''' check boxes that the layout saves and loads.
+''' </summary>
+Public Class OptionsForm
+
+    Friend Function GetSettingsPanel() As Panel
+        Return SettingsPanel
+    End Function
+
+    Friend Function GetFirstOptionCheck() As CheckBox
+        Return FirstOptionCheck
+    End Function
+
+    Friend Function GetSecondOptionCheck() As CheckBox
+        Return SecondOptionCheck
+    End Function
+
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+End Class
