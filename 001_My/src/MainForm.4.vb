@@ -197,10 +197,9 @@ Partial Public Class MainForm
         Dim firstVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo _
         (System.IO.Path.Combine(Environment.CurrentDirectory, StringResolver.ResolveString(-1777008627)))
         ' Both version lookups sit outside the Try, so GetVersionInfo throwing on a missing file
-        ' ends Load before anything is set up. This path is plain concatenation, so the resolved
-        ' suffix must carry its own separator. The same suffix completes the database path below.
+        ' ends Load before anything is set up. Both files are looked for in the current directory.
         Dim secondVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo _
-        (Environment.CurrentDirectory + StringResolver.ResolveString(-1777008593))
+        (System.IO.Path.Combine(Environment.CurrentDirectory, StringResolver.ResolveString(-1777008593)))
 
         'Load Saved Theme
         StyleManager.Load(StringResolver.ResolveString(-1777008192))
@@ -250,13 +249,12 @@ Partial Public Class MainForm
 
             'Database Connection
             Try
-                ' Registry.GetValue yields Nothing when the key is missing and the default when
-                ' only the value is missing. VB string comparison treats Nothing as empty, so both
-                ' cases build a new connection string.
-                If My.Computer.Registry.GetValue _
-                (StringResolver.ResolveString(-1777008223), StringResolver.ResolveString(-1777008282), String.Empty) = String.Empty Then
+                ' QueryValue yields the default when the key or the value is missing, so both
+                ' cases store the adapters' own connection string.
+                If _registry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, _
+                StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1777008282), String.Empty) = String.Empty Then
 
-                    DatabaseConnection = StringResolver.ResolveString(-1777008377) & My.Application.Info.DirectoryPath & StringResolver.ResolveString(-1777008593)
+                    DatabaseConnection = GetDeviceProfile().Connection.ConnectionString
 
                     ' Writing under HKEY_LOCAL_MACHINE can throw without the needed rights. The
                     ' catch below then skips the adapter setup and fills, leaving every table
