@@ -1142,6 +1142,29 @@ Partial Public NotInheritable Class MainForm
         Return Profile
     End Function
 
+    ' Names the gauge demo uses for the main form's controls.
+    Friend Function TimerAutoChange() As System.Timers.Timer
+        Return refreshTimer
+    End Function
+    Friend Function numTarget1() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+        Return SampleIntervalEditor
+    End Function
+    Friend Function numTarget2() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+        Return SampleCountEditor
+    End Function
+    Friend Function numSampleSize() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+        Return TargetHeartRateEditor
+    End Function
+    Friend Function gaugeTarget1() As Dundas.Gauges.WinControl.GaugeContainer
+        Return LevelGauge
+    End Function
+    Friend Function gaugeTarget2() As Dundas.Gauges.WinControl.GaugeContainer
+        Return NeedleGauge
+    End Function
+    Friend Function gaugeScanCount() As Dundas.Gauges.WinControl.GaugeContainer
+        Return HeartRateGauge
+    End Function
+
     Public Function DragListView() As DragNDrop.DragAndDropListView
         Return DragList
     End Function

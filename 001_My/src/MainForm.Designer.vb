@@ -67,6 +67,8 @@ Partial Class MainForm
     Friend WithEvents ThirdEntryEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents FourthEntryEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents TargetHeartRateEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents numMaxTarget1 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents numMaxTarget2 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents WorkEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents SpeedGraphOption As System.Windows.Forms.RadioButton
     Friend WithEvents InclineGraphOption As System.Windows.Forms.RadioButton
@@ -269,6 +271,8 @@ Partial Class MainForm
         Me.ThirdEntryEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.FourthEntryEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.TargetHeartRateEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
+        Me.numMaxTarget1 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
+        Me.numMaxTarget2 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.WorkEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.SpeedGraphOption = New System.Windows.Forms.RadioButton()
         Me.InclineGraphOption = New System.Windows.Forms.RadioButton()
@@ -574,10 +578,14 @@ Partial Class MainForm
         Me.LevelGauge.CircularGauges.Add(StringResolver.ResolveString(-1776996160)).Pointers.Add(StringResolver.ResolveString(-1776996160))
         Me.LevelGauge.CircularGauges(StringResolver.ResolveString(-1776996160)).Scales.Add(StringResolver.ResolveString(-1776996160))
         Me.LevelGauge.NumericIndicators.Add(StringResolver.ResolveString(-1776999653))
+        Me.LevelGauge.NumericIndicators.Add("_demo")
+        Me.LevelGauge.CircularGauges.Add("_danger").Pointers.Add("_danger")
         Me.NeedleGauge.Size = New System.Drawing.Size(200, 200)
         Me.NeedleGauge.CircularGauges.Add(StringResolver.ResolveString(-1776996160)).Pointers.Add(StringResolver.ResolveString(-1776996160))
         Me.NeedleGauge.CircularGauges(StringResolver.ResolveString(-1776996160)).Scales.Add(StringResolver.ResolveString(-1776996160))
         Me.NeedleGauge.NumericIndicators.Add(StringResolver.ResolveString(-1776999653))
+        Me.NeedleGauge.NumericIndicators.Add("_demo")
+        Me.NeedleGauge.CircularGauges.Add("_danger").Pointers.Add("_danger")
         Me.PressureDial.Size = New System.Drawing.Size(200, 200)
         Me.PressureDial.CircularGauges.Add(StringResolver.ResolveString(-1776996160)).Pointers.Add(StringResolver.ResolveString(-1776996160))
         Me.PressureDial.CircularGauges(StringResolver.ResolveString(-1776996160)).Scales.Add(StringResolver.ResolveString(-1776996160))
@@ -618,6 +626,7 @@ Partial Class MainForm
         Me.ExtraGauge3.NumericIndicators.Add(StringResolver.ResolveString(-1776995547))
         Me.HeartRateGauge.Size = New System.Drawing.Size(140, 60)
         Me.HeartRateGauge.NumericIndicators.Add(StringResolver.ResolveString(-1776995547))
+        Me.HeartRateGauge.NumericIndicators.Add("_scan_Count")
         Me.LiveChart.Size = New System.Drawing.Size(640, 260)
         Me.LiveChart.Series.Add(Me.LiveLineOne)
         Me.LiveChart.Series.Add(Me.LiveLineTwo)
@@ -943,6 +952,8 @@ Partial Class MainForm
         sFree.Controls.Add(Me.ThirdEntryEditor)
         sFree.Controls.Add(Me.FourthEntryEditor)
         sHR.Controls.Add(Me.TargetHeartRateEditor)
+        sHR.Controls.Add(Me.numMaxTarget1)
+        sHR.Controls.Add(Me.numMaxTarget2)
         sHR.Controls.Add(Me.WorkEditor)
         sHRg.Controls.Add(Me.SpeedGraphOption)
         sHRg.Controls.Add(Me.InclineGraphOption)
