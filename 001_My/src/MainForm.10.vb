@@ -316,7 +316,7 @@ Partial Public NotInheritable Class MainForm
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Visible = True
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Selected = True
                             GetExplorerBar().Groups(StringResolver.ResolveString(-1777001176)).Visible = True
-                            ExportToExcel(newResultID, 0)
+                            ImportFromFile(newResultID)
                             GetPrimaryChart().Cursor = Cursors.Default
                             GetSecondaryChart().Cursor = Cursors.Default
                         End If

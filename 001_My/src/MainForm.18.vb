@@ -397,7 +397,7 @@ Partial Public NotInheritable Class MainForm
             GetExplorerBar().Groups("Report").Visible = True
             ' The selected result's key and the workout id are passed together, so rendering uses
             ' both.
-            RenderReport(CType(GetResultsTree().ActiveNode.DataKey, Integer), wkID)
+            PlotResults(CType(GetResultsTree().ActiveNode.DataKey, Integer), wkID)
             GetPrimaryChart().Cursor = Cursors.Default
             GetSecondaryChart().Cursor = Cursors.Default
         Catch ex As Exception

@@ -355,7 +355,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Appends a default row numbered one past the current count, then selects, focuses and scrolls
-    ''' to it. UpdateGrid runs after the row exists so the grid includes it.
+    ''' to it. UpdateRecorderTable runs after the row exists so the grid includes it.
     ''' </summary>
     Private Sub AddListRow()
         Try
@@ -370,7 +370,7 @@ Partial Public Class MainForm
             DragListView.Items(DragListView.Items.Count - 1).Focused = True
             DragListView.Items(DragListView.Items.Count - 1).EnsureVisible()
             '-- Draw The Grid... --
-            UpdateGrid()
+            UpdateRecorderTable()
 
         Catch ex As Exception
             '-- Update the error log... --
@@ -415,7 +415,7 @@ Partial Public Class MainForm
                 DragListView.Items(DragListView.Items.Count - 1).Focused = True
                 DragListView.Items(DragListView.Items.Count - 1).EnsureVisible()
                 '-- Update the grid... --
-                UpdateGrid()
+                UpdateRecorderTable()
             End If
 
         Catch ex As Exception
@@ -439,25 +439,25 @@ Partial Public Class MainForm
         Try
             '-- Add the items to the structure... --
             For Each item In DragListView.Items
-                values(index).TimeText = DragListView.Items.Item(index).SubItems(1).Text
-                values(index).ValueA = CSng(DragListView.Items.Item(index).SubItems(2).Text)
-                values(index).ValueB = CSng(DragListView.Items.Item(index).SubItems(3).Text)
-                values(index).ValueC = CSng(DragListView.Items.Item(index).SubItems(4).Text)
+                values(index).fld_name = DragListView.Items.Item(index).SubItems(1).Text
+                values(index).fld_inten = CSng(DragListView.Items.Item(index).SubItems(2).Text)
+                values(index).fld_intensH = CSng(DragListView.Items.Item(index).SubItems(3).Text)
+                values(index).fld_intensL = CSng(DragListView.Items.Item(index).SubItems(4).Text)
                 index += 1
             Next
             '-- Clear Items... --
             DragListView.Items.Clear()
             For index = 0 To count - 1
                 item = New ListViewItem(Format(index + 1, StringResolver.ResolveString(-1776979630)))
-                item.SubItems.Add(values(index).TimeText)
-                item.SubItems.Add(Format(values(index).ValueA, StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(values(index).ValueB, StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(values(index).ValueC, StringResolver.ResolveString(-1777001431)))
+                item.SubItems.Add(values(index).fld_name)
+                item.SubItems.Add(Format(values(index).fld_inten, StringResolver.ResolveString(-1776996633)))
+                item.SubItems.Add(Format(values(index).fld_intensH, StringResolver.ResolveString(-1776996633)))
+                item.SubItems.Add(Format(values(index).fld_intensL, StringResolver.ResolveString(-1777001431)))
                 DragListView.Items.Add(item)
                 item = Nothing
             Next
             '-- Update the grid... --
-            UpdateGrid()
+            UpdateRecorderTable()
         Catch ex As Exception
             '-- Update the error log... --
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -517,15 +517,15 @@ Partial Public Class MainForm
             '-- Handle Application Shortcuts... --
             Select Case e.KeyData
                 Case Keys.Delete
-                    DeleteSelectedRow()
+                    RemoveExerciseRecorderRow()
                 Case Keys.Control Or Keys.C
-                    CopyRow()
+                    StoreSelectedRecorderRow()
                 Case Keys.Control Or Keys.V
-                    PasteRow()
+                    RestoreDataRecordEntry()
                 Case Keys.Control Or Keys.X
-                    CutRow()
+                    CutExerciseRecorderRow()
                 Case Keys.Control Or Keys.I
-                    InsertRow()
+                    ApplyGvenExerciseTimeToSubsequentRows()
             End Select
         Catch ex As Exception
             '-- Update the error log... --

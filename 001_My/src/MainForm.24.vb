@@ -270,7 +270,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub CloseProgressAfterLoad(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Try
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
         End Try
@@ -347,7 +347,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub ShowExportError(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Try
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
 
             If e.Result <> String.Empty Then
                 MsgBox(e.Result, MsgBoxStyle.Exclamation, AppException)
@@ -421,7 +421,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub CloseProgressAfterPrepare(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         Try
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
         End Try
@@ -459,7 +459,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub CloseProgressAfterDelete(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         Try
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
         End Try
@@ -500,7 +500,7 @@ Partial Public NotInheritable Class MainForm
             Call ClearResultTables()
 
             ' Hide progress
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
 
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
@@ -546,7 +546,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub CloseProgressAfterDeleteAll(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Try
-            frmResultsProgress.Close()
+            My.Forms.SplashForm.Close()
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
         End Try

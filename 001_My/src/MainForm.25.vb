@@ -553,7 +553,7 @@ Partial Public NotInheritable Class MainForm
         ' The axis is set first so the redraw uses the new increment and format.
         UpdateChartAxis()
 
-        ShowTimeSpeedChart()
+        UpdateRecorderTable()
 
     End Sub
 

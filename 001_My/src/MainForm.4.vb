@@ -471,9 +471,11 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub ImportFromFile()
+    Private Sub ImportFromFile(Optional ByVal resultKey As Object = Nothing)
 
         Try
+            ' A session just saved hands its result; the tool exports the active node's.
+            If resultKey Is Nothing Then resultKey = GetUsersTree().ActiveNode.DataKey
 
             GetSaveFileDialog().InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & StringResolver.ResolveString(-1776976709)
 
@@ -491,10 +493,10 @@ Partial Public Class MainForm
 
             ' Only the node's DataKey goes to the worker, and the chosen path stays on the dialog.
             ' With no matching session, nothing happens and no message is shown.
-            If Not GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetUsersTree().ActiveNode.DataKey)) Is Nothing Then
+            If Not GetDatasetSource().GetSessionsTable().FindByResultID(CInt(resultKey)) Is Nothing Then
                 ' The worker starts before the modal progress dialog opens, so it runs while
                 ' ShowDialog blocks.
-                GetExportWorker().RunWorkerAsync(GetUsersTree().ActiveNode.DataKey)
+                GetExportWorker().RunWorkerAsync(resultKey)
                 'Change Value on Form
                 My.Forms.SplashForm.GetStatusLabel().Text = StringResolver.ResolveString(-1776976813)
                 'Show Form
