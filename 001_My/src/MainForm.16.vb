@@ -193,9 +193,10 @@ Partial Public NotInheritable Class MainForm
                 'Build the display text
                 If lUserRow.LastName = StringResolver.ResolveString(-1776960261) And _
                     lUserRow.FirstName = StringResolver.ResolveString(-1776965726) Then
-                    ' The special user's key and text use a different separator from other users'.
-                    lNodeText = lUserRow.LastName & StringResolver.ResolveString(-1776976606) & lUserRow.FirstName
-                    lNodeKey = lUserRow.LastName & StringResolver.ResolveString(-1776976606) & lUserRow.FirstName
+                    ' The special user's key and text are the root-node text the other pieces look
+                    ' it up by (its last name, separator and first name).
+                    lNodeText = StringResolver.ResolveString(-1776976226)
+                    lNodeKey = StringResolver.ResolveString(-1776976226)
                 Else
                     lNodeText = lUserRow.LastName & StringResolver.ResolveString(-1776957921) & lUserRow.FirstName
                     lNodeKey = lUserRow.LastName & StringResolver.ResolveString(-1776957921) & lUserRow.FirstName
