@@ -12,9 +12,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub ShowWorkout(dr As PerformanceTrainerProDBDataSet.WorkoutsRow)
         Try
             ResetGauges()
-            If GetMainTabControl().ActiveTab.Key <> "Graph" Then GetExplorerBar().Groups("Splits").EnsureGroupInView()
-            GetDetailTabControl().Tabs("Splits").Selected = True
-            GetMainTabControl().Tabs("Graph").Selected = True
+            If GetMainTabControl().ActiveTab.Key <> StringResolver.ResolveString(-1776999716) Then GetExplorerBar().Groups(StringResolver.ResolveString(-1776958470)).EnsureGroupInView()
+            GetDetailTabControl().Tabs(StringResolver.ResolveString(-1776958470)).Selected = True
+            GetMainTabControl().Tabs(StringResolver.ResolveString(-1776999716)).Selected = True
             GetStatusBar().Panels("Workout").Text = "Workout: " & dr.WorkoutName
             Dim j As Integer = 0
             Dim k As Integer = 0
@@ -226,9 +226,9 @@ Partial Public NotInheritable Class MainForm
         Try
             GetDetailTabControl().Cursor = Cursors.WaitCursor
             GetReportViewer().Visible = False
-            GetDetailTabControl().Tabs.Item("Report").Visible = True
-            GetDetailTabControl().Tabs.Item("Report").Selected = True
-            GetExplorerBar().Groups("Report").Visible = True
+            GetDetailTabControl().Tabs.Item(StringResolver.ResolveString(-1776961930)).Visible = True
+            GetDetailTabControl().Tabs.Item(StringResolver.ResolveString(-1776961930)).Selected = True
+            GetExplorerBar().Groups(StringResolver.ResolveString(-1776961930)).Visible = True
             AppContext.Forms.ProgressForm.GetStatusLabel().Text = "Building Report"
             ' The report row is filled before the chart is exported, and the viewer is refreshed
             ' only after both steps are done.
@@ -392,9 +392,9 @@ Partial Public NotInheritable Class MainForm
             GetPrimaryChart().Cursor = Cursors.WaitCursor
             GetSecondaryChart().Cursor = Cursors.WaitCursor
             AppContext.Forms.ProgressForm.GetStatusLabel().Text = "Rendering Report!"
-            GetDetailTabControl().Tabs.Item("Report").Visible = True
-            GetDetailTabControl().Tabs.Item("Report").Selected = True
-            GetExplorerBar().Groups("Report").Visible = True
+            GetDetailTabControl().Tabs.Item(StringResolver.ResolveString(-1777001176)).Visible = True
+            GetDetailTabControl().Tabs.Item(StringResolver.ResolveString(-1777001176)).Selected = True
+            GetExplorerBar().Groups(StringResolver.ResolveString(-1777001176)).Visible = True
             ' The selected result's key and the workout id are passed together, so rendering uses
             ' both.
             PlotResults(CType(GetResultsTree().ActiveNode.DataKey, Integer), wkID)

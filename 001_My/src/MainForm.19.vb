@@ -233,7 +233,8 @@ Partial Public Class MainForm
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969708)))
-            view.RowFilter = StringResolver.ResolveString(-1776979483) & id
+            ' The filter names the users' key column (the hidden filter text is only a placeholder).
+            view.RowFilter = "[" & GetDatasetSource.GetUsersTable.GetColumn01().ColumnName & "] = " & id
             If view.Count = 0 Then Return Nothing
             Return view(0).Row.GetChildRows(StringResolver.ResolveString(-1776969125))
         Catch ex As Exception

@@ -685,6 +685,8 @@ Partial Class MainForm
         Me.TertiaryChart.Series.Add(Me.SeriesSix)
         Me.TertiaryChart.Series.Add(Me.SeriesSeven)
         Me.ReportViewer.Size = New System.Drawing.Size(640, 400)
+        Me.WriterSource.DataSource = Me.SelectedRecord
+        Me.WriterSource.DataMember = StringResolver.ResolveString(-1776961930)
         Me.HeaderEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("HeaderEditor"))
         Me.TextEditor1.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("TextEditor1"))
         Me.FileNameEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("FileNameEditor"))
@@ -1113,6 +1115,7 @@ Partial Class MainForm
         AddHandler Me.NavigationTree.MouseDown, AddressOf HandleLevel2MouseDown
         AddHandler Me.NavigationTree.AfterSelect, AddressOf ShowSelectedNodeDetails
         AddHandler Me.NavigationTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
+        AddHandler Me.NavigationTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
         AddHandler Me.NavigationTree.MouseDoubleClick, AddressOf HandleTreeSelection
         AddHandler Me.NavigationTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
         AddHandler Me.NavigationTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
