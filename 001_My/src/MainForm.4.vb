@@ -33,7 +33,7 @@ Partial Public Class MainForm
         Select Case e
             Case Keys.F5
                 ' The export only runs when the matching tab is active.
-                If GetMainTabControl().Tabs.TabControl.ActiveTab.Key = StringResolver.ResolveString(-1776961930) Then ExportChartImage()
+                If GetDetailTabControl().Tabs.TabControl.ActiveTab.Key = StringResolver.ResolveString(-1776961930) Then ExportChartImage()
 
                 'F6 - Independent Feedback Toggle
             Case Keys.F6

@@ -604,7 +604,10 @@ Namespace Steema.TeeChart.Export
                     Next
                 Next
             End If
-            picture.Save(fileName, ImageFormat.Png)
+            ' Through a managed stream, so the name takes the same path mapping as the program's other files.
+            Using file As New System.IO.FileStream(fileName, System.IO.FileMode.Create)
+                picture.Save(file, ImageFormat.Png)
+            End Using
         End Sub
     End Class
 
