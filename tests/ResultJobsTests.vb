@@ -265,9 +265,13 @@ Public Class ResultJobsTests
         Dim nodes() As UltraTreeNode = StoreUserWithTwoResults(form)
         Dim key As Integer = CInt(nodes(0).DataKey)
         form.GetUsersTree().ActiveNode = nodes(0)
-        ClickTool(form, -1776959031)
+        Dim asked As Boolean
+        ProgramHarness.FillIn = Sub(dialog) asked = True
+        Run(form, "HandleExplorerKeyDown", form.GetUsersTree(), New KeyEventArgs(Keys.Delete))
+        Assert.True(asked)
         Assert.NotNull(form.GetDatasetSource().GetSessionsTable().FindByResultID(key))
 
+        ProgramHarness.FillIn = Sub(dialog) WaitForWorkers(form)
         ProgramHarness.Answer = DialogResult.Yes
         ClickTool(form, -1776959031)
         Dim stored As New PerformanceTrainerProDBDataSet.ResultsDataTable()

@@ -41,6 +41,12 @@ Namespace Microsoft.Reporting.WinForms
             Controls.Add(_text)
         End Sub
 
+        ''' <summary>Docks the text box again once its window exists: Mono gives a new multiline box one line's height.</summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            PerformLayout()
+        End Sub
+
         Public Property LocalReport As New LocalReport
 
         ''' <summary>Drops the report definition and its data sources.</summary>
