@@ -216,6 +216,8 @@ Public Class ResultJobsTests
         ClickItem(form, form.HistoryBar, "HandleExplorerItemCommand", -1777001176, -1776998652)
         Dim capture As Drawing.Bitmap = CType(GetType(MainForm).GetField("_captureBitmap", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Drawing.Bitmap)
         Assert.Equal(form.GetCaptureArea().ClientSize, capture.Size)
+        ' Mono maps gdi32 to libgdiplus, whose BitBlt copies the window's pixels (SRCCOPY): the capture is not blank.
+        Assert.True(Enumerable.Range(0, capture.Width).Select(Function(x) capture.GetPixel(x, capture.Height \ 2).ToArgb()).Distinct().Count() > 1)
 
         ' The page handler draws the capture at the page's hard margins.
         Using page As New Drawing.Bitmap(capture.Width + 50, capture.Height + 50), g As Drawing.Graphics = Drawing.Graphics.FromImage(page)

@@ -489,6 +489,8 @@ Namespace Infragistics.Win.UltraWinStatusBar
         Public Sub New(key As String)
             Me.Key = key
             ProgressBarInfo = New ProgressBarInfo(Me)
+            ' Mono's finalizer of a hosted control draws on the display, which is gone when the program ends.
+            GC.SuppressFinalize(_bar)
         End Sub
         Friend Sub Attach(strip As StatusStrip)
             _strip = strip
