@@ -14,4 +14,19 @@ Public Class LicenceTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProgramLicenceStepRefusesAtLoadAndAtStart()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Assert.False(form.IsLoadComplete)
+        ' Start checks again and clears the flag; No to its no-user question ends the start there.
+        form.IsLoadComplete = True
+        ProgramHarness.Answer = System.Windows.Forms.DialogResult.No
+        Try
+            form.GetCancelButton().PerformClick()
+        Finally
+            ProgramHarness.Answer = System.Windows.Forms.DialogResult.OK
+        End Try
+        Assert.False(form.IsLoadComplete)
+    End Sub
+
 End Class
