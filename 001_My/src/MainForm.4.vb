@@ -241,7 +241,7 @@ Partial Public Class MainForm
             RefreshPortList()
 
             'Set The Default Entry On Both Comm Selectors
-            GetComPortCombo().SelectedText = StringResolver.ResolveString(-1777003854)
+            GetComPortCombo().SelectedItem = StringResolver.ResolveString(-1777003854)
             GetDeviceComPortCombo().SelectedItem = StringResolver.ResolveString(-1777003854)
 
             Dim keyValid As Boolean = True

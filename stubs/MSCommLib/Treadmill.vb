@@ -13,6 +13,8 @@ Public Class Treadmill
     Public Shared Property SpeedDigits As String = "0000"
     Public Shared Property LeftSpeedDigits As String = "0000"
     Public Shared Property InclineDigits As String = "0000"
+    ''' <summary>The last creep nudge: direction digit then three digits of steps.</summary>
+    Public Shared Property CreepDigits As String = "0000"
     ''' <summary>True while the safety magnet is off: the status reply is then ':' (58).</summary>
     Public Shared Property SafetyStop As Boolean
 
@@ -61,6 +63,7 @@ Public Class Treadmill
                 Case &HA4
                     InclineDigits = Pad(digits)
                 Case &HA7
+                    CreepDigits = Pad(digits)
                     Return Nothing
                 Case &HA6, &HA8, &HAB, &HAD
                 Case &HC0
