@@ -97,9 +97,10 @@ Partial Public NotInheritable Class MainForm
             ' This compares the stored file name with the entered one before it is overwritten.
             ' Changing the order would make this branch never run.
             If _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978275), String.Empty) <> GetFileNameEditor().Text Then
-                DatabaseConnection = StringResolver.ResolveString(-1777008377) & GetFileNameEditor().Text
+                ' The adapters' own form of connection string, under the root the start reads it from.
+                DatabaseConnection = (New Mono.Data.Sqlite.SqliteConnectionStringBuilder With {.DataSource = GetFileNameEditor().Text}).ConnectionString
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978275), GetFileNameEditor().Text)
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1777008282), DatabaseConnection)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_LOCAL_MACHINE, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1777008282), DatabaseConnection)
                 MsgBox(StringResolver.ResolveString(-1776979261), MsgBoxStyle.Exclamation)
                 SkipExitPrompt = True
                 ' Close does not leave this method, so the writes and Apply calls below still run
@@ -152,6 +153,7 @@ Partial Public NotInheritable Class MainForm
                 GetCaption4Editor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978571), String.Empty)
                 GetCaption5Editor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978590), String.Empty)
                 GetModeCombo().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978665), String.Empty)
+                GetNumericEditor3().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978637), String.Empty)
                 Settings.DistanceUnits = GetCaption1Editor().Text
                 Settings.PaceUnits = GetCaption2Editor().Text
                 Settings.VertDistUnits = GetCaption3Editor().Text
@@ -159,7 +161,6 @@ Partial Public NotInheritable Class MainForm
                 Settings.WorkUnits = GetCaption5Editor().Text
                 Settings.SampPerSecUnit = GetNumericEditor3().Text
                 Settings.Metricsystem = GetModeCombo().Text
-                Settings.DefaultDuration = GetPresetCombo().Text
                 GetHeaderEditor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), String.Empty)
                 GetTextEditor1().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), String.Empty)
                 ' This changes the display text of the item that is already selected and does not
@@ -181,6 +182,7 @@ Partial Public NotInheritable Class MainForm
                 GetSeriesCountEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), String.Empty)
                 GetSeriesCountEditor().MaxValue = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), String.Empty)
                 GetPresetCombo().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), String.Empty)
+                Settings.DefaultDuration = GetPresetCombo().Text
                 GetProfileDurationEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), String.Empty)
                 GetHRDurationEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), String.Empty)
 

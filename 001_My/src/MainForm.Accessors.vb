@@ -888,25 +888,25 @@ Partial Public NotInheritable Class MainForm
         Return ComboThird
     End Function
     Friend Function GetSpeedUnitsCombo() As Infragistics.Win.UltraWinEditors.UltraComboEditor
-        Return ComboFourth
+        Return UnitSelector
     End Function
     Friend Function GetWorkUnitsCombo() As Infragistics.Win.UltraWinEditors.UltraComboEditor
         Return ComboFifth
     End Function
-    Friend Function GetCaption1Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption1Editor
+    Friend Function GetCaption1Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboFirst
     End Function
-    Friend Function GetCaption2Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption2Editor
+    Friend Function GetCaption2Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboSecond
     End Function
-    Friend Function GetCaption3Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption3Editor
+    Friend Function GetCaption3Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboThird
     End Function
-    Friend Function GetCaption4Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption4Editor
+    Friend Function GetCaption4Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return UnitSelector
     End Function
-    Friend Function GetCaption5Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption5Editor
+    Friend Function GetCaption5Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboFifth
     End Function
     Friend Function GetNumericEditor3() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
         Return NumericEditor3

@@ -144,11 +144,6 @@ Partial Class MainForm
     Friend WithEvents SeriesCountEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents ModeCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor
     Friend WithEvents UnitSelector As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents Caption1Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption2Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption3Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption4Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption5Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents NumericEditor3 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents RangeEditor2 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents RangeEditor3 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
@@ -380,11 +375,6 @@ Partial Class MainForm
         Me.ComboThird = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
         Me.ComboFourth = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
         Me.ComboFifth = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
-        Me.Caption1Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption2Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption3Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption4Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption5Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.NumericEditor3 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.RangeEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.RangeEditor2 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
@@ -694,6 +684,14 @@ Partial Class MainForm
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003137), StringResolver.ResolveString(-1777003137))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003248), StringResolver.ResolveString(-1777003248))
         Me.ModeCombo.Items.Add(StringResolver.ResolveString(-1776957731), StringResolver.ResolveString(-1776957731))
+        Me.ProfileCombo.SelectedIndex = 0
+        Me.FormatCombo.Items.Add(1, "1")
+        Me.FormatCombo.Items.Add(2, "2")
+        Me.FormatCombo.SelectedIndex = 0
+        Me.UnitCombo.Items.Add(1, "1")
+        Me.UnitCombo.Items.Add(2, "2")
+        Me.UnitCombo.SelectedIndex = 0
+        Me.SeriesCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005050), StringResolver.ResolveString(-1777005050))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005015), StringResolver.ResolveString(-1777005015))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777004584), StringResolver.ResolveString(-1777004584))
@@ -701,10 +699,6 @@ Partial Class MainForm
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1777004575), StringResolver.ResolveString(-1777004575))
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1777004803), StringResolver.ResolveString(-1777004803))
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1776979354), StringResolver.ResolveString(-1776979354))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004555), StringResolver.ResolveString(-1777004555))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004575), StringResolver.ResolveString(-1777004575))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004803), StringResolver.ResolveString(-1777004803))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1776979354), StringResolver.ResolveString(-1776979354))
         Me.ConnectButton.Text = StringResolver.ResolveString(-1776992528)
         Me.ForwardCreepButton.Text = StringResolver.ResolveString(-1776992619)
         Me.ReverseCreepButton.Text = StringResolver.ResolveString(-1776992561)
@@ -921,13 +915,7 @@ Partial Class MainForm
         pSettings.Controls.Add(Me.ComboFirst)
         pSettings.Controls.Add(Me.ComboSecond)
         pSettings.Controls.Add(Me.ComboThird)
-        pSettings.Controls.Add(Me.ComboFourth)
         pSettings.Controls.Add(Me.ComboFifth)
-        pSettings.Controls.Add(Me.Caption1Editor)
-        pSettings.Controls.Add(Me.Caption2Editor)
-        pSettings.Controls.Add(Me.Caption3Editor)
-        pSettings.Controls.Add(Me.Caption4Editor)
-        pSettings.Controls.Add(Me.Caption5Editor)
         pSettings.Controls.Add(Me.NumericEditor3)
         pSettings.Controls.Add(Me.RangeEditor)
         pSettings.Controls.Add(Me.RangeEditor2)
@@ -1224,6 +1212,7 @@ Partial Class MainForm
         AddHandler Me.ForwardCreepButton.Click, AddressOf SendForwardCreep
         AddHandler Me.ReverseCreepButton.Click, AddressOf SendReverseCreep
         AddHandler Me.KeyDown, Sub(sender, e) ProcessKeyDown(e.KeyCode)
+        Me.UnitSelector.SelectedIndex = 0
         Me.ResumeLayout(False)
     End Sub
 End Class

@@ -13,12 +13,24 @@ Friend Structure UnitSettings
     Public WorkUnits As String
     Public SampPerSecUnit As String
     Public Metricsystem As String
-    Public DefaultDuration As String
     Public PowerUnit As String
     Public TimeUnit As String
     Public TemperatureUnit As String
     Public ForceUnit As String
     Public Mode As String
+
+    Private _defaultDuration As String
+
+    ''' <summary>The gauge range preset (the model combo's text). Empty, not Nothing, until a settings
+    ''' load or save sets it: the chart axis minimum reads it with Contains.</summary>
+    Public Property DefaultDuration As String
+        Get
+            Return If(_defaultDuration, String.Empty)
+        End Get
+        Set(value As String)
+            _defaultDuration = value
+        End Set
+    End Property
 
     ''' <summary>The gauge range preset under its other name: DefaultDuration.</summary>
     Public ReadOnly Property GaugeRange As String

@@ -70,6 +70,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Implements ISupportInitialize
         Protected ReadOnly Inner As Control
         Private _autoSize As Boolean = True
+        Private _inEditMode As Boolean
         Public ReadOnly Property ButtonsLeft As EditorButtonsCollection
         Public ReadOnly Property ButtonsRight As EditorButtonsCollection
         Public ReadOnly Property Editor As EmbeddableEditorBase
@@ -88,7 +89,11 @@ Namespace Infragistics.Win.UltraWinEditors
             inner.Dock = DockStyle.Fill
             Controls.Add(inner)
             Size = New Size(120, inner.Height)
-            AddHandler inner.Enter, Sub() RaiseEvent AfterEnterEditMode(Me, EventArgs.Empty)
+            AddHandler inner.Enter, Sub()
+                                        _inEditMode = True
+                                        RaiseEvent AfterEnterEditMode(Me, EventArgs.Empty)
+                                    End Sub
+            AddHandler inner.Leave, Sub() _inEditMode = False
             AddHandler inner.KeyDown, Sub(s, e) OnKeyDown(e)
             AddHandler inner.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler inner.KeyPress, Sub(s, e) OnKeyPress(e)
@@ -106,6 +111,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Friend Sub AttachButton(button As EditorButtonBase, side As DockStyle)
             button.Editor = Editor
             button.Button.Dock = side
+            AddHandler button.Button.MouseDown, Sub() Inner.Focus()
             AddHandler button.Button.Click, Sub() RaiseEvent EditorButtonClick(Me, New EditorButtonEventArgs(button))
             Controls.Add(button.Button)
             Inner.BringToFront()
@@ -129,9 +135,10 @@ Namespace Infragistics.Win.UltraWinEditors
                 _autoSize = value
             End Set
         End Property
+        ''' <summary>From entering the editor (a click on it or on its buttons) until focus leaves it for another control of the form.</summary>
         Public ReadOnly Property IsInEditMode As Boolean
             Get
-                Return Inner.ContainsFocus
+                Return _inEditMode
             End Get
         End Property
         Public MustOverride Sub SelectAll()
