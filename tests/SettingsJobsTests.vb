@@ -160,6 +160,8 @@ Public Class SettingsJobsTests
         Dim report As PerformanceTrainerProDBDataSet.ReportsRow = form.GetDatasetSource().GetExercisesTable()(0)
         Assert.Equal(StringResolver.ResolveString(-1776979241) & "/tmp/head.png", report.HeaderPath)
         Assert.Equal(StringResolver.ResolveString(-1776979241) & "/tmp/foot.png", report.FooterPath)
+        ' The report is handed the settings source, which shows this row.
+        Assert.Same(report, DirectCast(form.GetSettingsSource().Current, Data.DataRowView).Row)
         Assert.Equal("/tmp/foot.png", Stored(Registry.CurrentUser, -1776977578))
     End Sub
 

@@ -692,6 +692,7 @@ Partial Class MainForm
         Me.UnitCombo.Items.Add(2, "2")
         Me.UnitCombo.SelectedIndex = 0
         Me.SeriesCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.WriterSource.DataSource = Me.SelectedRecord.GetExercisesTable()
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005050), StringResolver.ResolveString(-1777005050))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005015), StringResolver.ResolveString(-1777005015))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777004584), StringResolver.ResolveString(-1777004584))
