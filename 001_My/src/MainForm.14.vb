@@ -54,7 +54,7 @@ Partial Public NotInheritable Class MainForm
             ' values are not saved.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960034), DisplayFlags.ShowSeries1.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960481), DisplayFlags.ShowSeries2.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960466), DisplayFlags.ShowSeries3.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1777002249), DisplayFlags.ShowSeries3.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960022), DisplayFlags.ShowSeries4.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960049), DisplayFlags.ShowSeries5.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977781), StringResolver.ResolveString(-1776960501), DisplayFlags.ShowSeries6.ToString())
@@ -85,11 +85,11 @@ Partial Public NotInheritable Class MainForm
             ' editor values above and below.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994703), GetOutputCheck1().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994716), GetOutputCheck2().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994741), GetOutputCheck3().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978076), GetOutputCheck3().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994604), GetOutputCheck4().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994011), GetOutputCheck5().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994640), GetOutputCheck6().Checked.ToString())
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978500), GetOutputCheck7().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978154), GetOutputCheck5().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978114), GetOutputCheck6().Checked.ToString())
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978140), GetOutputCheck7().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994783), GetOutputCheck8().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994431), GetOutputLevelEditor().Value.ToString())
 

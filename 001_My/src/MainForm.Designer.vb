@@ -693,6 +693,11 @@ Partial Class MainForm
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003174), StringResolver.ResolveString(-1777003174))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003137), StringResolver.ResolveString(-1777003137))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003248), StringResolver.ResolveString(-1777003248))
+        Me.ProfileCombo.SelectedIndex = 0
+        Me.FormatCombo.Items.Add(String.Empty)
+        Me.FormatCombo.SelectedIndex = 0
+        Me.UnitCombo.Items.Add(String.Empty)
+        Me.UnitCombo.SelectedIndex = 0
         Me.ModeCombo.Items.Add(StringResolver.ResolveString(-1776957731), StringResolver.ResolveString(-1776957731))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005050), StringResolver.ResolveString(-1777005050))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005015), StringResolver.ResolveString(-1777005015))

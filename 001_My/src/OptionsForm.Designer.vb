@@ -16,6 +16,7 @@ Partial Class OptionsForm
         Me.SettingsPanel.Controls.Add(Me.FirstOptionCheck)
         Me.SettingsPanel.Controls.Add(Me.SecondOptionCheck)
         Me.SettingsPanel.Location = New System.Drawing.Point(12, 12)
+        Me.SettingsPanel.Tag = String.Empty
         Me.SettingsPanel.Size = New System.Drawing.Size(264, 78)
         Me.OkButton.Location = New System.Drawing.Point(201, 100)
         Me.OkButton.Size = New System.Drawing.Size(75, 23)
