@@ -564,6 +564,7 @@ Partial Class MainForm
         Me.ContentPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NavigationBar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MainTabs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.HelpProvider.HelpNamespace = "App.htm"
         Me.CloseButton.Text = StringResolver.ResolveString(-1776958470)
         Me.NavigationTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -778,7 +779,6 @@ Partial Class MainForm
         Dim sHRp As New System.Windows.Forms.FlowLayoutPanel()
         sHRp.AutoSize = True
         sHR.Controls.Add(sHRp)
-        pRun.Controls.Add(Me.CloseButton)
         pRun.Controls.Add(Me.SecondaryTabs)
         pRun.Controls.Add(Me.LevelGauge)
         pRun.Controls.Add(Me.NeedleGauge)
@@ -983,6 +983,9 @@ Partial Class MainForm
         Me.UnitsGroup.Controls.Add(Me.EnglishUnitsOption)
         Me.NavPanel.Controls.Add(Me.NavigationBar)
         Me.ContentPanel.Controls.Add(Me.MainTabs)
+        Me.CloseButton.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CloseButton.Visible = False
+        Me.ContentPanel.Controls.Add(Me.CloseButton)
         Me.OptionsGroup.Size = New System.Drawing.Size(200, 72)
         '
         'NavigationBar: users, workouts, the content groups and the shortcuts

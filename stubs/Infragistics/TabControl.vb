@@ -173,6 +173,7 @@ Namespace Infragistics.Win.UltraWinTabControl
             Controls.Add(_strip)
             AddHandler _strip.Selecting, AddressOf StripSelecting
             AddHandler _strip.SelectedIndexChanged, Sub() Sync()
+            AddHandler _strip.PreviewKeyDown, Sub(s, e) OnPreviewKeyDown(e)
         End Sub
 
         Private Function TabOf(page As TabPage) As UltraTab

@@ -1,0 +1,158 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>The window jobs: the layout saved at exit and restored at the next start, the exit
+''' prompt, panel navigation, help, and the options dialog.</summary>
+Public Class WindowJobsTests
+
+    Private Shared Function Id(ByVal value As Integer) As String
+        Return StringResolver.ResolveString(value)
+    End Function
+
+    ''' <summary>Clicks the toolbar tool shown with this key, as a user would.</summary>
+    Private Shared Sub ClickTool(ByVal form As Form, ByVal key As String)
+        Dim strips As New List(Of ToolStrip)
+        Dim look As Action(Of Control) = Sub(c)
+                                             If TypeOf c Is ToolStrip Then strips.Add(DirectCast(c, ToolStrip))
+                                             For Each child As Control In c.Controls
+                                                 look(child)
+                                             Next
+                                         End Sub
+        look(form)
+        strips.SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = key).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Closes the main window answering the exit prompt with Yes, then starts the program again.</summary>
+    Private Shared Function Restart(ByVal form As MainForm, ByVal beforeStart As Action) As MainForm
+        ProgramHarness.Answer = DialogResult.Yes
+        Try
+            form.Close()
+            Application.DoEvents()
+            Assert.True(form.IsDisposed)
+            beforeStart()
+            Return ProgramHarness.StartMainForm()
+        Finally
+            ProgramHarness.Answer = DialogResult.OK
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub LayoutChangedAndSavedAtExitComesBackAtTheNextStart()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim options As OptionsForm = AppContext.GetForms().GetCommanderForm()
+        Dim expanded As Boolean = Not form.GetSecondaryExplorerBar().Groups(Id(-1776997788)).Expanded
+        Dim optionChecked As Boolean = Not options.GetFirstOptionCheck().Checked
+        Dim seriesChecked As Boolean = Not form.GetSeriesCheckBox3().Checked
+        Dim flag As Boolean = Not form.DisplayFlags.ShowSeries3
+        ' The user's changes: an explorer group, the options dialog, a series check, a chart flag.
+        form.GetSecondaryExplorerBar().Groups(Id(-1776997788)).Expanded = expanded
+        ProgramHarness.FillIn = Sub(dialog) If dialog Is options Then options.GetFirstOptionCheck().Checked = optionChecked
+        Try
+            ClickTool(form, Id(-1776959106))
+        Finally
+            ProgramHarness.FillIn = Nothing
+        End Try
+        form.GetSeriesCheckBox3().Checked = seriesChecked
+        form.DisplayFlags.ShowSeries3 = flag
+
+        ' The options form outlives the main window here; a new process would start it unchecked.
+        form = Restart(form, Sub() options.GetFirstOptionCheck().Checked = Not optionChecked)
+
+        Assert.Equal(expanded, form.GetSecondaryExplorerBar().Groups(Id(-1776997788)).Expanded)
+        Assert.Equal(optionChecked, options.GetFirstOptionCheck().Checked)
+        Assert.Equal(seriesChecked, form.GetSeriesCheckBox3().Checked)
+        Assert.Equal(flag, form.DisplayFlags.ShowSeries3)
+    End Sub
+
+    <Fact>
+    Public Sub AMissingLayoutValueAtStartRewritesTheDefaults()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim key As String = Id(-1776977781)
+        Dim shown As Boolean = False
+        form = Restart(form, Sub()
+                                 Using flags As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key, True)
+                                     flags.DeleteValue(Id(-1776960034))
+                                 End Using
+                                 ProgramHarness.FillIn = Sub(dialog) shown = shown OrElse TypeOf dialog IsNot MessageDialog
+                             End Sub)
+        ProgramHarness.FillIn = Nothing
+        ' The load failed on the missing value, said so, and the defaults were written again.
+        Assert.True(shown)
+        Assert.Equal(form.DisplayFlags.ShowSeries1.ToString(), Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key).GetValue(Id(-1776960034)))
+    End Sub
+
+    <Fact>
+    Public Sub ExitPromptAnsweredNoKeepsTheWindowOpen()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        ProgramHarness.Answer = DialogResult.No
+        Try
+            form.Close()
+            Application.DoEvents()
+        Finally
+            ProgramHarness.Answer = DialogResult.OK
+        End Try
+        Assert.False(form.IsDisposed)
+        Assert.True(form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub NavigationGroupSelectsItsTabAndTheCloseButtonHidesBoth()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim charts As String = Id(-1777001176)
+        Try
+            form.GetNavigationBar().ActiveGroup = form.GetNavigationBar().Groups(charts)
+            Assert.Equal(charts, form.GetContentTabControl().SelectedTab.Key)
+            Assert.True(form.GetMoreTabsButton().Visible)
+
+            form.GetMoreTabsButton().PerformClick()
+
+            Assert.False(form.GetContentTabControl().Tabs(charts).Visible)
+            Assert.False(form.GetNavigationBar().Groups(charts).Visible)
+        Finally
+            form.GetContentTabControl().Tabs(charts).Visible = True
+            form.GetNavigationBar().Groups(charts).Visible = True
+            form.GetContentTabControl().Tabs(Id(-1776958470)).Selected = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HelpToolOpensTheHelpFileShippedWithTheProgram()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        ' Mono opens help with the program named by MONO_HELP_VIEWER: here one that notes the file.
+        Dim record As String = IO.Path.GetTempFileName()
+        Dim viewer As String = record & ".sh"
+        IO.File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > " & record & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & viewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
+        Try
+            ClickTool(form, Id(-1776959065))
+            For wait As Integer = 1 To 50
+                If New IO.FileInfo(record).Length > 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+        Dim opened As String = IO.File.ReadAllText(record).Trim()
+        Assert.Equal(form.GetHelpProvider().HelpNamespace, opened)
+        Assert.True(IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, opened)))
+        IO.File.Delete(record)
+        IO.File.Delete(viewer)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsToolOpensTheOptionsDialog()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim opened As Form = Nothing
+        ProgramHarness.FillIn = Sub(dialog) opened = dialog
+        Try
+            ClickTool(form, Id(-1776959106))
+        Finally
+            ProgramHarness.FillIn = Nothing
+        End Try
+        ' The dialog the tool opens is the form whose check boxes the layout saves and loads.
+        Assert.Same(AppContext.GetForms().GetCommanderForm(), opened)
+        Assert.False(opened.Visible)
+    End Sub
+End Class
