@@ -554,6 +554,7 @@ Partial Class MainForm
         Me.ContentPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NavigationBar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MainTabs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.HelpProvider.HelpNamespace = "App.htm"
         Me.CloseButton.Text = StringResolver.ResolveString(-1776958470)
         Me.NavigationTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -683,6 +684,11 @@ Partial Class MainForm
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003174), StringResolver.ResolveString(-1777003174))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003137), StringResolver.ResolveString(-1777003137))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003248), StringResolver.ResolveString(-1777003248))
+        Me.ProfileCombo.SelectedIndex = 0
+        Me.FormatCombo.Items.Add(String.Empty)
+        Me.FormatCombo.SelectedIndex = 0
+        Me.UnitCombo.Items.Add(String.Empty)
+        Me.UnitCombo.SelectedIndex = 0
         Me.ModeCombo.Items.Add(StringResolver.ResolveString(-1776957731), StringResolver.ResolveString(-1776957731))
         Me.ProfileCombo.SelectedIndex = 0
         Me.FormatCombo.Items.Add(1, "1")
@@ -768,7 +774,6 @@ Partial Class MainForm
         Dim sHRp As New System.Windows.Forms.FlowLayoutPanel()
         sHRp.AutoSize = True
         sHR.Controls.Add(sHRp)
-        pRun.Controls.Add(Me.CloseButton)
         pRun.Controls.Add(Me.SecondaryTabs)
         pRun.Controls.Add(Me.LevelGauge)
         pRun.Controls.Add(Me.NeedleGauge)
@@ -967,6 +972,9 @@ Partial Class MainForm
         Me.UnitsGroup.Controls.Add(Me.EnglishUnitsOption)
         Me.NavPanel.Controls.Add(Me.NavigationBar)
         Me.ContentPanel.Controls.Add(Me.MainTabs)
+        Me.CloseButton.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CloseButton.Visible = False
+        Me.ContentPanel.Controls.Add(Me.CloseButton)
         Me.OptionsGroup.Size = New System.Drawing.Size(200, 72)
         '
         'NavigationBar: users, workouts, the content groups and the shortcuts
