@@ -17,11 +17,20 @@ Friend Module ProgramHarness
         If Not form.Visible Then
             IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PerformanceTrainerProDB.mdb"))
             Closer.Start()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf DisposeForms
             form.Show()
         End If
         Application.DoEvents()
         Return form
     End Function
+
+    ''' <summary>Mono's forms crash in their finalizers once the display is gone: dispose them first.</summary>
+    Private Sub DisposeForms(ByVal sender As Object, ByVal e As EventArgs)
+        Closer.Stop()
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            open.Dispose()
+        Next
+    End Sub
 
     Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
