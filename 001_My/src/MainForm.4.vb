@@ -115,9 +115,9 @@ Partial Public Class MainForm
                 End If
         End Select
 
-        ' The function keys above work even while paused or locked. IsPaused and InputLocked only
+        ' The function keys above work even while paused or locked. _isPaused and InputLocked only
         ' suppress the typed-input capture below.
-        If Not (IsPaused Or InputLocked) Then
+        If Not (_isPaused Or InputLocked) Then
             Select Case e
                 Case Keys.ShiftKey, Keys.LShiftKey, Keys.RShiftKey
                     IsCollectingInput = False
@@ -143,8 +143,9 @@ Partial Public Class MainForm
 
             End Select
             If IsCollectingInput = True Then
-                ' This appends the converter's name for the key, not the typed character.
-                InputBuffer += keyConverter.ConvertToString(e)
+                ' This appends the key's character: a digit or a capital letter for the keys a card
+                ' reader sends (Mono's KeysConverter names a digit key "D1" where .NET names it "1").
+                InputBuffer += ChrW(e)
             End If
 
         End If

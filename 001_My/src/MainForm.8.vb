@@ -324,23 +324,22 @@ Partial Public NotInheritable Class MainForm
         Dim table As PerformanceTrainerProDBDataSet.UsersDataTable
         Try
             ' Text after the first separator is taken as the first name, and text before it as the
-            ' last name. If the separator is absent, IndexOf gives -1. Substring(0) then yields
-            ' the whole string, but Remove(-1) throws, so the catch logs it and nothing is
-            ' selected.
-            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776976576)) + 1).Trim()
-            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776976576))).Trim()
+            ' last name. If the separator is absent, Remove(-1) throws, so the catch logs it and
+            ' nothing is selected.
+            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776957921)) + StringResolver.ResolveString(-1776957921).Length).Trim()
+            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776957921))).Trim()
             table = Me.GetDeviceProfile().GetDataByName(firstName, lastName)
             ' With no match, the status text and _userId keep their previous values.
             If table.Rows.Count = 0 Then
                 Exit Sub
             End If
             ' Only the first row of several with the same name is used.
-            row = CType(table.Rows(0), PerformanceTrainerProDBDataSet.UsersRow)
+            row = Me.GetDatasetSource().GetUsersTable().FindByUserID(CType(table.Rows(0), PerformanceTrainerProDBDataSet.UsersRow).UsersID)
             ' Panel 0 holds a prefix followed by the name. GetUserName and FindUserId read the
             ' name back from after a marker in this text.
             Me.GetStatusBar().Panels(0).Text = StringResolver.ResolveString(-1776976549) & userName
             _userId = row.UsersID
-            row.LastLoggedIn = Format(Now, StringResolver.ResolveString(-1776957838))
+            row.LastLoggedIn = Format(Now)
             Me.GetLastLoginLabel().Text = row.LastLoggedIn
             Me.GetWeightEditor().Value = row.Weight
             Me.GetUsersBindingSource().EndEdit()
@@ -400,10 +399,10 @@ Partial Public NotInheritable Class MainForm
             End If
             ' Only the first matching row is used; any further rows with the same code are
             ' ignored.
-            user = CType(users.Rows(0), PerformanceTrainerProDBDataSet.UsersRow)
+            user = Me.GetDatasetSource().GetUsersTable().FindByUserID(CType(users.Rows(0), PerformanceTrainerProDBDataSet.UsersRow).UsersID)
             Me.GetStatusBar().Panels(0).Text = StringResolver.ResolveString(-1776976549) & user.LastName & StringResolver.ResolveString(-1776957921) & user.FirstName
             ' LastLoggedIn is stored as a formatted string, not a DateTime.
-            user.LastLoggedIn = Format(Now, StringResolver.ResolveString(-1776957838))
+            user.LastLoggedIn = Format(Now)
             _userId = user.UsersID
             Me.GetLastLoginLabel().Text = user.LastLoggedIn
             Me.GetWeightEditor().Value = user.Weight
@@ -426,9 +425,8 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetUserName() As String
         Dim userName As String
         Try
-            ' When the marker is absent, IndexOf returns -1, and adding 1 gives 0. The whole panel
-            ' text is then returned, trimmed.
-            userName = Me.GetStatusBar().Panels(0).Text.Substring(Me.GetStatusBar().Panels(0).Text.IndexOf(StringResolver.ResolveString(-1776976627)) + 1).Trim()
+            ' A panel text shorter than the prefix throws, and the fallback string is returned.
+            userName = Me.GetStatusBar().Panels(0).Text.Substring(StringResolver.ResolveString(-1776976549).Length).Trim()
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
             userName = StringResolver.ResolveString(-1776956206)
@@ -442,16 +440,16 @@ Partial Public NotInheritable Class MainForm
         ' FindRows matches the key array by position against the sort columns. The sort string
         ' must therefore list the last-name column before the first-name column, to agree with the
         ' {lastName, firstName} key built below.
-        Dim view As New DataView(Me.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776957721), DataViewRowState.CurrentRows)
+        Dim view As New DataView(Me.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
         Try
-            userName = Me.GetStatusBar().Panels(0).Text.Substring(Me.GetStatusBar().Panels(0).Text.IndexOf(StringResolver.ResolveString(-1776976627)) + 1).Trim()
+            userName = Me.GetStatusBar().Panels(0).Text.Substring(StringResolver.ResolveString(-1776976549).Length).Trim()
             ' Exit Function returns 0, the default for Integer, which also means no user.
             ' ResetSelection uses the same value.
             If userName = String.Empty Then
                 Exit Function
             End If
-            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776976576)) + 1).Trim()
-            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776976576))).Trim()
+            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776957921)) + StringResolver.ResolveString(-1776957921).Length).Trim()
+            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776957921))).Trim()
             rows = view.FindRows(New Object() {lastName, firstName})
             ' An unmatched name returns 0, the same as no selection.
             If rows.Length = 0 Then

@@ -1219,6 +1219,8 @@ Partial Class MainForm
         AddHandler Me.ThresholdEditor.ValueChanged, AddressOf ClearChartSeries
         AddHandler Me.TimeEditor.ValueChanged, AddressOf OnRecorderTableValueChanged
         AddHandler Me.SampleTimer.Elapsed, AddressOf OnTimerElapsed
+        AddHandler Me.ImportWorker.DoWork, Sub(sender, e) e.Result = e.Argument
+        AddHandler Me.ImportWorker.RunWorkerCompleted, Sub(sender, e) ProcessUserEntry(CStr(e.Result))
         AddHandler Me.ConnectButton.Click, AddressOf ScanSerialPorts
         AddHandler Me.ComPortCombo.ValueChanged, AddressOf ValidatePortSelection
         AddHandler Me.ForwardCreepButton.Click, AddressOf SendForwardCreep

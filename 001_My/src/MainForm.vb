@@ -396,7 +396,7 @@ Partial Public NotInheritable Class MainForm
     Public InputLocked As Boolean = False
     ''' <summary>
     ''' IsPaused and _isPaused are separate fields, because VB name matching ignores case but not
-    ''' the underscore; writing one leaves the other unchanged.
+    ''' the underscore; pause and the typed-input capture both use _isPaused.
     ''' </summary>
     Public IsPaused As Boolean
     Public IsConnected As Boolean = False

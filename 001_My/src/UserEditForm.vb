@@ -76,7 +76,7 @@ Public NotInheritable Class UserEditForm
     Private Sub UpdateUser()
 
         Try
-            Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
+            Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
 
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
 
@@ -142,10 +142,10 @@ Public NotInheritable Class UserEditForm
     Private Sub AddUser()
 
         Dim row As PerformanceTrainerProDBDataSet.UsersRow
-        Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "UserId", DataViewRowState.CurrentRows)
+        Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
 
 
-        Dim check_id As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, "IdentificationNumber", DataViewRowState.CurrentRows)
+        Dim check_id As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969728), DataViewRowState.CurrentRows)
 
         Try
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
