@@ -233,7 +233,7 @@ Partial Public Class MainForm
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969708)))
-            view.RowFilter = StringResolver.ResolveString(-1776979483) & id
+            view.RowFilter = "[" & StringResolver.ResolveString(-1776961199) & "] = " & id
             If view.Count = 0 Then Return Nothing
             Return view(0).Row.GetChildRows(StringResolver.ResolveString(-1776969125))
         Catch ex As Exception
@@ -275,7 +275,7 @@ Partial Public Class MainForm
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969708)))
-            view.RowFilter = StringResolver.ResolveString(-1776979483) & id
+            view.RowFilter = "[" & StringResolver.ResolveString(-1776961199) & "] = " & id
             If view.Count = 0 Then Return Nothing
             Return view(0).Row.GetChildRows(StringResolver.ResolveString(-1776961974))
         Catch ex As Exception

@@ -1113,6 +1113,7 @@ Partial Class MainForm
         AddHandler Me.NavigationTree.MouseDown, AddressOf HandleLevel2MouseDown
         AddHandler Me.NavigationTree.AfterSelect, AddressOf ShowSelectedNodeDetails
         AddHandler Me.NavigationTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
+        AddHandler Me.NavigationTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
         AddHandler Me.NavigationTree.MouseDoubleClick, AddressOf HandleTreeSelection
         AddHandler Me.NavigationTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
         AddHandler Me.NavigationTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
