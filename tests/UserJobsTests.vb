@@ -87,10 +87,11 @@ Public Class UserJobsTests
     End Sub
 
     <Fact>
-    Public Sub AddUserRefusesANameAlreadyThere()
-        AddUser("Sam", "Twice", "")
+    Public Sub AddUserRefusesANameOrCodeAlreadyThere()
+        AddUser("Sam", "Twice", "S9")
         Dim count As Integer = form.GetDatasetSource().GetUsersTable().Rows.Count
         AddUser("Sam", "Twice", "")
+        Assert.Null(AddUser("Tom", "Twice", "S9"))
         Assert.Equal(count, form.GetDatasetSource().GetUsersTable().Rows.Count)
     End Sub
 
