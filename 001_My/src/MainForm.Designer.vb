@@ -1110,6 +1110,7 @@ Partial Class MainForm
         AddHandler Me.NavigationTree.MouseDown, AddressOf HandleLevel2MouseDown
         AddHandler Me.NavigationTree.AfterSelect, AddressOf ShowSelectedNodeDetails
         AddHandler Me.NavigationTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
+        AddHandler Me.NavigationTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
         AddHandler Me.NavigationTree.MouseDoubleClick, AddressOf HandleTreeSelection
         AddHandler Me.NavigationTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
         AddHandler Me.NavigationTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
@@ -1216,6 +1217,8 @@ Partial Class MainForm
         AddHandler Me.ThresholdEditor.ValueChanged, AddressOf ClearChartSeries
         AddHandler Me.TimeEditor.ValueChanged, AddressOf OnRecorderTableValueChanged
         AddHandler Me.SampleTimer.Elapsed, AddressOf OnTimerElapsed
+        AddHandler Me.ImportWorker.DoWork, Sub(sender, e) e.Result = e.Argument
+        AddHandler Me.ImportWorker.RunWorkerCompleted, Sub(sender, e) ProcessUserEntry(CStr(e.Result))
         AddHandler Me.ConnectButton.Click, AddressOf ScanSerialPorts
         AddHandler Me.ComPortCombo.ValueChanged, AddressOf ValidatePortSelection
         AddHandler Me.ForwardCreepButton.Click, AddressOf SendForwardCreep
