@@ -313,17 +313,15 @@ Partial Public NotInheritable Class MainForm
             ReDim _inclineProfile(stagesView.Count - 1)
             ReDim _intervalDistances(stagesView.Count - 1)
 
-            ' Format rounds each value to its pattern and the string is converted back to Double,
-            ' so the arrays hold rounded values.
             For pointIndex = 0 To stagesView.Count - 1
 
                 Dim rstRow As DataRow = stagesView(pointIndex).Row
 
                 'Reading all the test points into appropriate arrays
-                _intervalSeconds(pointIndex) = Format(rstRow(StringResolver.ResolveString(-1776969187)), StringResolver.ResolveString(-1776995208))
-                _intervalSpeeds(pointIndex) = Format(rstRow(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633))
-                _inclineProfile(pointIndex) = Format(rstRow(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633))
-                _intervalDistances(pointIndex) = Format(CSng(rstRow(StringResolver.ResolveString(-1776969171))), StringResolver.ResolveString(-1777001431))
+                _intervalSeconds(pointIndex) = rstRow(StringResolver.ResolveString(-1776969187))
+                _intervalSpeeds(pointIndex) = rstRow(StringResolver.ResolveString(-1776969205))
+                _inclineProfile(pointIndex) = rstRow(StringResolver.ResolveString(-1776969160))
+                _intervalDistances(pointIndex) = CSng(rstRow(StringResolver.ResolveString(-1776969171)))
                 stageNumbers(pointIndex) = pointIndex + 1
             Next pointIndex
 
@@ -350,9 +348,7 @@ Partial Public NotInheritable Class MainForm
 
             _totalDistance = 0
             For pointIndex = 0 To UBound(_intervalDistances)
-                ' The total is rounded to the format after each addition, so rounding builds up
-                ' per stage.
-                _totalDistance = Format(_totalDistance + _intervalDistances(pointIndex), StringResolver.ResolveString(-1777001431))
+                _totalDistance = _totalDistance + _intervalDistances(pointIndex)
             Next
 
             ' Each stage needs two points, one where it starts and one where it ends, so there are
@@ -403,8 +399,8 @@ Partial Public NotInheritable Class MainForm
             ' pointIndex is still 0 here, so this is the first stage's row.
             Dim firstRow As DataRow = stagesView(pointIndex).Row
 
-            speedPoints(pointIndex) = Format(firstRow.Item(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633))
-            inclinePoints(pointIndex) = Format(firstRow.Item(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633))
+            speedPoints(pointIndex) = firstRow.Item(StringResolver.ResolveString(-1776969205))
+            inclinePoints(pointIndex) = firstRow.Item(StringResolver.ResolveString(-1776969160))
 
             For Each Row As DataRowView In stagesView
                 ' Stage 0 skips its start point because point 0 is already set at x = 0 with the
@@ -419,8 +415,8 @@ Partial Public NotInheritable Class MainForm
                         Else
                             distancePoints(pointIndex) = distancePoints(pointIndex - 1)
                         End If
-                        speedPoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633))
-                        inclinePoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633))
+                        speedPoints(pointIndex) = Row(StringResolver.ResolveString(-1776969205))
+                        inclinePoints(pointIndex) = Row(StringResolver.ResolveString(-1776969160))
                         stagePoints(pointIndex) = stageIndex + 1
                     Else
                         If _isLoaded Then
@@ -428,8 +424,8 @@ Partial Public NotInheritable Class MainForm
                         Else
                             distancePoints(pointIndex) = Me.SumDistanceUpTo(stageIndex + 1)
                         End If
-                        speedPoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633))
-                        inclinePoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633))
+                        speedPoints(pointIndex) = Row(StringResolver.ResolveString(-1776969205))
+                        inclinePoints(pointIndex) = Row(StringResolver.ResolveString(-1776969160))
                         stagePoints(pointIndex) = stageIndex + 1
                     End If
                 End If
@@ -442,8 +438,8 @@ Partial Public NotInheritable Class MainForm
                     distancePoints(pointIndex) = Me.SumDistanceUpTo(stageIndex + 1)
                 End If
 
-                speedPoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633))
-                inclinePoints(pointIndex) = Format(Row(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633))
+                speedPoints(pointIndex) = Row(StringResolver.ResolveString(-1776969205))
+                inclinePoints(pointIndex) = Row(StringResolver.ResolveString(-1776969160))
                 stagePoints(pointIndex) = stageIndex + 1
                 pointIndex = pointIndex + 1
                 stageIndex = stageIndex + 1

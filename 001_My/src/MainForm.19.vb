@@ -298,7 +298,7 @@ Partial Public Class MainForm
 
             Dim view As DataView
             view = New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969140)))
-            view.RowFilter = StringResolver.ResolveString(-1776979523) & id
+            view.RowFilter = "[" & GetDatasetSource.GetResultsDetailsTable.WorkoutIdColumn.ColumnName & "] = " & id
             view.Sort = StringResolver.ResolveString(-1776969109)
 
             If view.Count = 0 Then Return Nothing
@@ -319,7 +319,7 @@ Partial Public Class MainForm
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776970779)))
-            view.RowFilter = StringResolver.ResolveString(-1776979538) & id
+            view.RowFilter = "[" & GetDatasetSource.GetSettingsTable.GetKeyColumn.ColumnName & "] = " & id
             If view.Count = 0 Then Return Nothing
             Return view(0).Row.GetChildRows(StringResolver.ResolveString(-1776961875))
         Catch ex As Exception
@@ -360,10 +360,10 @@ Partial Public Class MainForm
     Private Sub AddListRow()
         Try
             Dim item As New ListViewItem(Format(DragListView.Items.Count + 1, StringResolver.ResolveString(-1776979630)))
-            item.SubItems.Add(StringResolver.ResolveString(-1776995613))
-            item.SubItems.Add(StringResolver.ResolveString(-1776996633))
-            item.SubItems.Add(StringResolver.ResolveString(-1776996633))
-            item.SubItems.Add(StringResolver.ResolveString(-1777001431))
+            item.SubItems.Add(TimeSpan.Zero.ToString())
+            item.SubItems.Add(CStr(0))
+            item.SubItems.Add(CStr(0))
+            item.SubItems.Add(CStr(0))
             '-- Add the item... --
             DragListView.Items.Add(item)
             DragListView.Items(DragListView.Items.Count - 1).Selected = True
@@ -401,10 +401,10 @@ Partial Public Class MainForm
                 row = view(index).Row
                 '-- Show the value... --
                 item = New ListViewItem(Format(row(StringResolver.ResolveString(-1776969109)), StringResolver.ResolveString(-1776979630)))
-                item.SubItems.Add(FormatSecondsAsTime(row(StringResolver.ResolveString(-1776969187))))
-                item.SubItems.Add(Format(row(StringResolver.ResolveString(-1776969205)), StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(row(StringResolver.ResolveString(-1776969160)), StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(CSng(row(StringResolver.ResolveString(-1776969171))), StringResolver.ResolveString(-1777001431)))
+                item.SubItems.Add(TimeSpan.FromSeconds(CLng(row(StringResolver.ResolveString(-1776969187)))).ToString())
+                item.SubItems.Add(CStr(row(StringResolver.ResolveString(-1776969205))))
+                item.SubItems.Add(CStr(row(StringResolver.ResolveString(-1776969160))))
+                item.SubItems.Add(CStr(CSng(row(StringResolver.ResolveString(-1776969171)))))
                 DragListView.Items.Add(item)
                 '-- Clean Up... --
                 item = Nothing
@@ -450,9 +450,9 @@ Partial Public Class MainForm
             For index = 0 To count - 1
                 item = New ListViewItem(Format(index + 1, StringResolver.ResolveString(-1776979630)))
                 item.SubItems.Add(values(index).fld_name)
-                item.SubItems.Add(Format(values(index).fld_inten, StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(values(index).fld_intensH, StringResolver.ResolveString(-1776996633)))
-                item.SubItems.Add(Format(values(index).fld_intensL, StringResolver.ResolveString(-1777001431)))
+                item.SubItems.Add(CStr(values(index).fld_inten))
+                item.SubItems.Add(CStr(values(index).fld_intensH))
+                item.SubItems.Add(CStr(values(index).fld_intensL))
                 DragListView.Items.Add(item)
                 item = Nothing
             Next

@@ -98,7 +98,7 @@ Partial Public Class MainForm
                     itm1.SubItems.Add(newreccrd(i).fld_name)
                     itm1.SubItems.Add(Format(newreccrd(i).fld_inten, "#0.00"))
                     itm1.SubItems.Add(Format(newreccrd(i).fld_intensH, "#0.00"))
-                    itm1.SubItems.Add(Format(newreccrd(i).fld_intensL, StringResolver.ResolveString(-1776995008)))
+                    itm1.SubItems.Add(CStr(newreccrd(i).fld_intensL))
                     DragListView().Items.Add(itm1)
                     itm1 = Nothing
                     i = i + 1
@@ -139,7 +139,7 @@ Partial Public Class MainForm
                 itm1.SubItems.Add(Format(0, "Blank"))
                 itm1.SubItems.Add(Format(0, "#0.00"))
                 itm1.SubItems.Add(Format(0, "#0.00"))
-                itm1.SubItems.Add(Format(0, StringResolver.ResolveString(-1776995008)))
+                itm1.SubItems.Add(CStr(0))
                 DragListView().Items.Add(itm1)
             End If
             If j < 0 Then j = 0
@@ -168,7 +168,7 @@ Partial Public Class MainForm
                 itm1.SubItems(1).Text = Me.pro_ComboEx_cls.Text
                 itm1.SubItems(2).Text = Format((IntensityHR.Value), "#0.00")
                 itm1.SubItems(3).Text = Format((GetNumericEditor1().Value), "#0.00")
-                itm1.SubItems(4).Text = Format((IntensityBase.Value), StringResolver.ResolveString(-1777001431))
+                itm1.SubItems(4).Text = CStr(IntensityBase.Value)
             Next
             UpdateRecorderTable()
         Catch ex As Exception
@@ -272,7 +272,7 @@ Partial Public Class MainForm
         Dim totzpoints As Single = 0
         ' Example: a converted intensity of 6 for 1800 seconds gives 6 / 3600 * 1800 = 3.
         totzpoints = ToMph(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(pro_ComboEx_cls.Text))
-        IntensityBase.Value = Format(Frcm(totzpoints), StringResolver.ResolveString(-1777001431))
+        IntensityBase.Value = Frcm(totzpoints)
         IntensityBase.Update()
     End Sub
 
@@ -289,7 +289,7 @@ Partial Public Class MainForm
             'do this if value is under minimum
             finlzpwr = 0
         End If
-        pro_ComboEx_cls.Text = FormatSecondsAsTime(finlzpwr)
+        pro_ComboEx_cls.Text = TimeSpan.FromSeconds(CLng(finlzpwr)).ToString()
     End Sub
 
     Private Function GetTotalKcalBurnedEstimated() As Double

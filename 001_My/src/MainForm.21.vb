@@ -65,7 +65,7 @@ Partial Public NotInheritable Class MainForm
 
                 If b = MsgBoxResult.Yes Then
                     drWorkoutSaved.Description = Description
-                    drWorkoutSaved.ModifyDate = Format(DateAndTime.Now, StringResolver.ResolveString(-1776957838))
+                    drWorkoutSaved.ModifyDate = CStr(DateAndTime.Now)
                     drWorkoutSaved.WorkoutName = WorkoutName
                     drWorkoutSaved.FobKey = FobKey
                     GetWorkoutsBindingSource().EndEdit()
@@ -88,10 +88,10 @@ Partial Public NotInheritable Class MainForm
             Else
                 drWorkoutSaved = GetDatasetSource().GetSettingsTable().NewWorkoutsRow
                 drWorkoutSaved.WorkoutName = WorkoutName
-                drWorkoutSaved.ProgramType = CStr(GetProgramTypeCheckBox().Checked)
+                drWorkoutSaved.ProgramType = If(GetProgramTypeCheckBox().Checked, StringResolver.ResolveString(-1777005687), StringResolver.ResolveString(-1777006398))
                 drWorkoutSaved.Description = Description
-                drWorkoutSaved.CreationDate = Format(DateAndTime.Now, StringResolver.ResolveString(-1776957838)).ToString
-                drWorkoutSaved.ModifyDate = Format(DateAndTime.Now, StringResolver.ResolveString(-1776957838)).ToString
+                drWorkoutSaved.CreationDate = CStr(DateAndTime.Now)
+                drWorkoutSaved.ModifyDate = CStr(DateAndTime.Now)
                 drWorkoutSaved.DistanceUnits = Settings.DistanceUnits
                 drWorkoutSaved.PaceUnits = Settings.PaceUnits
                 drWorkoutSaved.VertDistUnits = Settings.VertDistUnits 'vert dist units here
@@ -197,8 +197,8 @@ Partial Public NotInheritable Class MainForm
 
                 ' Only the modify date and program type change here. The name and description stay
                 ' as stored.
-                drWorkoutSaved.ModifyDate = Format(DateAndTime.Now, StringResolver.ResolveString(-1776957838))
-                drWorkoutSaved.ProgramType = CStr(GetProgramTypeCheckBox().Checked)
+                drWorkoutSaved.ModifyDate = CStr(DateAndTime.Now)
+                drWorkoutSaved.ProgramType = If(GetProgramTypeCheckBox().Checked, StringResolver.ResolveString(-1777005687), StringResolver.ResolveString(-1777006398))
 
                 GetWorkoutsBindingSource().EndEdit()
                 GetWorkoutsAdapter().UpdateWorkouts(GetDatasetSource().GetSettingsTable())
@@ -262,7 +262,7 @@ Partial Public NotInheritable Class MainForm
 
         ' FindRows is given {UserID, WorkoutsID}, so this sort must list the user column first and
         ' the workout column second.
-        dvUsersPrograms = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, StringResolver.ResolveString(-1776980331), DataViewRowState.CurrentRows)
+        dvUsersPrograms = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, GetDatasetSource().GetReportsTable().UsersIDColumn.ColumnName & "," & GetDatasetSource().GetReportsTable().WorkoutsIDColumn.ColumnName, DataViewRowState.CurrentRows)
 
         Try
 
@@ -394,7 +394,7 @@ Partial Public NotInheritable Class MainForm
     Friend Sub DeleteActiveTreeNode()
 
         Dim dvUsersPrograms As DataView
-        dvUsersPrograms = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, StringResolver.ResolveString(-1776980331), DataViewRowState.CurrentRows)
+        dvUsersPrograms = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, GetDatasetSource().GetReportsTable().UsersIDColumn.ColumnName & "," & GetDatasetSource().GetReportsTable().WorkoutsIDColumn.ColumnName, DataViewRowState.CurrentRows)
 
         Try
             If MsgBox(StringResolver.ResolveString(-1776980316) & GetUsersTree().ActiveNode.Text & StringResolver.ResolveString(-1776980376), MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -486,7 +486,7 @@ Partial Public NotInheritable Class MainForm
         Dim ResultButt As MsgBoxResult
         Dim dataview As DataView
 
-        dataview = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, StringResolver.ResolveString(-1776980331), DataViewRowState.CurrentRows)
+        dataview = New DataView(GetDatasetSource().GetReportsTable(), String.Empty, GetDatasetSource().GetReportsTable().UsersIDColumn.ColumnName & "," & GetDatasetSource().GetReportsTable().WorkoutsIDColumn.ColumnName, DataViewRowState.CurrentRows)
         Try
             Dim WorkoutNodeName As String = tree.ActiveNode.Text
             Dim WorkoutID As Integer = CInt(tree.ActiveNode.DataKey)

@@ -41,7 +41,7 @@ Partial Public NotInheritable Class MainForm
     Friend Sub AddAssignmentNode(ByVal usrid As Integer, ByVal wrkID As Integer)
 
         Dim findView As New DataView( _
-                GetDatasetSource().GetReportsTable(), String.Empty, StringResolver.ResolveString(-1776980331), DataViewRowState.CurrentRows)
+                GetDatasetSource().GetReportsTable(), String.Empty, GetDatasetSource().GetReportsTable().UsersIDColumn.ColumnName & "," & GetDatasetSource().GetReportsTable().WorkoutsIDColumn.ColumnName, DataViewRowState.CurrentRows)
         Dim findRows() As DataRowView
         Try
             Try

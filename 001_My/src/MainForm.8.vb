@@ -389,7 +389,8 @@ Partial Public NotInheritable Class MainForm
                         FinishSession()
                         IsDirty2 = False
                     End If
-                    ShowWorkout(CType(workouts.Rows(0), PerformanceTrainerProDBDataSet.WorkoutsRow))
+                    GetWorkoutsTree().ActiveNode = GetWorkoutsTree().GetNodeByKey(CStr(CType(workouts.Rows(0), PerformanceTrainerProDBDataSet.WorkoutsRow).WorkoutsID))
+                    PlotWorkoutChart(GetWorkoutsTree())
                     If Me.GetAutoStartToggle().Checked Then
                         Me.GetCancelButton().PerformClick()
                     End If

@@ -548,17 +548,20 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetFilterSpeedYes() As System.Windows.Forms.CheckBox
         Return FilterSpeedYes
     End Function
+    ' The designer's time/distance option and its two editors: the distance-based program type
+    ' (ProgramType), the chart axis (UpdateChartAxis) and the stage fields (chkToday, txtDesc,
+    ' txtDate) all read the one check box and the same time and distance editors.
     Friend Function GetAverageSpeedCheckBox() As System.Windows.Forms.CheckBox
-        Return AverageSpeedCheckBox
+        Return CbxIntensHR
     End Function
     Friend Function GetAverageSpeedEditor() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-        Return AverageSpeedEditor
+        Return IntensityBase
     End Function
-    Friend Function GetMinimumTargetTimeEditor() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-        Return MinimumTargetTimeEditor
+    Friend Function GetMinimumTargetTimeEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
+        Return pro_ComboEx_cls
     End Function
     Friend Function GetProgramTypeCheckBox() As System.Windows.Forms.CheckBox
-        Return ProgramTypeCheckBox
+        Return CbxIntensHR
     End Function
     Friend Function GetWorkoutNameEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
         Return WorkoutNameEditor

@@ -86,10 +86,6 @@ Partial Class MainForm
     Friend WithEvents CbxIntensHR As System.Windows.Forms.CheckBox
     Friend WithEvents CbxQuickAdd As System.Windows.Forms.CheckBox
     Friend WithEvents FilterSpeedYes As System.Windows.Forms.CheckBox
-    Friend WithEvents AverageSpeedCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents AverageSpeedEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-    Friend WithEvents MinimumTargetTimeEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-    Friend WithEvents ProgramTypeCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents WorkoutNameEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents txtTechnique As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents TimeEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
@@ -304,10 +300,6 @@ Partial Class MainForm
         Me.SaveButton = New Infragistics.Win.Misc.UltraButton()
         Me.actionButton = New Infragistics.Win.Misc.UltraButton()
         Me.FilterSpeedYes = New System.Windows.Forms.CheckBox()
-        Me.AverageSpeedCheckBox = New System.Windows.Forms.CheckBox()
-        Me.AverageSpeedEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
-        Me.MinimumTargetTimeEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
-        Me.ProgramTypeCheckBox = New System.Windows.Forms.CheckBox()
         Me.WorkoutNameEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.NotesEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.txtTechnique = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
@@ -653,8 +645,12 @@ Partial Class MainForm
         Me.OverviewChart.Series.Add(Me.OverviewFastLine)
         Me.OverviewChart.Series.Add(New Steema.TeeChart.Styles.FastLine())
         Me.DragList.Size = New System.Drawing.Size(420, 220)
+        Me.IntensityHR.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.NumericEditor1.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.IntensityBase.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.DragList.View = System.Windows.Forms.View.Details
         Me.DragList.FullRowSelect = True
+        Me.DragList.MultiSelect = False
         Me.DragList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.NameColumn, Me.ValueColumn, Me.UnitColumn, Me.MinColumn, Me.MaxColumn})
         Me.PreviewChart.Size = New System.Drawing.Size(420, 200)
         Me.PreviewChart.Series.Add(Me.AreaSeries)
@@ -847,10 +843,6 @@ Partial Class MainForm
         pDesigner.Controls.Add(Me.SaveButton)
         pDesigner.Controls.Add(Me.actionButton)
         pDesigner.Controls.Add(Me.FilterSpeedYes)
-        pDesigner.Controls.Add(Me.AverageSpeedCheckBox)
-        pDesigner.Controls.Add(Me.AverageSpeedEditor)
-        pDesigner.Controls.Add(Me.MinimumTargetTimeEditor)
-        pDesigner.Controls.Add(Me.ProgramTypeCheckBox)
         pDesigner.Controls.Add(Me.WorkoutNameEditor)
         pDesigner.Controls.Add(Me.NotesEditor)
         pDesigner.Controls.Add(Me.txtTechnique)
@@ -1146,10 +1138,10 @@ Partial Class MainForm
         AddHandler Me.DragList.KeyDown, AddressOf HandleShortcutKeys
         AddHandler Me.DragList.SelectedIndexChanged, AddressOf OnSelectionChanged
         AddHandler Me.DragList.DragDrop, AddressOf OnDragDrop
-        AddHandler Me.NumericEditor1.ValueChanged, AddressOf OnExerciseValueChanged
-        AddHandler Me.IntensityHR.ValueChanged, AddressOf OnIntensityValueChanged
-        AddHandler Me.pro_ComboEx_cls.ValueChanged, AddressOf OnTimeValueChanged
-        AddHandler Me.IntensityBase.ValueChanged, AddressOf OnDurationValueChanged
+        AddHandler Me.NumericEditor1.Validated, AddressOf OnExerciseValueChanged
+        AddHandler Me.IntensityHR.Validated, AddressOf OnIntensityValueChanged
+        AddHandler Me.pro_ComboEx_cls.Validated, AddressOf OnTimeValueChanged
+        AddHandler Me.IntensityBase.Validated, AddressOf OnDurationValueChanged
         AddHandler Me.AddButton.Click, AddressOf OnAddRowClick
         AddHandler Me.NumericEditor1.KeyDown, AddressOf OnExerciseKeyDown
         AddHandler Me.IntensityHR.KeyDown, AddressOf OnIntensityKeyDown
@@ -1198,7 +1190,7 @@ Partial Class MainForm
         AddHandler Me.CalcWorker.DoWork, AddressOf LoadResultsInBackground
         AddHandler Me.CalcWorker.RunWorkerCompleted, AddressOf OnWorkerCompletedCloseForm
         AddHandler Me.UnitSelector.ValueChanged, AddressOf OnScaleSelectionChanged
-        AddHandler Me.AverageSpeedCheckBox.CheckedChanged, AddressOf OnChartSettingsChanged
+        AddHandler Me.CbxIntensHR.CheckedChanged, AddressOf OnChartSettingsChanged
         AddHandler Me.SampleIntervalEditor.EditorButtonClick, AddressOf OnGaugeSpinButtonClick
         AddHandler Me.SampleCountEditor.EditorButtonClick, AddressOf OnIndicatorSpinButtonClick
         AddHandler Me.SampleIntervalEditor.KeyDown, AddressOf AdjustPrimaryWithArrowKeys

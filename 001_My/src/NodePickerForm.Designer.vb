@@ -95,13 +95,13 @@ Partial Class NodePickerForm
         '
         'PageIdColumn
         '
-        Me.PageIdColumn.DataPropertyName = "ID"
+        Me.PageIdColumn.DataPropertyName = StringResolver.ResolveString(-1776969683)
         Me.PageIdColumn.HeaderText = "Demand"
         Me.PageIdColumn.Name = "ID"
         '
         'TitleColumn
         '
-        Me.TitleColumn.DataPropertyName = "Description"
+        Me.TitleColumn.DataPropertyName = StringResolver.ResolveString(-1776969254)
         Me.TitleColumn.HeaderText = "Description"
         Me.TitleColumn.Name = "Description"
         '
@@ -114,14 +114,14 @@ Partial Class NodePickerForm
         '
         'KeyColumn
         '
-        Me.KeyColumn.DataPropertyName = "LongDescription"
+        Me.KeyColumn.DataPropertyName = StringResolver.ResolveString(-1776961199)
         Me.KeyColumn.HeaderText = "LongDescription"
         Me.KeyColumn.Name = "LongDescription"
         Me.KeyColumn.Visible = False
         '
         'BindingSource
         '
-        Me.BindingSource.DataMember = "DmndDef"
+        Me.BindingSource.DataMember = StringResolver.ResolveString(-1776969708)
         Me.BindingSource.DataSource = Me.DataSet
         '
         'DataSet
