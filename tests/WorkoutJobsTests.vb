@@ -227,7 +227,8 @@ Public Class WorkoutJobsTests
                                     If picker Is Nothing OrElse picked Then Exit Sub
                                     picked = True
                                     For Each row As DataGridViewRow In picker.PagesGrid.Rows
-                                        If CInt(row.Cells("LongDescription").Value) = user Then row.Cells("Select").Value = "1"
+                                        ' What a click on the check box stores in Mono's grid.
+                                        If CInt(row.Cells("LongDescription").Value) = user Then row.Cells("Select").Value = True
                                     Next
                                     picker.OkButton.PerformClick()
                                 End Sub
@@ -239,6 +240,14 @@ Public Class WorkoutJobsTests
         Assert.Equal(1, Links(workout))
         Dim userNode As UltraTreeNode = form.GetUsersTree().GetNodeByKey("Assign test" & user)
         Assert.Equal(workout, CInt(userNode.DataKey))
+        ' Renamed from the users tree, the workout takes the new name in both trees and the table.
+        form.GetUsersTree().ActiveNode = userNode
+        ClickTool(-1776959221)
+        Raise(form.GetUsersTree(), "OnAfterLabelEdit", New NodeLabelEditEventArgs(userNode, "Assign renamed"))
+        userNode.EndEdit(True)
+        Assert.Equal("Assign renamed", Stored("Assign renamed").WorkoutName)
+        Assert.Equal("Assign renamed", form.GetWorkoutsTree().GetNodeByKey(CStr(workout)).Text)
+        Assert.Equal("Assign renamed" & user, userNode.Key)
         ' The user's workout node, removed with the tool: its link row goes, the workout stays.
         form.GetUsersTree().ActiveNode = userNode
         ProgramHarness.Answer = DialogResult.Yes
@@ -248,7 +257,7 @@ Public Class WorkoutJobsTests
             ProgramHarness.Answer = DialogResult.OK
         End Try
         Assert.Equal(0, Links(workout))
-        Assert.NotNull(Stored("Assign test"))
+        Assert.NotNull(Stored("Assign renamed"))
     End Sub
 
     <Fact>

@@ -6,9 +6,9 @@ Public Class NodePickerForm
         Dim tNode As Integer = MainForm.GetTreeConfiguration().ActiveNode.DataKey
 
         For i = 0 To PagesGrid.Rows.Count - 1
-            ' Checked cells hold "1", the column's TrueValue, which compares equal to 1; unchecked
-            ' cells hold "0" or Nothing.
-            If PagesGrid.Rows(i).Cells("Select").Value = 1 Then
+            ' Checked cells hold "1", the column's TrueValue (Mono's grid stores True instead);
+            ' unchecked cells hold "0", False or Nothing.
+            If CBool(PagesGrid.Rows(i).Cells("Select").Value) Then
                 ' The key passed on comes from the hidden LongDescription column and must convert
                 ' to Integer.
                 MainForm.AssignUserToWorkout(CInt(PagesGrid.Rows(i).Cells("LongDescription").Value), tNode)
