@@ -102,9 +102,9 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnSeriesListMouseDown(ByVal sender As Object, ByVal series As Steema.TeeChart.Styles.Series, ByVal valueIndex As Integer, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            ' The clicked point's valueIndex selects the list item at the same position, so the
-            ' chart and the list must keep the same order.
-            DragListView.Items(valueIndex).Selected = True
+            ' UpdateRecorderTable draws two points a row (its start and end), so the clicked
+            ' point's valueIndex \ 2 is the row; the chart and the list keep the same order.
+            DragListView.Items(valueIndex \ 2).Selected = True
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try
