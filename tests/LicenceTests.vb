@@ -15,18 +15,21 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
-    Public Sub ProgramLicenceStepRefusesAtLoadAndAtStart()
+    Public Sub ProgramLicenceStepRefusesAtStart()
         Dim form As MainForm = ProgramHarness.StartMainForm()
-        Assert.False(form.IsLoadComplete)
         ' Start checks again and clears the flag; No to its no-user question ends the start there.
+        ' (Load's refusal is MainWindowTests'; the Start button's handler is called as its Click
+        ' would, since other tests may leave its page hidden.)
         form.IsLoadComplete = True
         ProgramHarness.Answer = System.Windows.Forms.DialogResult.No
         Try
-            form.GetCancelButton().PerformClick()
+            GetType(MainForm).GetMethod("StartWorkout", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                .Invoke(form, {form.GetCancelButton(), EventArgs.Empty})
+            Assert.False(form.IsLoadComplete)
         Finally
             ProgramHarness.Answer = System.Windows.Forms.DialogResult.OK
+            form.IsLoadComplete = False
         End Try
-        Assert.False(form.IsLoadComplete)
     End Sub
 
 End Class
