@@ -410,6 +410,7 @@ Module GaugeAdjuster
         My.Forms.MainForm.gaugeTarget1.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = di
         'set numeric controls
         My.Forms.MainForm.numTarget1.Value = di
+        My.Forms.MainForm._currentSample.Speed = di
     End Sub
 
     ''' <summary>Safe Display Change of Gauge and pointers</summary>
@@ -425,6 +426,7 @@ Module GaugeAdjuster
         My.Forms.MainForm.gaugeTarget2.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = di
         'set numeric controls
         My.Forms.MainForm.numTarget2.Value = di
+        My.Forms.MainForm._currentSample.Elevation = di
     End Sub
 
 End Module

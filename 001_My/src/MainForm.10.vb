@@ -81,19 +81,19 @@ Partial Public NotInheritable Class MainForm
 
             If GetMainTabControl().SelectedTab.Key = StringResolver.ResolveString(-1776958714) Then
                 If GetStartButton().Text = StringResolver.ResolveString(-1776997176) Then
-                    _currentSample.Speed = Format(GetLowerLimitEditor().Value, StringResolver.ResolveString(-1776996633))
-                    GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
-                    GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
-                    _currentSample.Elevation = Format(GetUpperLimitEditor().Value, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = GetLowerLimitEditor().Value
+                    GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = GetSampleIntervalEditor().Value
+                    GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = GetSampleIntervalEditor().Value
+                    _currentSample.Elevation = GetUpperLimitEditor().Value
                     GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
                     GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                     GetSampleIntervalEditor().Value = _currentSample.Speed
                     GetSampleCountEditor().Value = _currentSample.Elevation
                 Else
-                    _currentSample.Speed = Format(GetAltLowerLimitEditor().Value, StringResolver.ResolveString(-1776996633))
-                    GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
-                    GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
-                    _currentSample.Elevation = Format(GetAltUpperLimitEditor().Value, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = GetAltLowerLimitEditor().Value
+                    GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = GetSampleIntervalEditor().Value
+                    GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = GetSampleIntervalEditor().Value
+                    _currentSample.Elevation = GetAltUpperLimitEditor().Value
                     GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
                     GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                     GetSampleIntervalEditor().Value = _currentSample.Speed
@@ -203,9 +203,9 @@ Partial Public NotInheritable Class MainForm
                         Dim user As PerformanceTrainerProDBDataSet.UsersRow = GetDatasetSource().GetUsersTable().FindByUserID(_currentResult.ResultsID)
 
                         ' Sets new Training Session data
-                        _currentResult.DistanceTotal = Format(_currentSample.Distance, StringResolver.ResolveString(-1777001431))
-                        _currentResult.TimeTotal = Format(_currentSample.Time, StringResolver.ResolveString(-1776995008))
-                        _currentResult.WorkTotal = Format(_currentSample.Work, StringResolver.ResolveString(-1776977194))
+                        _currentResult.DistanceTotal = _currentSample.Distance
+                        _currentResult.TimeTotal = _currentSample.Time
+                        _currentResult.WorkTotal = _currentSample.Work
                         _currentResult.Notes = My.Forms.PromptDialog.GetNotesEditor().Text
                         ' If FindByUserID found no row, user is Nothing and this line throws,
                         ' which sends control to the rollback in the Catch below.
@@ -223,8 +223,8 @@ Partial Public NotInheritable Class MainForm
                         detailRow.DataResultsID = _columnIndex
                         detailRow.LoggedInUserID = _userId
                         detailRow.VertDist = _currentSample.DistBike
-                        detailRow.Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
-                        detailRow.Elevation = Format(_currentSample.Elevation, StringResolver.ResolveString(-1776996633))
+                        detailRow.Speed = _currentSample.Speed
+                        detailRow.Elevation = _currentSample.Elevation
                         detailRow.Time = _currentSample.Time
                         detailRow.Pace = _currentSample.Pace
                         detailRow.METs = _currentSample.WalkFact
@@ -243,9 +243,9 @@ Partial Public NotInheritable Class MainForm
                             ' takes Time from the current sample and zero for every other reading.
                             For Each extResult In _results
                                 ' Sets new Training Session data
-                                extResult.DistanceTotal = Format(Samples(index).Distance, StringResolver.ResolveString(-1777001431))
-                                extResult.TimeTotal = Format(Samples(index).Time, StringResolver.ResolveString(-1776995008))
-                                extResult.WorkTotal = Format(Samples(index).Work, StringResolver.ResolveString(-1776977194))
+                                extResult.DistanceTotal = Samples(index).Distance
+                                extResult.TimeTotal = Samples(index).Time
+                                extResult.WorkTotal = Samples(index).Work
                                 extResult.Notes = My.Forms.PromptDialog.GetNotesEditor().Text
                                 extResult.CustomName = My.Forms.PromptDialog.GetNameEditor().Text
                                 If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776958712) Then
@@ -439,14 +439,13 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub RefreshGauges()
         Try
-            ' Copies the current elevation and speed to their editors and gauges. Speed is
-            ' formatted before it goes to the level gauge.
+            ' Copies the current elevation and speed to their editors and gauges.
             GetSampleCountEditor().Value = _currentSample.Elevation
             GetGaugeContainer().NumericIndicators.Item(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
             GetGaugeContainer().CircularGauges.Item(StringResolver.ResolveString(-1776996160)).Pointers.Item(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
             GetSampleIntervalEditor().Value = _currentSample.Speed
-            GetLevelGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
-            GetLevelGauge().CircularGauges.Item(StringResolver.ResolveString(-1776996160)).Pointers.Item(StringResolver.ResolveString(-1776996160)).Value = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
+            GetLevelGauge().NumericIndicators.Item(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Speed
+            GetLevelGauge().CircularGauges.Item(StringResolver.ResolveString(-1776996160)).Pointers.Item(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Speed
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

@@ -93,7 +93,7 @@ Partial Public NotInheritable Class MainForm
             GetDialGauge().CircularGauges(StringResolver.ResolveString(-1777000812)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _elapsed.Milliseconds
             GetDialGauge().CircularGauges(StringResolver.ResolveString(-1777000716)).Pointers(StringResolver.ResolveString(-1777000731)).Value = _elapsed.Seconds
 
-            GetDialGauge().NumericIndicators(StringResolver.ResolveString(-1777000780)).Value = Format(_elapsed.TotalSeconds, StringResolver.ResolveString(-1776977194))
+            GetDialGauge().NumericIndicators(StringResolver.ResolveString(-1777000780)).Value = _elapsed.TotalSeconds
             ' Fields are read at offsets 0, 3 and 6, so s_tm needs at least 8 characters; a
             ' shorter one throws and is logged.
             GetTimeGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).OutOfRangeString = _currentSample.s_tm.Substring(0, 2) & StringResolver.ResolveString(-1776955327) & _currentSample.s_tm.Substring(3, 2) & StringResolver.ResolveString(-1776955327) & _currentSample.s_tm.Substring(6, 2)
@@ -130,8 +130,8 @@ Partial Public NotInheritable Class MainForm
         Try
             ' While hold is checked the speed indicators keep their last values.
             If Not GetHoldCheck().Checked Then
-                GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633))
-                GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633))
+                GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.velTapis
+                GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.velTapis
             End If
 
         Catch ex As Exception
@@ -199,21 +199,21 @@ Partial Public NotInheritable Class MainForm
             Dim valu As String = CType(0, String)
             ' The zero test guards the divisions by speed below. It reads the displayed value,
             ' which stays frozen while the hold box is checked.
-            If CType(Format(GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value, StringResolver.ResolveString(-1776994403)), Double) = 0 Then
+            If CType(GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value, Double) = 0 Then
                 GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = 0
             Else
                 If GetUnitsGroup().Text = StringResolver.ResolveString(-1777004869) Then
                     ' 60 divided by speed per hour gives minutes per unit distance. For example, 8
                     ' per hour gives 7.5.
-                    auxvel = CType(Format(CType(60 / ToMph(CType(Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633)), Single)), Single), StringResolver.ResolveString(-1776995008)), Single)
+                    auxvel = CType(CType(60 / ToMph(CType(_currentSample.velTapis, Single)), Single), Single)
                 Else
-                    auxvel = CType(Format(CType(60 / ToKph(CType(Format(_currentSample.velTapis, StringResolver.ResolveString(-1776996633)), Single)), Single), StringResolver.ResolveString(-1776995008)), Single)
+                    auxvel = CType(CType(60 / ToKph(CType(_currentSample.velTapis, Single)), Single), Single)
                 End If
                 ' Whole minutes and the leftover fraction are split, and the fraction × 60 becomes
                 ' seconds. For example, 7.5 becomes 7 and 30, rebuilt as 7.30 (minutes.seconds,
                 ' not decimal minutes).
                 Dim cc As String = CType(Int(auxvel), Integer)
-                auxvel = CType(Format(auxvel - CType(cc, Double), StringResolver.ResolveString(-1776977392)), Single)
+                auxvel = CType(auxvel - CType(cc, Double), Single)
                 valu = CType(Math.Round(CType((auxvel * 60), Double)), String)
                 Dim aux As String
 
@@ -229,10 +229,10 @@ Partial Public NotInheritable Class MainForm
                 ' Paces above 99.99 drop to one decimal place.
                 If auxvel > 99.99 Then
                     GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 1
-                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(Format(auxvel, StringResolver.ResolveString(-1776995008)), Double)
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(auxvel, Double)
                 Else
                     GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 2
-                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(Format(auxvel, StringResolver.ResolveString(-1776995008)), Double)
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(auxvel, Double)
                 End If
             End If
 
@@ -280,11 +280,11 @@ Partial Public NotInheritable Class MainForm
 
             _lastTickSeconds = CType(_elapsed.TotalSeconds, Single)
 
-            GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.Distance, StringResolver.ResolveString(-1777001431))
-            GetPressureGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.DistBike, StringResolver.ResolveString(-1776977393))
+            GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.Distance
+            GetPressureGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.DistBike
 
             GetSecondaryGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = auxvel
-            GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = Format(_currentSample.Work, StringResolver.ResolveString(-1776977352))
+            GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Work
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -322,7 +322,7 @@ Partial Public NotInheritable Class MainForm
         Try
             ' The per-minute rate × 60 gives a per-hour rate.
             _currentSample.WorkPerHour = Frcw(CType(_currentSample.WalkFact * 3.5 * (Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
-            GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = Format(_currentSample.WorkPerHour, StringResolver.ResolveString(-1776977352))
+            GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.WorkPerHour
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try
@@ -350,11 +350,13 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     '-------------------------------------------------------------
-    '   Writes the activity intensity to the display
+    '   Writes the activity intensity and the heart rate read from the belt to the display
     '-------------------------------------------------------------
     Private Sub UpdateOutputDisplay()
         Try
             GetOutputGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.AcIntensity
+            HeartRateGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.HeartRate
+            gaugeScanCount.NumericIndicators.Item("_scan_Count").Value = _currentSample.HeartRate
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

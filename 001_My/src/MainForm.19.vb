@@ -254,7 +254,7 @@ Partial Public Class MainForm
             GetThresholdSource.FillByID(table, id)
             table.DefaultView.Sort = StringResolver.ResolveString(-1776960414)
             Dim view As New Data.DataView(table)
-            view.RowFilter = StringResolver.ResolveString(-1776979564) & id
+            view.RowFilter = "[" & table.DataResultsIDColumn.ColumnName & "] = " & id
             ' Callers see the sort set on this view. The default view's sort does not carry over
             ' to a separately created DataView.
             view.Sort = StringResolver.ResolveString(-1776960414)

@@ -145,7 +145,7 @@ Partial Public NotInheritable Class MainForm
             Else
                 _currentResult.ResultsID = FindUserId()
             End If
-            _currentResult.DateTimeCompleted = Format(Now, StringResolver.ResolveString(-1776957838))
+            _currentResult.DateTimeCompleted = Format(Now)
             _currentResult.CustomName = _currentResult.DateTimeCompleted
             _currentResult.DistanceUnits = Settings.DistanceUnits
             _currentResult.PaceUnits = Settings.PaceUnits
@@ -250,8 +250,8 @@ Partial Public NotInheritable Class MainForm
                 _results(_currentIndex).ResultsID = _userId
                 ' DateTimeCompleted is one second later than CustomName. It is the key passed to
                 ' GetResultTablesByDate below, so the saved text must match it exactly.
-                _results(_currentIndex).DateTimeCompleted = Format(Now.AddSeconds(1), StringResolver.ResolveString(-1776957838))
-                _results(_currentIndex).CustomName = Format(Now, StringResolver.ResolveString(-1776957838))
+                _results(_currentIndex).DateTimeCompleted = Format(Now.AddSeconds(1))
+                _results(_currentIndex).CustomName = Format(Now)
                 _results(_currentIndex).DistanceUnits = Settings.DistanceUnits
                 _results(_currentIndex).PaceUnits = Settings.PaceUnits
                 _results(_currentIndex).VertDistUnits = Settings.VertDistUnits
@@ -351,7 +351,7 @@ Partial Public NotInheritable Class MainForm
             If GetMainTabControl.ActiveTab.Key = StringResolver.ResolveString(-1776958618) Then
                 If checkMinutes.CheckState = CheckState.Checked Then
                     ' This is the share of the time goal; 90 s of a 300 s goal gives 30.
-                    percentDone = Format(_currentSample.Time / ParseTimeToSeconds(TimeMinutes.Text) * 100, StringResolver.ResolveString(-1776996633))
+                    percentDone = _currentSample.Time / ParseTimeToSeconds(TimeMinutes.Text) * 100
                     If percentDone.ToString = Double.NaN.ToString Then
                         IsShuttingDown = False
                         FinishSession()
@@ -375,7 +375,7 @@ Partial Public NotInheritable Class MainForm
                     End If
                 End If
                 If checkWatts.CheckState = CheckState.Checked Then
-                    percentDone = Format(GetTempGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value / GetThresholdEditor.Value * 100, StringResolver.ResolveString(-1776996633))
+                    percentDone = GetTempGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value / GetThresholdEditor.Value * 100
                     If percentDone.ToString = Double.NaN.ToString Then
                         IsShuttingDown = False
                         FinishSession()
@@ -417,7 +417,7 @@ Partial Public NotInheritable Class MainForm
                 ' _intervalSeconds. Otherwise it runs by distance, using _totalDistance and
                 ' _intervalDistances.
                 If _isLoaded Then
-                    percentDone = Format((_currentSample.Time / _minTime) * 100, StringResolver.ResolveString(-1776996633))
+                    percentDone = (_currentSample.Time / _minTime) * 100
                     ' Series(2) is redrawn as a flat line at the top of the left axis, running
                     ' from 0 to the current chart time, to mark progress along the profile.
                     GetPrimaryChart2.Series(2).Clear()
@@ -455,8 +455,8 @@ Partial Public NotInheritable Class MainForm
                             ' The interval number is shown 1-based.
                             counterIndex.Text = _intervalIndex + 1
                             GetAuxCaptionLabel.Text = Me.FormatSecondsAsTime(CSng(_intervalSeconds(_intervalIndex)))
-                            _currentSample.Speed = Format(_intervalSpeeds(_intervalIndex), StringResolver.ResolveString(-1776996633))
-                            _currentSample.Incline = Format(_inclineProfile(_intervalIndex), StringResolver.ResolveString(-1776996633))
+                            _currentSample.Speed = _intervalSpeeds(_intervalIndex)
+                            _currentSample.Incline = _inclineProfile(_intervalIndex)
                             RefreshGauges()
 
                             _cumulativeTime = CSng(_cumulativeTime + _intervalSeconds(_intervalIndex))
@@ -464,7 +464,7 @@ Partial Public NotInheritable Class MainForm
                         End If
                     End If
                 Else
-                    percentDone = Format(_currentSample.Distance / _totalDistance * 100, StringResolver.ResolveString(-1776996633))
+                    percentDone = _currentSample.Distance / _totalDistance * 100
                     GetPrimaryChart2.Series(2).Clear()
                     GetPrimaryChart2.Series(2).Add(0.0, GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
                     GetPrimaryChart2.Series(2).Add(CDbl(_currentSample.Distance), GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
@@ -492,12 +492,10 @@ Partial Public NotInheritable Class MainForm
                             _intervalIndex = _intervalIndex + 1
                             counterIndex.Text = _intervalIndex + 1
                             GetAuxCaptionLabel.Text = Format(_intervalDistances(_intervalIndex), StringResolver.ResolveString(-1776977190))
-                            _currentSample.Speed = Format(_intervalSpeeds(_intervalIndex), StringResolver.ResolveString(-1776996633))
-                            _currentSample.Incline = Format(_inclineProfile(_intervalIndex), StringResolver.ResolveString(-1776996633))
+                            _currentSample.Speed = _intervalSpeeds(_intervalIndex)
+                            _currentSample.Incline = _inclineProfile(_intervalIndex)
                             RefreshGauges()
-                            ' The new boundary goes through the same format as the label, so it is
-                            ' stored as the rounded value.
-                            _cumulativeDistance = CSng(Format((_cumulativeDistance + _intervalDistances(_intervalIndex)), StringResolver.ResolveString(-1776977190)))
+                            _cumulativeDistance = CSng((_cumulativeDistance + _intervalDistances(_intervalIndex)))
                             partialWorkDone.Text = Format(_cumulativeDistance, StringResolver.ResolveString(-1776977190))
                         End If
                     End If
@@ -516,7 +514,7 @@ Partial Public NotInheritable Class MainForm
 
             ElseIf GetMainTabControl.ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then
                 ' Progress is the sample time as a share of _baseline.
-                percentDone = Format((_currentSample.Time / _baseline) * 100, StringResolver.ResolveString(-1776996633))
+                percentDone = (_currentSample.Time / _baseline) * 100
                 If percentDone.ToString = Double.NaN.ToString Then
                     IsShuttingDown = False
                     FinishSession()

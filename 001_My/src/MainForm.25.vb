@@ -613,18 +613,18 @@ Partial Public NotInheritable Class MainForm
                 Dim temp As String
                 temp = GetSampleIntervalEditor().Value.ToString()
 
-                _currentSample.Speed = Format(CSng(temp.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = CSng(temp.TrimStart("-"c))
 
             Else
 
-                _currentSample.Speed = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = GetSampleIntervalEditor().Value
 
             End If
 
 
-            ' The gauges show the editor value after it passes through the format string.
-            GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CDbl(Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633)))
-            GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CDbl(Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633)))
+            ' The gauges show the editor value.
+            GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CDbl(GetSampleIntervalEditor().Value)
+            GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CDbl(GetSampleIntervalEditor().Value)
 
         End If
 
@@ -671,9 +671,9 @@ Partial Public NotInheritable Class MainForm
                 edwm.SelectAll()
             End If
 
-            ' Here the stored value keeps its sign, and both gauges read back the stored,
-            ' formatted value rather than the editor's.
-            _currentSample.Elevation = CSng(Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633)))
+            ' Here the stored value keeps its sign, and both gauges read back the stored value
+            ' rather than the editor's.
+            _currentSample.Elevation = CSng(GetSampleCountEditor().Value)
 
             GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CDbl(_currentSample.Elevation)
             GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CDbl(_currentSample.Elevation)

@@ -15,7 +15,7 @@ Partial Public NotInheritable Class MainForm
             stepSize = GetPrimaryStepEditor().Value
             'controlling value range acc. to max & min values:----------------------------
             'condition when need to increase value
-            If Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) > GetSampleIntervalEditor().MaxValue Or Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) < GetSampleIntervalEditor().MinValue Then
+            If (GetSampleIntervalEditor().Value + stepSize) > GetSampleIntervalEditor().MaxValue Or (GetSampleIntervalEditor().Value + stepSize) < GetSampleIntervalEditor().MinValue Then
                 Exit Sub
             End If
 
@@ -24,12 +24,12 @@ Partial Public NotInheritable Class MainForm
 
                 If GetSampleIntervalEditor().Value < 0 Then
                     Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = CSng(valueText.TrimStart("-"c)) + stepSize
                 Else
-                    _currentSample.Speed = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = (GetSampleIntervalEditor().Value + stepSize)
                 End If
 
-                GetSampleIntervalEditor().Value = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                GetSampleIntervalEditor().Value = (GetSampleIntervalEditor().Value + stepSize)
             Catch
                 Exit Sub
             End Try
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
             stepSize = -GetPrimaryStepEditor().Value
             'Controlling value range acc. to max & min values------------------------------
             'condition when need to decrease value
-            If Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) > GetSampleIntervalEditor().MaxValue Or Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) < GetSampleIntervalEditor().MinValue Then
+            If (GetSampleIntervalEditor().Value + stepSize) > GetSampleIntervalEditor().MaxValue Or (GetSampleIntervalEditor().Value + stepSize) < GetSampleIntervalEditor().MinValue Then
                 Exit Sub
             End If
 
@@ -52,12 +52,12 @@ Partial Public NotInheritable Class MainForm
 
                 If GetSampleIntervalEditor().Value < 0 Then
                     Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)) + stepSize, StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = CSng(valueText.TrimStart("-"c)) + stepSize
                 Else
-                    _currentSample.Speed = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = (GetSampleIntervalEditor().Value + stepSize)
                 End If
 
-                GetSampleIntervalEditor().Value = Format((GetSampleIntervalEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                GetSampleIntervalEditor().Value = (GetSampleIntervalEditor().Value + stepSize)
             Catch
                 Exit Sub
             End Try
@@ -75,14 +75,14 @@ Partial Public NotInheritable Class MainForm
             stepSize = GetSecondaryStepEditor().Value
             'controlling range acc. to max and min range of slidervalue---------------
             'condition when need to increase value
-            If Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) > GetSampleCountEditor().MaxValue Or Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) < GetSampleCountEditor().MinValue Then
+            If (GetSampleCountEditor().Value + stepSize) > GetSampleCountEditor().MaxValue Or (GetSampleCountEditor().Value + stepSize) < GetSampleCountEditor().MinValue Then
                 Exit Sub
             End If
 
             'Setting the global variable to change pointer move value------------------------
 
             Try
-                _currentSample.Elevation = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                _currentSample.Elevation = (GetSampleCountEditor().Value + stepSize)
                 GetSampleCountEditor().Value = _currentSample.Elevation
             Catch
                 Exit Sub
@@ -90,9 +90,8 @@ Partial Public NotInheritable Class MainForm
 
             GetSampleCountEditor().SelectAll()
 
-            ' The value is read back from the editor so the sample holds what the editor kept, in
-            ' the same format.
-            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            ' The value is read back from the editor so the sample holds what the editor kept.
+            _currentSample.Elevation = GetSampleCountEditor().Value
             RefreshGauges()
         End If
         If e.KeyCode = Keys.Down Then
@@ -102,12 +101,12 @@ Partial Public NotInheritable Class MainForm
             stepSize = -GetSecondaryStepEditor().Value
             'controlling range acc. to max and min range of slidervalue-----------------
             'condition when need to decrease value
-            If Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) > GetSampleCountEditor().MaxValue Or Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633)) < GetSampleCountEditor().MinValue Then
+            If (GetSampleCountEditor().Value + stepSize) > GetSampleCountEditor().MaxValue Or (GetSampleCountEditor().Value + stepSize) < GetSampleCountEditor().MinValue Then
                 Exit Sub
             End If
             'Setting the global variable to change pointer move value------------------------
             Try
-                _currentSample.Elevation = Format((GetSampleCountEditor().Value + stepSize), StringResolver.ResolveString(-1776996633))
+                _currentSample.Elevation = (GetSampleCountEditor().Value + stepSize)
                 GetSampleCountEditor().Value = _currentSample.Elevation
             Catch
                 Exit Sub
@@ -115,7 +114,7 @@ Partial Public NotInheritable Class MainForm
 
             GetSampleCountEditor().SelectAll()
 
-            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            _currentSample.Elevation = GetSampleCountEditor().Value
             RefreshGauges()
         End If
     End Sub
@@ -156,13 +155,13 @@ Partial Public NotInheritable Class MainForm
             'Setting the variable to appropriate value-------------------------------------------
             If GetSampleIntervalEditor().Value < 0 Then
                 Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                _currentSample.Speed = Format(CSng(valueText.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = CSng(valueText.TrimStart("-"c))
             Else
-                _currentSample.Speed = Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = GetSampleIntervalEditor().Value
             End If
 
-            Me.GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633)), Double)
-            Me.GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CType(Format(GetSampleIntervalEditor().Value, StringResolver.ResolveString(-1776996633)), Double)
+            Me.GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(GetSampleIntervalEditor().Value, Double)
+            Me.GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = CType(GetSampleIntervalEditor().Value, Double)
         End If
     End Sub
 
@@ -171,7 +170,7 @@ Partial Public NotInheritable Class MainForm
 
         If e.KeyChar = ControlChars.Cr Then
             'Setting the variable to appropriate value-------------------------------------------
-            _currentSample.Elevation = Format(GetSampleCountEditor().Value, StringResolver.ResolveString(-1776996633))
+            _currentSample.Elevation = GetSampleCountEditor().Value
             ' Secondary values go to the gauge container, while the primary ones go to the level
             ' gauge.
             Me.GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = CType(_currentSample.Elevation, Double)

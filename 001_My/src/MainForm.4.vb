@@ -52,9 +52,9 @@ Partial Public Class MainForm
                 ' The value steps up only when the result stays within MaxValue. A step that would
                 ' overshoot is ignored, not clamped.
                 If GetSampleCountEditor().Value + GetQuickStepEditor().Value <= GetSampleCountEditor().MaxValue Then
-                    GetSampleCountEditor().Value = Format(GetSampleCountEditor().Value + GetQuickStepEditor().Value, StringResolver.ResolveString(-1776996633))
+                    GetSampleCountEditor().Value = GetSampleCountEditor().Value + GetQuickStepEditor().Value
                     ' The sample is read back from the editor so that it and both gauges hold the
-                    ' formatted value.
+                    ' editor's value.
                     _currentSample.Elevation = GetSampleCountEditor().Value
                     GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
                     GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
@@ -63,12 +63,12 @@ Partial Public Class MainForm
             Case Keys.F9
                 ' Unlike F8, a step below MinValue clamps to MinValue instead of being ignored.
                 If GetSampleCountEditor().Value - GetQuickStepEditor().Value >= GetSampleCountEditor().MinValue Then
-                    GetSampleCountEditor().Value = Format(GetSampleCountEditor().Value - GetQuickStepEditor().Value, StringResolver.ResolveString(-1776996633))
+                    GetSampleCountEditor().Value = GetSampleCountEditor().Value - GetQuickStepEditor().Value
                     _currentSample.Elevation = GetSampleCountEditor().Value
                     GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
                     GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
                 Else
-                    GetSampleCountEditor().Value = Format(GetSampleCountEditor().MinValue, StringResolver.ResolveString(-1776996633))
+                    GetSampleCountEditor().Value = GetSampleCountEditor().MinValue
                     _currentSample.Elevation = GetSampleCountEditor().Value
                     GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Elevation
                     GetGaugeContainer().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = _currentSample.Elevation
@@ -77,12 +77,12 @@ Partial Public Class MainForm
             Case Keys.F11
                 ' Continuous stepping is blocked while the mode toggle is checked.
                 If GetSampleIntervalEditor().Value + GetContinuousStepEditor().Value <= GetSampleIntervalEditor().MaxValue And Not GetModeToggle().Checked Then
-                    GetSampleIntervalEditor().Value = Format(GetSampleIntervalEditor().Value + GetContinuousStepEditor().Value, StringResolver.ResolveString(-1776996633))
+                    GetSampleIntervalEditor().Value = GetSampleIntervalEditor().Value + GetContinuousStepEditor().Value
                     ' Speed keeps only the magnitude, so an editor value of -2.5 is
                     ' stored as 2.5. The gauges below still show the signed value.
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepup As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.Speed = Format(CSng(Stepup.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = CSng(Stepup.TrimStart("-"c))
                     Else
                         _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If
@@ -92,10 +92,10 @@ Partial Public Class MainForm
                 'F12 - Continuous Step Down
             Case Keys.F12
                 If GetSampleIntervalEditor().Value - GetContinuousStepEditor().Value >= GetSampleIntervalEditor().MinValue And Not GetModeToggle().Checked Then
-                    GetSampleIntervalEditor().Value = Format(GetSampleIntervalEditor().Value - GetContinuousStepEditor().Value, StringResolver.ResolveString(-1776996633))
+                    GetSampleIntervalEditor().Value = GetSampleIntervalEditor().Value - GetContinuousStepEditor().Value
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepdown As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.Speed = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = CSng(Stepdown.TrimStart("-"c))
                     Else
                         _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If
@@ -106,7 +106,7 @@ Partial Public Class MainForm
                     GetSampleIntervalEditor().Value = GetSampleIntervalEditor().MinValue
                     If GetSampleIntervalEditor().Value < 0 Then
                         Dim Stepdown As String = GetSampleIntervalEditor().Value.ToString
-                        _currentSample.Speed = Format(CSng(Stepdown.TrimStart("-"c)), StringResolver.ResolveString(-1776996633))
+                        _currentSample.Speed = CSng(Stepdown.TrimStart("-"c))
                     Else
                         _currentSample.Speed = GetSampleIntervalEditor().Value
                     End If

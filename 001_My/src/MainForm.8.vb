@@ -442,16 +442,16 @@ Partial Public NotInheritable Class MainForm
         ' FindRows matches the key array by position against the sort columns. The sort string
         ' must therefore list the last-name column before the first-name column, to agree with the
         ' {lastName, firstName} key built below.
-        Dim view As New DataView(Me.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776957721), DataViewRowState.CurrentRows)
+        Dim view As New DataView(Me.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
         Try
-            userName = Me.GetStatusBar().Panels(0).Text.Substring(Me.GetStatusBar().Panels(0).Text.IndexOf(StringResolver.ResolveString(-1776976627)) + 1).Trim()
+            userName = Me.GetStatusBar().Panels(0).Text.Substring(StringResolver.ResolveString(-1776976549).Length).Trim()
             ' Exit Function returns 0, the default for Integer, which also means no user.
             ' ResetSelection uses the same value.
             If userName = String.Empty Then
                 Exit Function
             End If
-            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776976576)) + 1).Trim()
-            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776976576))).Trim()
+            Dim firstName As String = userName.Substring(userName.IndexOf(StringResolver.ResolveString(-1776957921)) + StringResolver.ResolveString(-1776957921).Length).Trim()
+            Dim lastName As String = userName.Remove(userName.IndexOf(StringResolver.ResolveString(-1776957921))).Trim()
             rows = view.FindRows(New Object() {lastName, firstName})
             ' An unmatched name returns 0, the same as no selection.
             If rows.Length = 0 Then

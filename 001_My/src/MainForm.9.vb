@@ -110,7 +110,7 @@ Partial Public NotInheritable Class MainForm
                     GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = 0
                     GetSampleIntervalEditor().Value = 0
                     GetLevelGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = 0
-                    _currentSample.Speed = StringResolver.ResolveString(-1776994403)
+                    _currentSample.Speed = 0
                     ' ShowDialog blocks this handler until the dialog is closed, which
                     ' OnCommsCheck does when communication returns.
                     ConnectionFailure.ShowDialog()
@@ -148,8 +148,8 @@ Partial Public NotInheritable Class MainForm
                     NewDataRow.DataResultsID = _columnIndex
                     NewDataRow.LoggedInUserID = _userId
                     NewDataRow.VertDist = _currentSample.DistBike
-                    NewDataRow.Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
-                    NewDataRow.Elevation = Format(_currentSample.Elevation, StringResolver.ResolveString(-1776996633))
+                    NewDataRow.Speed = _currentSample.Speed
+                    NewDataRow.Elevation = _currentSample.Elevation
                     NewDataRow.Time = _currentSample.Time
                     NewDataRow.Pace = _currentSample.Pace
                     NewDataRow.METs = _currentSample.WalkFact
@@ -172,11 +172,11 @@ Partial Public NotInheritable Class MainForm
                         NewDataRow.Time = _currentSample.Time
                         NewDataRow.VertDist = Samples(_currentIndex).DistBike
 
-                        Samples(_currentIndex).Speed = Format(_currentSample.Speed, StringResolver.ResolveString(-1776996633))
+                        Samples(_currentIndex).Speed = _currentSample.Speed
                         NewDataRow.Speed = Samples(_currentIndex).Speed
 
 
-                        Samples(_currentIndex).Elevation = Format(_currentSample.Elevation, StringResolver.ResolveString(-1776996633))
+                        Samples(_currentIndex).Elevation = _currentSample.Elevation
                         NewDataRow.Elevation = Samples(_currentIndex).Elevation
 
                         Samples(_currentIndex).Pace = _currentSample.Pace
@@ -210,7 +210,7 @@ Partial Public NotInheritable Class MainForm
                     If _currentSample.Time >= _finishTimes(_intervalIndex) And
                     _intervalIndex < _finishTimes.Length - 1 Then
                         If _currentSample.Elevation <> _elevations(_intervalIndex) Then
-                            _currentSample.Elevation = Format(_elevations(_intervalIndex), StringResolver.ResolveString(-1776996633))
+                            _currentSample.Elevation = _elevations(_intervalIndex)
                         End If
                         ' The gauge shows distance covered since the interval's baseline. With
                         ' HorzDist 1.25 and a baseline of 1.00, it shows 0.25.
@@ -255,9 +255,9 @@ Partial Public NotInheritable Class MainForm
             TmCommClient.SetSpeed(0, _mode)
         Else
             If Not GetMetricSpeedToggle().Checked Then
-                TmCommClient.SetSpeed((Format(SpeedToMotorConverter(_currentSample.Speed), StringResolver.ResolveString(-1776996633))), _mode)
+                TmCommClient.SetSpeed((SpeedToMotorConverter(_currentSample.Speed)), _mode)
             Else
-                TmCommClient.SetSpeed((Format(KPHConverter(_currentSample.Speed), StringResolver.ResolveString(-1776996633))), _mode)
+                TmCommClient.SetSpeed((KPHConverter(_currentSample.Speed)), _mode)
             End If
 
             TmCommClient.SetIncline(_currentSample.Elevation, 0)
@@ -283,9 +283,9 @@ Partial Public NotInheritable Class MainForm
         If Not _isPaused Then
             If Not GetMetricSpeedToggle().Checked Then
 
-                _currentSample.Speed = Format(MotorToSpeedConverter(TmCommClient.GetSpeed()), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = MotorToSpeedConverter(TmCommClient.GetSpeed())
             Else
-                _currentSample.Speed = Format(KPHtoMPHConverter(TmCommClient.GetSpeed()), StringResolver.ResolveString(-1776996633))
+                _currentSample.Speed = KPHtoMPHConverter(TmCommClient.GetSpeed())
             End If
 
             TmCommClient.SetIncline(_currentSample.Elevation, 0)
@@ -403,8 +403,8 @@ Partial Public NotInheritable Class MainForm
 
                     GetAuxCaptionLabel().Text = Me.FormatSecondsAsTime((_intervalSeconds(_intervalIndex)))
                     GetCaptionLabel().Text = GetAuxCaptionLabel().Text
-                    _currentSample.Speed = Format(_intervalSpeeds(_intervalIndex), StringResolver.ResolveString(-1776996633))
-                    _currentSample.Elevation = Format(_inclineProfile(_intervalIndex), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = _intervalSpeeds(_intervalIndex)
+                    _currentSample.Elevation = _inclineProfile(_intervalIndex)
 
                     RefreshGauges()
 
@@ -425,8 +425,8 @@ Partial Public NotInheritable Class MainForm
                     GetAuxCaptionLabel().Text = Format(_intervalDistances(_intervalIndex), StringResolver.ResolveString(-1776977190))
                     GetCaptionLabel().Text = GetAuxCaptionLabel().Text
 
-                    _currentSample.Speed = Format(_intervalSpeeds(_intervalIndex), StringResolver.ResolveString(-1776996633))
-                    _currentSample.Elevation = Format(_inclineProfile(_intervalIndex), StringResolver.ResolveString(-1776996633))
+                    _currentSample.Speed = _intervalSpeeds(_intervalIndex)
+                    _currentSample.Elevation = _inclineProfile(_intervalIndex)
 
                     RefreshGauges()
                     _cumulativeDistance = _intervalDistances(_intervalIndex)

@@ -254,8 +254,8 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetApplyButton() As System.Windows.Forms.Button
         Return OkButton
     End Function
-    Friend Function GetResetButton() As Infragistics.Win.Misc.UltraButton
-        Return ClearButton
+    Friend Function GetResetButton() As System.Windows.Forms.CheckBox
+        Return PauseCheck
     End Function
     Friend Function GetPauseCheck() As System.Windows.Forms.CheckBox
         Return PauseCheck

@@ -636,6 +636,12 @@ Partial Class MainForm
         Me.SampleIntervalEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958488)))
         Me.SampleCountEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958491)))
         Me.SampleCountEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958488)))
+        Me.SampleIntervalEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.SampleCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.PrimaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.SecondaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.NumericEditor3.MinValue = 1
+        Me.NumericEditor3.Value = 1
         Me.CancelDialogButton.Text = StringResolver.ResolveString(-1776976510)
         Me.OkButton.Text = StringResolver.ResolveString(-1776976458)
         Me.ClearButton.Text = StringResolver.ResolveString(-1776997927)
