@@ -254,8 +254,8 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetApplyButton() As System.Windows.Forms.Button
         Return OkButton
     End Function
-    Friend Function GetResetButton() As Infragistics.Win.Misc.UltraButton
-        Return ClearButton
+    Friend Function GetResetButton() As System.Windows.Forms.CheckBox
+        Return PauseCheck
     End Function
     Friend Function GetPauseCheck() As System.Windows.Forms.CheckBox
         Return PauseCheck
@@ -548,17 +548,20 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetFilterSpeedYes() As System.Windows.Forms.CheckBox
         Return FilterSpeedYes
     End Function
+    ' The designer's time/distance option and its two editors: the distance-based program type
+    ' (ProgramType), the chart axis (UpdateChartAxis) and the stage fields (chkToday, txtDesc,
+    ' txtDate) all read the one check box and the same time and distance editors.
     Friend Function GetAverageSpeedCheckBox() As System.Windows.Forms.CheckBox
-        Return AverageSpeedCheckBox
+        Return CbxIntensHR
     End Function
     Friend Function GetAverageSpeedEditor() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-        Return AverageSpeedEditor
+        Return IntensityBase
     End Function
-    Friend Function GetMinimumTargetTimeEditor() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-        Return MinimumTargetTimeEditor
+    Friend Function GetMinimumTargetTimeEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
+        Return pro_ComboEx_cls
     End Function
     Friend Function GetProgramTypeCheckBox() As System.Windows.Forms.CheckBox
-        Return ProgramTypeCheckBox
+        Return CbxIntensHR
     End Function
     Friend Function GetWorkoutNameEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
         Return WorkoutNameEditor
@@ -888,25 +891,25 @@ Partial Public NotInheritable Class MainForm
         Return ComboThird
     End Function
     Friend Function GetSpeedUnitsCombo() As Infragistics.Win.UltraWinEditors.UltraComboEditor
-        Return ComboFourth
+        Return UnitSelector
     End Function
     Friend Function GetWorkUnitsCombo() As Infragistics.Win.UltraWinEditors.UltraComboEditor
         Return ComboFifth
     End Function
-    Friend Function GetCaption1Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption1Editor
+    Friend Function GetCaption1Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboFirst
     End Function
-    Friend Function GetCaption2Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption2Editor
+    Friend Function GetCaption2Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboSecond
     End Function
-    Friend Function GetCaption3Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption3Editor
+    Friend Function GetCaption3Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboThird
     End Function
-    Friend Function GetCaption4Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption4Editor
+    Friend Function GetCaption4Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return UnitSelector
     End Function
-    Friend Function GetCaption5Editor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return Caption5Editor
+    Friend Function GetCaption5Editor() As Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Return ComboFifth
     End Function
     Friend Function GetNumericEditor3() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
         Return NumericEditor3

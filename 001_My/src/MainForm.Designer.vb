@@ -86,10 +86,6 @@ Partial Class MainForm
     Friend WithEvents CbxIntensHR As System.Windows.Forms.CheckBox
     Friend WithEvents CbxQuickAdd As System.Windows.Forms.CheckBox
     Friend WithEvents FilterSpeedYes As System.Windows.Forms.CheckBox
-    Friend WithEvents AverageSpeedCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents AverageSpeedEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-    Friend WithEvents MinimumTargetTimeEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-    Friend WithEvents ProgramTypeCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents WorkoutNameEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents txtTechnique As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents TimeEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
@@ -144,11 +140,6 @@ Partial Class MainForm
     Friend WithEvents SeriesCountEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents ModeCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor
     Friend WithEvents UnitSelector As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents Caption1Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption2Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption3Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption4Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents Caption5Editor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents NumericEditor3 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents RangeEditor2 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents RangeEditor3 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
@@ -304,10 +295,6 @@ Partial Class MainForm
         Me.SaveButton = New Infragistics.Win.Misc.UltraButton()
         Me.actionButton = New Infragistics.Win.Misc.UltraButton()
         Me.FilterSpeedYes = New System.Windows.Forms.CheckBox()
-        Me.AverageSpeedCheckBox = New System.Windows.Forms.CheckBox()
-        Me.AverageSpeedEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
-        Me.MinimumTargetTimeEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
-        Me.ProgramTypeCheckBox = New System.Windows.Forms.CheckBox()
         Me.WorkoutNameEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.NotesEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.txtTechnique = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
@@ -380,11 +367,6 @@ Partial Class MainForm
         Me.ComboThird = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
         Me.ComboFourth = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
         Me.ComboFifth = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
-        Me.Caption1Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption2Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption3Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption4Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.Caption5Editor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.NumericEditor3 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.RangeEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.RangeEditor2 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
@@ -564,6 +546,7 @@ Partial Class MainForm
         Me.ContentPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NavigationBar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MainTabs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.HelpProvider.HelpNamespace = "App.htm"
         Me.CloseButton.Text = StringResolver.ResolveString(-1776958470)
         Me.NavigationTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -636,6 +619,12 @@ Partial Class MainForm
         Me.SampleIntervalEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958488)))
         Me.SampleCountEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958491)))
         Me.SampleCountEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton(StringResolver.ResolveString(-1776958488)))
+        Me.SampleIntervalEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.SampleCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.PrimaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.SecondaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.NumericEditor3.MinValue = 1
+        Me.NumericEditor3.Value = 1
         Me.CancelDialogButton.Text = StringResolver.ResolveString(-1776976510)
         Me.OkButton.Text = StringResolver.ResolveString(-1776976458)
         Me.ClearButton.Text = StringResolver.ResolveString(-1776997927)
@@ -653,8 +642,12 @@ Partial Class MainForm
         Me.OverviewChart.Series.Add(Me.OverviewFastLine)
         Me.OverviewChart.Series.Add(New Steema.TeeChart.Styles.FastLine())
         Me.DragList.Size = New System.Drawing.Size(420, 220)
+        Me.IntensityHR.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.NumericEditor1.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.IntensityBase.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.DragList.View = System.Windows.Forms.View.Details
         Me.DragList.FullRowSelect = True
+        Me.DragList.MultiSelect = False
         Me.DragList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.NameColumn, Me.ValueColumn, Me.UnitColumn, Me.MinColumn, Me.MaxColumn})
         Me.PreviewChart.Size = New System.Drawing.Size(420, 200)
         Me.PreviewChart.Series.Add(Me.AreaSeries)
@@ -685,8 +678,6 @@ Partial Class MainForm
         Me.TertiaryChart.Series.Add(Me.SeriesSix)
         Me.TertiaryChart.Series.Add(Me.SeriesSeven)
         Me.ReportViewer.Size = New System.Drawing.Size(640, 400)
-        Me.WriterSource.DataSource = Me.SelectedRecord
-        Me.WriterSource.DataMember = StringResolver.ResolveString(-1776961930)
         Me.HeaderEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("HeaderEditor"))
         Me.TextEditor1.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("TextEditor1"))
         Me.FileNameEditor.ButtonsRight.Add(New Infragistics.Win.UltraWinEditors.EditorButton("FileNameEditor"))
@@ -695,7 +686,21 @@ Partial Class MainForm
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003174), StringResolver.ResolveString(-1777003174))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003137), StringResolver.ResolveString(-1777003137))
         Me.ProfileCombo.Items.Add(StringResolver.ResolveString(-1777003248), StringResolver.ResolveString(-1777003248))
+        Me.ProfileCombo.SelectedIndex = 0
+        Me.FormatCombo.Items.Add(String.Empty)
+        Me.FormatCombo.SelectedIndex = 0
+        Me.UnitCombo.Items.Add(String.Empty)
+        Me.UnitCombo.SelectedIndex = 0
         Me.ModeCombo.Items.Add(StringResolver.ResolveString(-1776957731), StringResolver.ResolveString(-1776957731))
+        Me.ProfileCombo.SelectedIndex = 0
+        Me.FormatCombo.Items.Add(1, "1")
+        Me.FormatCombo.Items.Add(2, "2")
+        Me.FormatCombo.SelectedIndex = 0
+        Me.UnitCombo.Items.Add(1, "1")
+        Me.UnitCombo.Items.Add(2, "2")
+        Me.UnitCombo.SelectedIndex = 0
+        Me.SeriesCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.WriterSource.DataSource = Me.SelectedRecord.GetExercisesTable()
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005050), StringResolver.ResolveString(-1777005050))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005015), StringResolver.ResolveString(-1777005015))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777004584), StringResolver.ResolveString(-1777004584))
@@ -703,10 +708,6 @@ Partial Class MainForm
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1777004575), StringResolver.ResolveString(-1777004575))
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1777004803), StringResolver.ResolveString(-1777004803))
         Me.ComboFirst.Items.Add(StringResolver.ResolveString(-1776979354), StringResolver.ResolveString(-1776979354))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004555), StringResolver.ResolveString(-1777004555))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004575), StringResolver.ResolveString(-1777004575))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1777004803), StringResolver.ResolveString(-1777004803))
-        Me.ComboFourth.Items.Add(StringResolver.ResolveString(-1776979354), StringResolver.ResolveString(-1776979354))
         Me.ConnectButton.Text = StringResolver.ResolveString(-1776992528)
         Me.ForwardCreepButton.Text = StringResolver.ResolveString(-1776992619)
         Me.ReverseCreepButton.Text = StringResolver.ResolveString(-1776992561)
@@ -775,7 +776,6 @@ Partial Class MainForm
         Dim sHRp As New System.Windows.Forms.FlowLayoutPanel()
         sHRp.AutoSize = True
         sHR.Controls.Add(sHRp)
-        pRun.Controls.Add(Me.CloseButton)
         pRun.Controls.Add(Me.SecondaryTabs)
         pRun.Controls.Add(Me.LevelGauge)
         pRun.Controls.Add(Me.NeedleGauge)
@@ -849,10 +849,6 @@ Partial Class MainForm
         pDesigner.Controls.Add(Me.SaveButton)
         pDesigner.Controls.Add(Me.actionButton)
         pDesigner.Controls.Add(Me.FilterSpeedYes)
-        pDesigner.Controls.Add(Me.AverageSpeedCheckBox)
-        pDesigner.Controls.Add(Me.AverageSpeedEditor)
-        pDesigner.Controls.Add(Me.MinimumTargetTimeEditor)
-        pDesigner.Controls.Add(Me.ProgramTypeCheckBox)
         pDesigner.Controls.Add(Me.WorkoutNameEditor)
         pDesigner.Controls.Add(Me.NotesEditor)
         pDesigner.Controls.Add(Me.txtTechnique)
@@ -923,13 +919,7 @@ Partial Class MainForm
         pSettings.Controls.Add(Me.ComboFirst)
         pSettings.Controls.Add(Me.ComboSecond)
         pSettings.Controls.Add(Me.ComboThird)
-        pSettings.Controls.Add(Me.ComboFourth)
         pSettings.Controls.Add(Me.ComboFifth)
-        pSettings.Controls.Add(Me.Caption1Editor)
-        pSettings.Controls.Add(Me.Caption2Editor)
-        pSettings.Controls.Add(Me.Caption3Editor)
-        pSettings.Controls.Add(Me.Caption4Editor)
-        pSettings.Controls.Add(Me.Caption5Editor)
         pSettings.Controls.Add(Me.NumericEditor3)
         pSettings.Controls.Add(Me.RangeEditor)
         pSettings.Controls.Add(Me.RangeEditor2)
@@ -980,6 +970,9 @@ Partial Class MainForm
         Me.UnitsGroup.Controls.Add(Me.EnglishUnitsOption)
         Me.NavPanel.Controls.Add(Me.NavigationBar)
         Me.ContentPanel.Controls.Add(Me.MainTabs)
+        Me.CloseButton.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CloseButton.Visible = False
+        Me.ContentPanel.Controls.Add(Me.CloseButton)
         Me.OptionsGroup.Size = New System.Drawing.Size(200, 72)
         '
         'NavigationBar: users, workouts, the content groups and the shortcuts
@@ -1149,10 +1142,10 @@ Partial Class MainForm
         AddHandler Me.DragList.KeyDown, AddressOf HandleShortcutKeys
         AddHandler Me.DragList.SelectedIndexChanged, AddressOf OnSelectionChanged
         AddHandler Me.DragList.DragDrop, AddressOf OnDragDrop
-        AddHandler Me.NumericEditor1.ValueChanged, AddressOf OnExerciseValueChanged
-        AddHandler Me.IntensityHR.ValueChanged, AddressOf OnIntensityValueChanged
-        AddHandler Me.pro_ComboEx_cls.ValueChanged, AddressOf OnTimeValueChanged
-        AddHandler Me.IntensityBase.ValueChanged, AddressOf OnDurationValueChanged
+        AddHandler Me.NumericEditor1.Validated, AddressOf OnExerciseValueChanged
+        AddHandler Me.IntensityHR.Validated, AddressOf OnIntensityValueChanged
+        AddHandler Me.pro_ComboEx_cls.Validated, AddressOf OnTimeValueChanged
+        AddHandler Me.IntensityBase.Validated, AddressOf OnDurationValueChanged
         AddHandler Me.AddButton.Click, AddressOf OnAddRowClick
         AddHandler Me.NumericEditor1.KeyDown, AddressOf OnExerciseKeyDown
         AddHandler Me.IntensityHR.KeyDown, AddressOf OnIntensityKeyDown
@@ -1201,7 +1194,7 @@ Partial Class MainForm
         AddHandler Me.CalcWorker.DoWork, AddressOf LoadResultsInBackground
         AddHandler Me.CalcWorker.RunWorkerCompleted, AddressOf OnWorkerCompletedCloseForm
         AddHandler Me.UnitSelector.ValueChanged, AddressOf OnScaleSelectionChanged
-        AddHandler Me.AverageSpeedCheckBox.CheckedChanged, AddressOf OnChartSettingsChanged
+        AddHandler Me.CbxIntensHR.CheckedChanged, AddressOf OnChartSettingsChanged
         AddHandler Me.SampleIntervalEditor.EditorButtonClick, AddressOf OnGaugeSpinButtonClick
         AddHandler Me.SampleCountEditor.EditorButtonClick, AddressOf OnIndicatorSpinButtonClick
         AddHandler Me.SampleIntervalEditor.KeyDown, AddressOf AdjustPrimaryWithArrowKeys
@@ -1222,11 +1215,14 @@ Partial Class MainForm
         AddHandler Me.ThresholdEditor.ValueChanged, AddressOf ClearChartSeries
         AddHandler Me.TimeEditor.ValueChanged, AddressOf OnRecorderTableValueChanged
         AddHandler Me.SampleTimer.Elapsed, AddressOf OnTimerElapsed
+        AddHandler Me.ImportWorker.DoWork, Sub(sender, e) e.Result = e.Argument
+        AddHandler Me.ImportWorker.RunWorkerCompleted, Sub(sender, e) ProcessUserEntry(CStr(e.Result))
         AddHandler Me.ConnectButton.Click, AddressOf ScanSerialPorts
         AddHandler Me.ComPortCombo.ValueChanged, AddressOf ValidatePortSelection
         AddHandler Me.ForwardCreepButton.Click, AddressOf SendForwardCreep
         AddHandler Me.ReverseCreepButton.Click, AddressOf SendReverseCreep
         AddHandler Me.KeyDown, Sub(sender, e) ProcessKeyDown(e.KeyCode)
+        Me.UnitSelector.SelectedIndex = 0
         Me.ResumeLayout(False)
     End Sub
 End Class
