@@ -206,7 +206,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Public Property UseFlatMode As DefaultableBoolean
 
         Public Sub New()
-            MyBase.New(New NumericUpDown With {.Minimum = Integer.MinValue, .Maximum = Integer.MaxValue}, New EditorWithMask)
+            MyBase.New(New NumericUpDown With {.Minimum = Integer.MinValue, .Maximum = Integer.MaxValue, .InterceptArrowKeys = False}, New EditorWithMask)
             _box = DirectCast(Inner, NumericUpDown)
             DirectCast(Editor, EditorWithMask).SelectAllAction = AddressOf SelectAll
             AddHandler _box.ValueChanged, Sub() OnValueChanged()
@@ -274,6 +274,13 @@ Namespace Infragistics.Win.UltraWinEditors
         End Sub
         Public Overrides Sub SelectAll()
             _box.Select(0, _box.Text.Length)
+        End Sub
+        ''' <summary>Up and Down spin by one unless a KeyDown handler marks the key handled (SuppressKeyPress).</summary>
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled Then Return
+            If e.KeyCode = Keys.Up Then _box.UpButton()
+            If e.KeyCode = Keys.Down Then _box.DownButton()
         End Sub
     End Class
 
