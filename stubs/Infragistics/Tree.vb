@@ -207,6 +207,8 @@ Namespace Infragistics.Win.UltraWinTree
                 Return IsExpanded
             End Get
             Set(value As Boolean)
+                ' Mono expands a node without children silently; UltraTree raises BeforeExpand, where placeholders load their children.
+                If value AndAlso Nodes.Count = 0 AndAlso TypeOf TreeView Is UltraTree Then DirectCast(TreeView, UltraTree).RaiseBeforeExpand(Me)
                 If value Then Expand() Else Collapse()
             End Set
         End Property
@@ -386,6 +388,9 @@ Namespace Infragistics.Win.UltraWinTree
             MyBase.OnAfterSelect(e)
             RaiseEvent AfterActivate(Me, New NodeEventArgs(TryCast(e.Node, UltraTreeNode)))
             RaiseEvent AfterSelect(Me, New SelectEventArgs)
+        End Sub
+        Friend Sub RaiseBeforeExpand(node As UltraTreeNode)
+            OnBeforeExpand(New TreeViewCancelEventArgs(node, False, TreeViewAction.Expand))
         End Sub
         Protected Overrides Sub OnBeforeExpand(e As TreeViewCancelEventArgs)
             MyBase.OnBeforeExpand(e)
