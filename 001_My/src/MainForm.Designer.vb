@@ -531,7 +531,7 @@ Partial Class MainForm
         '
         'StatusBar
         '
-        Me.StatusBar.Panels.Add("User")
+        Me.StatusBar.Panels.Add("User").Text = StringResolver.ResolveString(-1776976549)
         Me.StatusBar.Panels.Add("Workout")
         Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007246))
         Me.StatusBar.Panels.Add(StringResolver.ResolveString(-1777007257))
