@@ -40,19 +40,6 @@ Public Class ConnectionJobsTests
         form.IsLoadComplete = True
     End Sub
 
-    Private Sub ClickTool(ByVal id As Integer)
-        For Each strip As ToolStrip In AllControls(form).OfType(Of ToolStrip)()
-            For Each item As ToolStripItem In strip.Items
-                If item.Text = StringResolver.ResolveString(id) Then item.PerformClick() : Return
-            Next
-        Next
-        Throw New InvalidOperationException("no tool " & id)
-    End Sub
-
-    Private Shared Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     Private Sub PressF6()
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {New KeyEventArgs(Keys.F6)})
     End Sub

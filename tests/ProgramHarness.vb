@@ -24,6 +24,18 @@ Friend Module ProgramHarness
         Return form
     End Function
 
+    ''' <summary>Clicks the main window's toolbar item whose caption is the key's text (each tool's caption is its key).</summary>
+    Friend Sub ClickTool(ByVal key As Integer)
+        Dim caption As String = StringResolver.ResolveString(key)
+        Dim strips = AllControls(Global.My.MyProject.Forms.MainForm).OfType(Of ToolStrip)()
+        strips.SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = caption).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
     ''' <summary>Mono's forms crash in their finalizers once the display is gone: dispose them first.</summary>
     Private Sub DisposeForms(ByVal sender As Object, ByVal e As EventArgs)
         Closer.Stop()

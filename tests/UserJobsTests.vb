@@ -15,18 +15,6 @@ Public Class UserJobsTests
         ProgramHarness.Answer = DialogResult.OK
     End Sub
 
-    ''' <summary>Clicks the toolbar tool whose caption is the key's text.</summary>
-    Private Sub ClickTool(ByVal key As Integer)
-        Dim caption As String = StringResolver.ResolveString(key)
-        Dim strips = Controls(form).OfType(Of ToolStrip)()
-        strips.SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = caption).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
-    End Function
-
     ''' <summary>
     ''' Fills the user dialog the next time it shows (Nothing leaves an editor as loaded) and presses its OK.
     ''' A message the dialog shows is answered by a timer of its own, as the harness's timer is busy then.
