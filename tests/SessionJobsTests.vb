@@ -150,6 +150,19 @@ Public Class SessionJobsTests
         Assert.InRange(CDbl(result.TimeTotal), 2, 4)
     End Sub
 
+    ' Job 20: the preset quick start begins at the limit editors' speed and incline
+    <Fact>
+    Public Sub PresetQuickStartBeginsAtTheLimitEditorsValues()
+        SelectNewUser("Quinn", "Quick")
+        ClickTool(-1776958714)
+        form.MinEditor.Value = 2.5
+        form.MaxEditor.Value = 1
+        form.GetCancelButton().PerformClick()
+        Assert.Equal(2.5F, Sample().Speed)
+        Assert.Equal(1.0F, Sample().Elevation)
+        Assert.Equal(2.5, CDbl(form.SampleIntervalEditor.Value))
+    End Sub
+
     ' Job 23: the mistake the code checks for
     <Fact>
     Public Sub StartWithNoUserAsksAndNoOpensTheUsersInstead()

@@ -623,6 +623,8 @@ Partial Class MainForm
         Me.SampleCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.PrimaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.SecondaryStepEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.MinEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        Me.MaxEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         Me.NumericEditor3.MinValue = 1
         Me.NumericEditor3.Value = 1
         Me.CancelDialogButton.Text = StringResolver.ResolveString(-1776976510)
