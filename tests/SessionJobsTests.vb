@@ -81,13 +81,19 @@ Public Class SessionJobsTests
         Return CInt(node.DataKey)
     End Function
 
-    Private Sub Wait(ByVal milliseconds As Integer)
+    Private Sub Wait(ByVal milliseconds As Integer, Optional ByVal done As Func(Of Boolean) = Nothing)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
-        Do While Now < until
+        Do While Now < until AndAlso (done Is Nothing OrElse Not done())
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
     End Sub
+
+    ''' <summary>Whether the loop has recorded a reading at this speed and incline.</summary>
+    Private Function Recorded(ByVal speed As Single, ByVal incline As Single) As Boolean
+        Dim live = CType(Field("_resultsTable").GetValue(form), PerformanceTrainerProDBDataSet.DataResultsDataTable)
+        Return live.Any(Function(r) r.Speed = speed AndAlso r.Elevation = incline)
+    End Function
 
     Private Sub Press(ByVal target As Control, ByVal key As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New KeyEventArgs(key)})
@@ -142,7 +148,7 @@ Public Class SessionJobsTests
         form.GetDatePicker().Value = Today.AddSeconds(2)
         form.GetCancelButton().PerformClick()
         Assert.True(form.GetPollTimer().Enabled)
-        Wait(4500)
+        Wait(6000, Function() Not form.GetPollTimer().Enabled)
         WaitForSaving()
         Assert.False(form.GetPollTimer().Enabled)
         Assert.True(form.GetCancelButton().Enabled)
@@ -161,6 +167,47 @@ Public Class SessionJobsTests
         Assert.Equal(2.5F, Sample().Speed)
         Assert.Equal(1.0F, Sample().Elevation)
         Assert.Equal(2.5, CDbl(form.SampleIntervalEditor.Value))
+    End Sub
+
+    ' Job 23 in program mode: the stages' speed and incline in turn, and the last stage's end finishes the session
+    <Fact>
+    Public Sub ProgramRunsItsStagesInTurnAndItsEndFinishesTheSession()
+        Dim userId As Integer = SelectNewUser("Paula", "Program")
+        Dim workouts = form.GetDatasetSource().GetSettingsTable()
+        Dim workout = workouts.NewWorkoutsRow()
+        workout.WorkoutName = "Two quick stages"
+        workout.ProgramType = StringResolver.ResolveString(-1777006398)
+        workout.Description = "3 s at 2, then 2 s at 4"
+        workouts.Rows.Add(workout)
+        form.GetWorkoutsAdapter().UpdateWorkouts(workouts)
+        workout.WorkoutsID = form.GetWorkoutsAdapter().GetWorkoutIdByName(workout.WorkoutName).Value
+        workouts.AcceptChanges()
+        Dim stages As New PerformanceTrainerProDBDataSet.ResultsDetailsDataTable()
+        For number As Integer = 1 To 2
+            Dim stage = stages.NewStagesRow()
+            stage.StagesTag = workout.WorkoutsID
+            stage.StageNumber = number
+            stage.lngTime = 4 - number
+            stage.sngSpeed = 2 * number
+            stage.sngElevation = number
+            stage.sngDistance = 0
+            stages.AddStagesRow(stage)
+        Next
+        form.GetAlarmSource().UpdateStages(stages)
+        form.AddWorkoutTreeNode(workout)
+        form.GetWorkoutsTree().Nodes(0).Expanded = True
+        form.GetWorkoutsTree().ActiveNode = form.GetWorkoutsTree().GetNodeByKey(CStr(workout.WorkoutsID))
+        ClickTool(-1776958979)
+        form.GetCancelButton().PerformClick()
+        Assert.Equal(2.0F, Sample().Speed)
+        Wait(9000, Function() Not form.GetPollTimer().Enabled)
+        WaitForSaving()
+        Assert.False(form.GetPollTimer().Enabled)
+        Dim result = StoredResults(userId).Single()
+        Assert.InRange(CDbl(result.TimeTotal), 5, 7)
+        Dim readings = StoredReadings(result)
+        Assert.Contains(readings, Function(r) r.Speed = 2 AndAlso r.Elevation = 1)
+        Assert.Contains(readings, Function(r) r.Speed = 4 AndAlso r.Elevation = 2)
     End Sub
 
     ' Job 23: the mistake the code checks for
@@ -194,14 +241,14 @@ Public Class SessionJobsTests
         StartSession(-1776958618)
         Press(form, Keys.F11)
         Press(form, Keys.F8)
-        Wait(1200)
+        Wait(5000, Function() Recorded(1.5, 2))
         Dim spinUp As Object = form.SampleIntervalEditor.ButtonsRight(StringResolver.ResolveString(-1776958488))
         Dim label As Control = CType(spinUp.GetType().GetField("Button", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spinUp), Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(label, {EventArgs.Empty})
         Press(form.SampleCountEditor, Keys.Up)
         Assert.Equal(3.0F, Sample().Speed)
         Assert.Equal(4.0F, Sample().Elevation)
-        Wait(1200)
+        Wait(5000, Function() Recorded(3, 4))
         StopSession(Keys.F7)
 
         Dim result = StoredResults(userId).Single()
@@ -235,15 +282,15 @@ Public Class SessionJobsTests
         Press(form, Keys.F11)
         Press(form, Keys.F11)
         Press(form, Keys.F8)
-        Wait(1500)
+        Wait(5000, Function() Belt(Treadmill.SpeedDigits) = 3 AndAlso Belt(Treadmill.InclineDigits) = 2)
         Assert.Equal(3.0, Belt(Treadmill.SpeedDigits), 1)
         Assert.Equal(2.0, Belt(Treadmill.InclineDigits), 1)
 
         form.GetPauseCheck().Checked = True
-        Wait(1500)
+        Wait(5000, Function() Belt(Treadmill.SpeedDigits) = 0)
         Assert.Equal(0.0, Belt(Treadmill.SpeedDigits))
         form.GetPauseCheck().Checked = False
-        Wait(1500)
+        Wait(5000, Function() Belt(Treadmill.SpeedDigits) = 3)
         Assert.Equal(3.0, Belt(Treadmill.SpeedDigits), 1)
 
         StopSession()
@@ -261,9 +308,9 @@ Public Class SessionJobsTests
                                     captions.Add(dialog.GetType().Name)
                                     If TypeOf dialog Is ConnectionFailure Then Treadmill.SafetyStop = False
                                 End Sub
-        Wait(2500)
+        Wait(6000, Function() captions.Contains(GetType(ConnectionFailure).Name))
         Assert.Contains(GetType(ConnectionFailure).Name, captions)
-        Wait(1500)
+        Wait(5000, Function() Not form.GetExportTimer().Enabled)
         Assert.False(form.GetExportTimer().Enabled)
         Assert.False(form.ManualModeToggle.Checked)
         Assert.True(form.GetPollTimer().Enabled)
@@ -300,7 +347,7 @@ Public Class SessionJobsTests
         form.EnableAlarmCheck.Checked = True
         Assert.True(CBool(Field("_alertActive").GetValue(form)))
         form.GetCancelButton().PerformClick()
-        Wait(1500)
+        Wait(5000, Function() CBool(Field("_isAlerting").GetValue(form)))
         Assert.True(CBool(Field("_isAlerting").GetValue(form)))
         form.EnableAlarmCheck.Checked = False
         Assert.False(CBool(Field("_alertActive").GetValue(form)))
@@ -318,11 +365,11 @@ Public Class SessionJobsTests
         StartTheBelt()
         Press(form, Keys.F11)
         Press(form, Keys.F11)
-        Wait(2500)
+        Wait(6000, Function() form.TimerAutoChange().Enabled)
         Assert.True(form.TimerAutoChange().Enabled)
         RunPrivate("OnPollTimerElapsed", form.refreshTimer, Nothing)
         Assert.Equal(4.0F, Sample().Speed)
-        Wait(1500)
+        Wait(5000, Function() Belt(Treadmill.SpeedDigits) = 4)
         Assert.Equal(4.0, Belt(Treadmill.SpeedDigits), 1)
     End Sub
 
