@@ -629,6 +629,11 @@ Partial Class MainForm
         Me.NumericEditor3.Value = 1
         Me.CancelDialogButton.Text = StringResolver.ResolveString(-1776976510)
         Me.OkButton.Text = StringResolver.ResolveString(-1776976458)
+        ' Stop, pause and the speed and incline editors wait for a session (enabled at start, disabled at stop).
+        Me.OkButton.Enabled = False
+        Me.PauseCheck.Enabled = False
+        Me.SampleIntervalEditor.Enabled = False
+        Me.SampleCountEditor.Enabled = False
         Me.ClearButton.Text = StringResolver.ResolveString(-1776997927)
         Me.PauseCheck.Appearance = System.Windows.Forms.Appearance.Button
         Me.AutoSaveCheckBox.ThreeState = True
