@@ -343,6 +343,7 @@ Public Class SessionJobsTests
         Loop
         Assert.Equal(StringResolver.ResolveString(-1776999744), form.GetMainTabControl().ActiveTab.Key)
         Assert.Equal({60.0F, 120.0F, 180.0F, 240.0F}, CType(Field("_finishTimes").GetValue(form), Single()))
+        Assert.False(form.IsLoadComplete)
 
         form.EnableAlarmCheck.Checked = True
         Assert.True(CBool(Field("_alertActive").GetValue(form)))

@@ -253,8 +253,6 @@ Partial Public NotInheritable Class MainForm
 
             AppContext.GetForms().GetProgressDialog().GetMessageLabel().Text = StringResolver.ResolveString(-1776979773)
             AppContext.GetForms().GetProgressDialog().ShowDialog()
-            IsLoadComplete = False
-            IsLoadComplete = True
 
         Catch e As Exception
             Me.Logger.WriteLogEntry(e.Message, e.StackTrace, StringResolver.ResolveString(-1777008623))
