@@ -9,20 +9,6 @@ Public Class WindowJobsTests
         Return StringResolver.ResolveString(value)
     End Function
 
-    ''' <summary>Clicks the toolbar tool shown with this key, as a user would.</summary>
-    Private Shared Sub ClickTool(ByVal form As Form, ByVal key As String)
-        Dim strips As New List(Of ToolStrip)
-        Dim look As Action(Of Control) = Sub(c)
-                                             If TypeOf c Is ToolStrip Then strips.Add(DirectCast(c, ToolStrip))
-                                             For Each child As Control In c.Controls
-                                                 look(child)
-                                             Next
-                                         End Sub
-        look(form)
-        strips.SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = key).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Closes the main window answering the exit prompt with Yes, then starts the program again.</summary>
     Private Shared Function Restart(ByVal form As MainForm, ByVal beforeStart As Action) As MainForm
         ProgramHarness.Answer = DialogResult.Yes
@@ -49,7 +35,7 @@ Public Class WindowJobsTests
         form.GetSecondaryExplorerBar().Groups(Id(-1776997788)).Expanded = expanded
         ProgramHarness.FillIn = Sub(dialog) If dialog Is options Then options.GetFirstOptionCheck().Checked = optionChecked
         Try
-            ClickTool(form, Id(-1776959106))
+            ClickTool(-1776959106)
         Finally
             ProgramHarness.FillIn = Nothing
         End Try
@@ -126,7 +112,7 @@ Public Class WindowJobsTests
         Diagnostics.Process.Start("chmod", "+x " & viewer).WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Try
-            ClickTool(form, Id(-1776959065))
+            ClickTool(-1776959065)
             For wait As Integer = 1 To 50
                 If New IO.FileInfo(record).Length > 0 Then Exit For
                 Threading.Thread.Sleep(100)
@@ -147,7 +133,7 @@ Public Class WindowJobsTests
         Dim opened As Form = Nothing
         ProgramHarness.FillIn = Sub(dialog) opened = dialog
         Try
-            ClickTool(form, Id(-1776959106))
+            ClickTool(-1776959106)
         Finally
             ProgramHarness.FillIn = Nothing
         End Try

@@ -15,27 +15,6 @@ Public Class WorkoutJobsTests
         Return StringResolver.ResolveString(key)
     End Function
 
-    ''' <summary>Clicks the toolbar item that shows the tool (each tool's key is its caption).</summary>
-    Private Sub ClickTool(ByVal key As Integer)
-        Dim item As ToolStripItem = FindTool(form, Id(key))
-        Assert.NotNull(item)
-        item.PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function FindTool(ByVal parent As Control, ByVal text As String) As ToolStripItem
-        For Each child As Control In parent.Controls
-            If TypeOf child Is ToolStrip Then
-                For Each item As ToolStripItem In CType(child, ToolStrip).Items
-                    If item.Text = text Then Return item
-                Next
-            End If
-            Dim found As ToolStripItem = FindTool(child, text)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>Raises a control's event as the control itself does (its protected On... method).</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
