@@ -32,6 +32,14 @@ Friend Module ProgramHarness
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Right-clicks the tree's node as the mouse does (its MouseDown), then clicks the item of the tree's context menu whose caption is the key's text.</summary>
+    Friend Sub RightClickNode(ByVal tree As Infragistics.Win.UltraWinTree.UltraTree, ByVal node As TreeNode, ByVal key As Integer)
+        Dim mouseDown = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        mouseDown.Invoke(tree, {New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)})
+        tree.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = StringResolver.ResolveString(key)).PerformClick()
+        Application.DoEvents()
+    End Sub
+
     Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

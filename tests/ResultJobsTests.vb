@@ -111,8 +111,9 @@ Public Class ResultJobsTests
     Public Sub ReportOfAResultFillsTheReportRowTheChartAndTheViewer()
         Dim form As MainForm = Start(DialogResult.OK)
         Dim nodes() As UltraTreeNode = StoreUserWithTwoResults(form)
-        form.GetUsersTree().ActiveNode = nodes(0)
-        ClickTool(form, -1776959453)
+        ' With Evening active, Morning is right-clicked: its menu's report is Morning's.
+        form.GetUsersTree().ActiveNode = nodes(1)
+        ProgramHarness.RightClickNode(form.GetUsersTree(), nodes(0), -1776959453)
 
         Dim report As PerformanceTrainerProDBDataSet.ReportsRow = form.GetDatasetSource().GetExercisesTable()(0)
         Assert.Equal("Morning", report.CustomName)

@@ -41,9 +41,6 @@ Public Class WorkoutJobsTests
 
     ''' <summary>A new workout of two stages in the designer: 5 min at 3.5 incline 1, 3 min at 5 incline 2.</summary>
     Private Sub DesignTwoStages()
-        ' The catalogue's root is picked first: with a workout picked, the save button overwrites it.
-        form.GetWorkoutsTree().ActiveNode = Nothing
-        form.GetWorkoutsTree().ActiveNode = form.GetWorkoutsTree().Nodes(0)
         form.CbxIntensHR.Checked = False
         ClickTool(-1776959269)
         EnterStage(0, "00:05:00", 3.5, 1)
@@ -161,6 +158,27 @@ Public Class WorkoutJobsTests
     End Sub
 
     <Fact>
+    Public Sub NewAfterASaveAsksForANameAndOpenSavesUnderTheOpenedName()
+        DesignTwoStages()
+        Save("New first", String.Empty)
+        DesignTwoStages()
+        Key(Keys.Delete)
+        Save("New second", String.Empty)
+        Dim first As Integer = Stored("New first").WorkoutsID
+        Assert.Equal("1:300/3.5/1/0.292;2:180/5/2/0.25", StoredStages(first))
+        Assert.Equal("1:300/3.5/1/0.292", StoredStages(Stored("New second").WorkoutsID))
+        ' The tree's details show the selected workout; Open loads it, and Save stores under its name.
+        SelectWorkout("New first")
+        Assert.Equal("New first", form.GetWorkoutTitleLabel().Text)
+        Assert.Equal("New first stages", form.GetLiveTimeLabel().Text)
+        ClickTool(-1776958993)
+        form.DragListView().Items(0).Selected = True
+        Key(Keys.Delete)
+        form.GetButton2().PerformClick()
+        Assert.Equal("1:180/5/2/0.25", StoredStages(first))
+    End Sub
+
+    <Fact>
     Public Sub DistanceWorkoutIsStoredAndOpensAsDistance()
         DesignTwoStages()
         form.CbxIntensHR.Checked = True
@@ -245,10 +263,12 @@ Public Class WorkoutJobsTests
         Save("Delete test", String.Empty)
         DesignTwoStages()
         Save("Unused test", String.Empty)
-        SelectWorkout("Delete test")
+        Dim node As UltraTreeNode = SelectWorkout("Delete test")
+        SelectWorkout("Unused test")
         ProgramHarness.Answer = DialogResult.Yes
         Try
-            ClickTool(-1776959099)
+            ' The right-clicked node, not the active one, is deleted by its menu.
+            RightClickNode(form.GetWorkoutsTree(), node, -1776959099)
             Assert.Null(Stored("Delete test"))
             Assert.NotNull(Stored("Unused test"))
             ClickTool(-1776959237)

@@ -252,16 +252,15 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub HandleLevel2MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            ' Right-clicks on nodes with this caption keep label editing on and get no injected
-            ' button event.
+            ' Right-clicks while a node with this caption is active keep label editing on and
+            ' activate no other node.
             If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                ' Label editing is turned off before the injected event, so that press cannot
+                ' Label editing is turned off before the node is activated, so that press cannot
                 ' start an edit; EnableLevel2LabelEdit turns it back on.
                 Me.UltraTree4.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.False
-                ' Flag 2 is MOUSEEVENTF_LEFTDOWN: a left-button press is injected at the current
-                ' cursor position.
-                MouseEvent(2, 0, 0, 0, 0)
+                ' The node under the pointer becomes the active node before its menu acts.
+                Me.UltraTree4.ActiveNode = If(Me.UltraTree4.GetNodeAt(e.Location), Me.UltraTree4.ActiveNode)
             End If
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
@@ -284,9 +283,9 @@ Partial Public NotInheritable Class MainForm
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 ' Same sequence as the UltraTree4 handler, without the caption check: disable
-                ' editing, then inject a left-button press.
+                ' editing, then activate the node under the pointer.
                 Me.UltraTree6.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.False
-                MouseEvent(2, 0, 0, 0, 0)
+                Me.UltraTree6.ActiveNode = If(Me.UltraTree6.GetNodeAt(e.Location), Me.UltraTree6.ActiveNode)
             End If
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))

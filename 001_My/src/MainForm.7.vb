@@ -275,7 +275,7 @@ Partial Public NotInheritable Class MainForm
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997084)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997529)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997451)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
-                    GetWorkoutNameLabel().Text = String.Empty
+                    GetWorkoutTitleLabel().Text = String.Empty
                     GetLiveTimeLabel().Text = String.Empty
                     GetWorkoutNotesLabel().Text = String.Empty
                     GetLiveUnitLabel().Text = String.Empty
@@ -290,7 +290,7 @@ Partial Public NotInheritable Class MainForm
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997084)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997529)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
                     GetPrimaryExplorerBar().Groups(StringResolver.ResolveString(-1776997592)).Items(StringResolver.ResolveString(-1776997451)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
-                    GetWorkoutNameLabel().Text = Node.ToString
+                    GetWorkoutTitleLabel().Text = Node.ToString
                     ' Duration and notes are both looked up by the node's ToString value. Both
                     ' repository calls must accept that form.
                     GetLiveTimeLabel().Text = GetWorkoutRepository().GetWorkoutDuration(Node.ToString)

@@ -146,8 +146,8 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetNotesLabel() As System.Windows.Forms.Label
         Return NotesLabel
     End Function
-    Friend Function GetWorkoutNameLabel() As System.Windows.Forms.Label
-        Return WorkoutNameLabel
+    Friend Function GetWorkoutTitleLabel() As System.Windows.Forms.Label
+        Return WorkoutTitleLabel
     End Function
     Friend Function GetLiveTimeLabel() As System.Windows.Forms.Label
         Return LiveTimeLabel
@@ -578,8 +578,8 @@ Partial Public NotInheritable Class MainForm
     Friend Function GetDescriptionLabel() As System.Windows.Forms.Label
         Return DescriptionLabel
     End Function
-    Friend Function GetWorkoutTitleLabel() As System.Windows.Forms.Label
-        Return WorkoutTitleLabel
+    Friend Function GetWorkoutNameLabel() As System.Windows.Forms.Label
+        Return WorkoutNameLabel
     End Function
     Friend Function GetTotalTimeLabel() As System.Windows.Forms.Label
         Return TotalTimeLabel
@@ -1126,8 +1126,12 @@ Partial Public NotInheritable Class MainForm
     Private Function chkToday() As System.Windows.Forms.CheckBox
         Return CbxIntensHR
     End Function
-    Private Function txtComments() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return NotesEditor
+    ' The designer's loaded workout name and description, which New clears.
+    Private Function txtComments() As System.Windows.Forms.Label
+        Return WorkoutNameLabel
+    End Function
+    Private Function txtTechnique() As System.Windows.Forms.Label
+        Return DescriptionLabel
     End Function
     Private Function txtBodyWeight() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
         Return WeightEditor

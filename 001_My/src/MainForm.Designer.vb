@@ -87,7 +87,6 @@ Partial Class MainForm
     Friend WithEvents CbxQuickAdd As System.Windows.Forms.CheckBox
     Friend WithEvents FilterSpeedYes As System.Windows.Forms.CheckBox
     Friend WithEvents WorkoutNameEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents txtTechnique As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents TimeEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents NumericEditor2 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
@@ -296,8 +295,6 @@ Partial Class MainForm
         Me.actionButton = New Infragistics.Win.Misc.UltraButton()
         Me.FilterSpeedYes = New System.Windows.Forms.CheckBox()
         Me.WorkoutNameEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.NotesEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.txtTechnique = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.TimeEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.NumericEditor2 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.DescriptionLabel = New System.Windows.Forms.Label()
@@ -857,12 +854,10 @@ Partial Class MainForm
         pDesigner.Controls.Add(Me.actionButton)
         pDesigner.Controls.Add(Me.FilterSpeedYes)
         pDesigner.Controls.Add(Me.WorkoutNameEditor)
-        pDesigner.Controls.Add(Me.NotesEditor)
-        pDesigner.Controls.Add(Me.txtTechnique)
         pDesigner.Controls.Add(Me.TimeEditor)
         pDesigner.Controls.Add(Me.NumericEditor2)
         pDesigner.Controls.Add(Me.DescriptionLabel)
-        pDesigner.Controls.Add(Me.WorkoutTitleLabel)
+        pDesigner.Controls.Add(Me.WorkoutNameLabel)
         pDesigner.Controls.Add(Me.TotalTimeLabel)
         pDesigner.Controls.Add(Me.UserWorkoutNameLabel)
         pDesigner.Controls.Add(Me.UserWorkoutDescriptionLabel)
@@ -1068,7 +1063,7 @@ Partial Class MainForm
         dWorkouts.Dock = System.Windows.Forms.DockStyle.Fill
         dWorkouts.AutoScroll = True
         Me.AlarmContainer.Controls.Add(dWorkouts)
-        dWorkouts.Controls.Add(Me.WorkoutNameLabel)
+        dWorkouts.Controls.Add(Me.WorkoutTitleLabel)
         dWorkouts.Controls.Add(Me.LiveTimeLabel)
         dWorkouts.Controls.Add(Me.WorkoutNotesLabel)
         dWorkouts.Controls.Add(Me.LiveUnitLabel)

@@ -296,7 +296,6 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents LegendPosLabel As System.Windows.Forms.Label
     Friend WithEvents LegendNoteLabel As System.Windows.Forms.Label
     Friend WithEvents NotesGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents NotesEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents NotesLabel As System.Windows.Forms.Label
     Friend WithEvents FilterOptionsGroup As System.Windows.Forms.GroupBox
     Friend WithEvents SortGroup As System.Windows.Forms.GroupBox
