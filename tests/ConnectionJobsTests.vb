@@ -34,9 +34,9 @@ Public Class ConnectionJobsTests
         Treadmill.DynamicMode = False
     End Sub
 
-    ''' <summary>Behind the licence, with the port list holding the treadmill's port as "COMn" (as Windows names it).</summary>
+    ''' <summary>Behind the licence, with the treadmill on port 1, which this machine lists as /dev/ttyS0.</summary>
     Private Sub BehindLicence()
-        form.GetPortCombo().Items.Add("COM" & attachedPort)
+        Treadmill.AttachedPort = 1
         form.IsLoadComplete = True
     End Sub
 
@@ -50,32 +50,35 @@ Public Class ConnectionJobsTests
         Assert.Equal(StringResolver.ResolveString(-1777003854), form.GetPortCombo().SelectedItem.DisplayText)
         BehindLicence()
         Treadmill.Running = True
-        form.GetPortCombo().SelectedIndex = form.GetPortCombo().Items.Count - 1
+        form.GetPortCombo().SelectedItem = "/dev/ttyS0"
         Assert.False(Treadmill.Running)
         Assert.Equal({StringResolver.ResolveString(-1776981280)}, captions)
 
-        ' The same port with the treadmill unplugged, through the validate tool.
-        Treadmill.AttachedPort = attachedPort + 1
+        ' The same port with the treadmill on port 2, through the validate tool.
+        Treadmill.AttachedPort = 2
         ClickTool(-1776992541)
         Assert.Equal(StringResolver.ResolveString(-1776981430), captions.Last())
     End Sub
 
     ' Job 22
     <Fact>
-    Public Sub FindingThePortReportsNotFoundWhenNoListedPortAnswers()
-        ' The machine lists its serial ports by device path (/dev/ttyS*), which TMComm cannot number.
+    Public Sub FindingThePortSelectsTheListedPortThatAnswers()
+        BehindLicence()
         ClickTool(-1776959283)
         form.ConnectButton.PerformClick()
+        Assert.Equal("/dev/ttyS0", form.GetPortCombo().SelectedItem.DisplayText)
+        Assert.Equal(StringResolver.ResolveString(-1777003854), form.GetPortCombo().Items(0).DisplayText)
+        ' With the treadmill on port 2 no listed port answers.
+        Treadmill.AttachedPort = 2
         ClickTool(-1776992528)
-        Assert.Equal({StringResolver.ResolveString(-1776981430), StringResolver.ResolveString(-1776981430)}, captions)
-        Assert.Equal(StringResolver.ResolveString(-1777003854), form.GetPortCombo().SelectedItem.DisplayText)
+        Assert.Equal({StringResolver.ResolveString(-1776981280), StringResolver.ResolveString(-1776981430)}, captions)
     End Sub
 
     ' Job 31
     <Fact>
     Public Sub F6TurnsDynamicModeOnAndOffOnTheTreadmill()
         BehindLicence()
-        form.GetPortCombo().SelectedIndex = form.GetPortCombo().Items.Count - 1
+        form.GetPortCombo().SelectedItem = "/dev/ttyS0"
         PressF6()
         Assert.True(form.TmCheck.Checked)
         Assert.True(Treadmill.Running And Treadmill.DynamicMode)
@@ -113,7 +116,7 @@ Public Class ConnectionJobsTests
     <Fact>
     Public Sub CreepButtonsAndToolsNudgeTheBelt()
         BehindLicence()
-        Assert.True(form.TryOpenPort("COM" & attachedPort))
+        Assert.True(form.TryOpenPort("/dev/ttyS0"))
         ClickTool(-1776959283)
         form.ForwardCreepButton.PerformClick()
         Assert.Equal("0001", Treadmill.CreepDigits)

@@ -59,9 +59,15 @@ Public Class TMCommTests
     End Sub
 
     <Fact>
-    Public Sub PortErrorsAreReported()
+    Public Sub PortNamesAreNumberedAndPortErrorsAreReported()
+        ' Linux counts from 0: /dev/ttyS0 is port 1 (the treadmill's), /dev/ttyS1 port 2.
         Dim other As New TMComm()
-        Assert.False(other.SetAndOpenCommPort("/dev/ttyS0"))
+        Assert.True(other.SetAndOpenCommPort("/dev/ttyS0"))
+        Assert.Equal(AscW("0"c), other.TestComms())
+        other.CloseCommPort()
+        Assert.True(other.SetAndOpenCommPort("/dev/ttyS1"))
+        Assert.Equal(-1, other.TestComms())
+        other.CloseCommPort()
         Assert.True(other.SetAndOpenCommPort("COM2"))
         Assert.False(other.StartTM())
         Assert.Equal(-1, other.TestComms())

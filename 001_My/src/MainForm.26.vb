@@ -435,7 +435,7 @@ Partial Public NotInheritable Class MainForm
                 ' _isLoading is raised around this change so ValidatePortSelection does not open
                 ' the port a second time.
                 _isLoading = True
-                GetPortCombo().SelectedItem.DisplayText = portName
+                GetPortCombo().SelectedItem = portName
                 _isLoading = False
                 Exit For
             End If

@@ -956,10 +956,10 @@ Public Class TMComm
     Public Function SetAndOpenCommPort(ByVal strPortNum As String) As Boolean
 
         Try
-            ' Drops the first three characters, so "COM4" sets port number 4. A shorter or
-            ' non-numeric name throws and returns False.
-            strPortNum = strPortNum.Remove(0, 3)
-            serialComm.CommPort = CInt(strPortNum)
+            ' The number at the end of the name is the port number, so "COM4" sets port 4. Linux
+            ' names its ports by device path and counts them from 0, so "/dev/ttyS0" sets port 1.
+            ' A name that ends in no number throws and returns False.
+            serialComm.CommPort = CInt(System.Text.RegularExpressions.Regex.Match(strPortNum, "\d+$").Value) + If(strPortNum.StartsWith("/dev/"), 1, 0)
             System.Threading.Thread.Sleep(120)
             serialComm.PortOpen = True
             isConnected = True
