@@ -32,6 +32,16 @@ Friend Module ProgramHarness
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Types keys as Mono's keyboard does: each to the main window's control that holds the focus, or nowhere.</summary>
+    Friend Sub TypeKeys(ByVal ParamArray keys() As Keys)
+        Dim form As Control = Global.My.MyProject.Forms.MainForm
+        For Each key As Keys In keys
+            Dim focused As Control = {form}.Concat(AllControls(form)).LastOrDefault(Function(c) c.ContainsFocus)
+            If focused IsNot Nothing Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(focused, {Message.Create(focused.Handle, &H100, New IntPtr(CInt(key)), IntPtr.Zero)})
+            Application.DoEvents()
+        Next
+    End Sub
+
     Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

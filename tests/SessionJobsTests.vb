@@ -220,13 +220,30 @@ Public Class SessionJobsTests
         Assert.False(form.GetPollTimer().Enabled)
         Assert.True(form.GetExplorerBar().Groups(StringResolver.ResolveString(-1776969708)).Visible)
 
-        ' Yes runs the session without a user, and nothing is stored.
+        ' Yes runs the session without a user, and nothing is stored; F7 typed after the question stops it.
         ProgramHarness.Answer = DialogResult.Yes
         form.GetCancelButton().PerformClick()
         Assert.True(form.GetPollTimer().Enabled)
         Wait(1200)
-        StopSession()
+        TypeKeys(Keys.F7)
+        WaitForSaving()
+        Assert.False(form.GetPollTimer().Enabled)
         Assert.Equal(count, form.GetDatasetSource().GetSessionsTable().Rows.Count)
+    End Sub
+
+    ' Jobs 23 and 26 on a scrolled run page: Start keeps the page laid out, so Stop stays where the user clicks
+    <Fact>
+    Public Sub StartKeepsTheScrolledRunPageLaidOutAndStopEndsTheSession()
+        SelectNewUser("Stan", "Scroll")
+        ClickTool(-1776958618)
+        Dim page = CType(form.GetApplyButton().Parent, ScrollableControl)
+        page.AutoScrollPosition = New Drawing.Point(0, form.GetApplyButton().Top - page.AutoScrollPosition.Y)
+        Dim stopBounds = form.GetApplyButton().Bounds
+        form.GetCancelButton().PerformClick()
+        Application.DoEvents()
+        Assert.Equal(stopBounds, form.GetApplyButton().Bounds)
+        StopSession()
+        Assert.False(form.GetPollTimer().Enabled)
     End Sub
 
     ' Jobs 23, 24 and 26: the loop records what the editors set; F7 stops and the dialog saves

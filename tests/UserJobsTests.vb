@@ -136,6 +136,7 @@ Public Class UserJobsTests
         Return form.GetStatusBar().Panels(0).Text
     End Function
 
+    ' Job 8: the reader types into the main window right after the user dialog, without a click
     <Fact>
     Public Sub CardCodeSignsTheUserInUnlessPaused()
         Dim node = AddUser("Cal", "Carded", "4711")
@@ -144,10 +145,10 @@ Public Class UserJobsTests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
             Field("_isPaused").SetValue(form, True)
-            Press(form, swipe)
+            TypeKeys(swipe)
             Assert.NotEqual(prefix & node.Text, StatusAfter(prefix & node.Text, 500))
             Field("_isPaused").SetValue(form, False)
-            Press(form, swipe)
+            TypeKeys(swipe)
             Assert.Equal(prefix & node.Text, StatusAfter(prefix & node.Text, 5000))
         Finally
             Threading.SynchronizationContext.SetSynchronizationContext(context)

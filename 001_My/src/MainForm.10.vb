@@ -173,7 +173,9 @@ Partial Public NotInheritable Class MainForm
             End If
 
             'Setting panel icon
+            GetLogoPicture().Parent.SuspendLayout()
             GetLogoPicture().Image = AppResources.GetBitmapResource2()
+            GetLogoPicture().Parent.ResumeLayout(False)
 
             'If there is a chime and it's playing, turning it off
             If _alertActive Then StartupSound.Stop()

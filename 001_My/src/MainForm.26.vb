@@ -332,7 +332,9 @@ Partial Public NotInheritable Class MainForm
 
         If GetPauseCheck().Checked Then
             _isPaused = True
+            Me.GetLogoPicture().Parent.SuspendLayout()
             Me.GetLogoPicture().Image = AppResources.GetBitmapResource2()
+            Me.GetLogoPicture().Parent.ResumeLayout(False)
             Me.GetSampleCountEditor().Enabled = False
             Me.GetSampleIntervalEditor().Enabled = False
         Else
@@ -350,7 +352,9 @@ Partial Public NotInheritable Class MainForm
                     _elapsedSeconds = _intervals(_currentIndex).TotalSeconds()
                 End If
                 _isPaused = False
+                Me.GetLogoPicture().Parent.SuspendLayout()
                 Me.GetLogoPicture().Image = AppResources.GetBitmapResource1()
+                Me.GetLogoPicture().Parent.ResumeLayout(False)
                 ' The primary editor stays disabled while TM is checked. The secondary one is
                 ' always re-enabled.
                 If Me.GetTmCheck().Checked = False Then

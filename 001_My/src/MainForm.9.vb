@@ -458,7 +458,10 @@ Partial Public NotInheritable Class MainForm
             ' back on.
             DisableAllGroups()
             StartSession()
+            ' Mono's PictureBox lays its parent out on an image change, which stacks a scrolled run page.
+            GetLogoPicture().Parent.SuspendLayout()
             GetLogoPicture().Image = AppResources.GetBitmapResource1()
+            GetLogoPicture().Parent.ResumeLayout(False)
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))

@@ -1229,6 +1229,8 @@ Partial Class MainForm
         AddHandler Me.ForwardCreepButton.Click, AddressOf SendForwardCreep
         AddHandler Me.ReverseCreepButton.Click, AddressOf SendReverseCreep
         AddHandler Me.KeyDown, Sub(sender, e) ProcessKeyDown(e.KeyCode)
+        ' Mono's ShowDialog enables the form again without giving it the keyboard back.
+        AddHandler Me.EnabledChanged, Sub(sender, e) If Me.Enabled Then BeginInvoke(New MethodInvoker(Sub() If ActiveControl IsNot Nothing AndAlso ActiveControl.CanFocus Then ActiveControl.Focus() Else Focus()))
         Me.UnitSelector.SelectedIndex = 0
         Me.ResumeLayout(False)
     End Sub
