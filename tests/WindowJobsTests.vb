@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>The window jobs: the layout saved at exit and restored at the next start, the exit
-''' prompt, panel navigation, help, and the options dialog.</summary>
+''' prompt, panel navigation, help, and the About box.</summary>
 Public Class WindowJobsTests
 
     Private Shared Function Id(ByVal value As Integer) As String
@@ -31,14 +31,9 @@ Public Class WindowJobsTests
         Dim optionChecked As Boolean = Not options.GetFirstOptionCheck().Checked
         Dim seriesChecked As Boolean = Not form.GetSeriesCheckBox3().Checked
         Dim flag As Boolean = Not form.DisplayFlags.ShowSeries3
-        ' The user's changes: an explorer group, the options dialog, a series check, a chart flag.
+        ' The user's changes: an explorer group, an option, a series check, a chart flag.
         form.GetSecondaryExplorerBar().Groups(Id(-1776997788)).Expanded = expanded
-        ProgramHarness.FillIn = Sub(dialog) If dialog Is options Then options.GetFirstOptionCheck().Checked = optionChecked
-        Try
-            ClickTool(-1776959106)
-        Finally
-            ProgramHarness.FillIn = Nothing
-        End Try
+        options.GetFirstOptionCheck().Checked = optionChecked
         form.GetSeriesCheckBox3().Checked = seriesChecked
         form.DisplayFlags.ShowSeries3 = flag
 
@@ -128,17 +123,17 @@ Public Class WindowJobsTests
     End Sub
 
     <Fact>
-    Public Sub OptionsToolOpensTheOptionsDialog()
-        Dim form As MainForm = ProgramHarness.StartMainForm()
-        Dim opened As Form = Nothing
-        ProgramHarness.FillIn = Sub(dialog) opened = dialog
+    Public Sub AboutToolOpensTheAboutBoxWithTheAssemblysValues()
+        ProgramHarness.StartMainForm()
+        Dim about As AboutDialog = Nothing
+        ProgramHarness.FillIn = Sub(dialog) about = TryCast(dialog, AboutDialog)
         Try
             ClickTool(-1776959106)
         Finally
             ProgramHarness.FillIn = Nothing
         End Try
-        ' The dialog the tool opens is the form whose check boxes the layout saves and loads.
-        Assert.Same(AppContext.GetForms().GetCommanderForm(), opened)
-        Assert.False(opened.Visible)
+        Assert.Equal(AppContext.fi().Info.ProductName, about.TitleLabel.Text)
+        Assert.Equal(GetType(AboutDialog).Assembly.GetName().Version.ToString(), about.VersionLabel.Text)
+        Assert.False(about.Visible)
     End Sub
 End Class

@@ -88,7 +88,6 @@ Partial Class AboutDialog
         Me.TitleLabel.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TitleLabel.Location = New System.Drawing.Point(136, 0)
         Me.TitleLabel.Margin = New System.Windows.Forms.Padding(6, 0, 3, 0)
-        Me.TitleLabel.MaximumSize = New System.Drawing.Size(0, 17)
         Me.TitleLabel.Name = "appName"
         Me.TitleLabel.Size = New System.Drawing.Size(257, 17)
         Me.TitleLabel.TabIndex = 0

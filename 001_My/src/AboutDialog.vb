@@ -15,8 +15,7 @@ Partial Public NotInheritable Class AboutDialog
         End If
         Me.Text = String.Format(StringResolver.ResolveString(-1776955893), applicationTitle)
         TitleLabel.Text = AppContext.fi().Info.ProductName
-        ' Version is passed as the only format argument.
-        VersionLabel.Text = String.Format(StringResolver.ResolveString(-1776955845), AppContext.fi().Info.Version.ToString)
+        VersionLabel.Text = AppContext.fi().Info.Version.ToString
         CopyrightLabel.Text = AppContext.fi().Info.Copyright
         CompanyLabel.Text = AppContext.fi().Info.CompanyName
         DescriptionBox.Text = AppContext.fi().Info.Description

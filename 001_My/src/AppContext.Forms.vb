@@ -1,8 +1,8 @@
 ''' <summary>
 ''' The forms under the names the code asks for them by. Each accessor gives the default instance
 ''' of the form that does the job (My.Forms), so all names of one form reach the same instance:
-''' GetSettingsDialog and GetCommanderForm the options form; GetProgressDialog, GetWaitForm and
-''' ProgressForm the progress dialog.
+''' GetSettingsDialog the About box, GetCommanderForm the options form; GetProgressDialog,
+''' GetWaitForm and ProgressForm the progress dialog.
 ''' </summary>
 Partial Friend NotInheritable Class AppContext
     Private Shared ReadOnly _forms As New FormSet()
@@ -34,8 +34,8 @@ Partial Friend NotInheritable Class AppContext
             Return My.Forms.NodePickerForm
         End Function
 
-        Public Function GetSettingsDialog() As OptionsForm
-            Return My.Forms.OptionsForm
+        Public Function GetSettingsDialog() As AboutDialog
+            Return My.Forms.AboutDialog
         End Function
 
         Public Function GetCommanderForm() As OptionsForm

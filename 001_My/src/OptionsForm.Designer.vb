@@ -6,7 +6,6 @@ Partial Class OptionsForm
         Me.SettingsPanel = New System.Windows.Forms.Panel()
         Me.FirstOptionCheck = New System.Windows.Forms.CheckBox()
         Me.SecondOptionCheck = New System.Windows.Forms.CheckBox()
-        Me.OkButton = New System.Windows.Forms.Button()
         Me.SettingsPanel.SuspendLayout()
         Me.SuspendLayout()
         Me.FirstOptionCheck.Location = New System.Drawing.Point(12, 12)
@@ -18,18 +17,8 @@ Partial Class OptionsForm
         Me.SettingsPanel.Location = New System.Drawing.Point(12, 12)
         Me.SettingsPanel.Tag = String.Empty
         Me.SettingsPanel.Size = New System.Drawing.Size(264, 78)
-        Me.OkButton.Location = New System.Drawing.Point(201, 100)
-        Me.OkButton.Size = New System.Drawing.Size(75, 23)
-        Me.OkButton.Text = "OK"
-        Me.AcceptButton = Me.OkButton
-        Me.ClientSize = New System.Drawing.Size(288, 135)
         Me.Controls.Add(Me.SettingsPanel)
-        Me.Controls.Add(Me.OkButton)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
         Me.Name = "OptionsForm"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.SettingsPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
     End Sub
@@ -37,5 +26,4 @@ Partial Class OptionsForm
     Friend WithEvents SettingsPanel As System.Windows.Forms.Panel
     Friend WithEvents FirstOptionCheck As System.Windows.Forms.CheckBox
     Friend WithEvents SecondOptionCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents OkButton As System.Windows.Forms.Button
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The options dialog: the settings panel, whose Tag keeps the selected option, and the two option
+''' The options form: the settings panel, whose Tag keeps the selected option, and the two option
 ''' check boxes that the layout saves and loads.
 ''' </summary>
 Public Class OptionsForm
@@ -15,9 +15,4 @@ Public Class OptionsForm
     Friend Function GetSecondOptionCheck() As CheckBox
         Return SecondOptionCheck
     End Function
-
-    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
-        Me.DialogResult = DialogResult.OK
-        Me.Close()
-    End Sub
 End Class
