@@ -1,8 +1,10 @@
+Imports System.Reflection
 Imports System.Windows.Forms
+Imports Infragistics.Win.UltraWinToolbars
 Imports Xunit
 
 ''' <summary>The window jobs: the layout saved at exit and restored at the next start, the exit
-''' prompt, panel navigation, help, and the options dialog.</summary>
+''' prompt, panel navigation, help, and the options dialog (its tool on the toolbar's overflow menu).</summary>
 Public Class WindowJobsTests
 
     Private Shared Function Id(ByVal value As Integer) As String
@@ -127,13 +129,27 @@ Public Class WindowJobsTests
         IO.File.Delete(viewer)
     End Sub
 
+    ''' <summary>Moves the mouse onto the item and clicks it there, as the user's mouse does.</summary>
+    Private Shared Sub Press(ByVal control As Control, ByVal item As ToolStripItem)
+        Dim at As New MouseEventArgs(MouseButtons.Left, 1, item.Bounds.X + item.Width \ 2, item.Bounds.Y + item.Height \ 2, 0)
+        For Each handler As String In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {at})
+        Next
+        Application.DoEvents()
+    End Sub
+
     <Fact>
-    Public Sub OptionsToolOpensTheOptionsDialog()
+    Public Sub OptionsToolPastTheToolbarsWidthOpensTheOptionsDialogFromTheOverflowMenu()
         Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim strips() As ToolStrip = form.Controls.OfType(Of UltraToolbarsDockArea)().SelectMany(Function(a) a.Controls.OfType(Of ToolStrip)()).ToArray()
+        Dim tool As ToolStripItem = strips.SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = Id(-1776959106))
+        ' The toolbars of the row share the window's width; the tool is clicked in its toolbar's overflow menu.
+        Assert.True(strips.All(Function(s) s.Right <= form.ClientSize.Width))
+        Press(tool.Owner, tool.Owner.OverflowButton)
         Dim opened As Form = Nothing
         ProgramHarness.FillIn = Sub(dialog) opened = dialog
         Try
-            ClickTool(-1776959106)
+            Press(tool.Owner.OverflowButton.DropDown, tool)
         Finally
             ProgramHarness.FillIn = Nothing
         End Try

@@ -86,6 +86,7 @@ Namespace Infragistics.Win.UltraWinToolbars
             For Each item In Items
                 Update(item)
             Next
+            If Manager IsNot Nothing Then Manager.Arrange()
         End Sub
         Protected Overridable Sub Update(item As ToolStripItem)
             item.Text = If(String.IsNullOrEmpty(SharedProps.Caption), Key, SharedProps.Caption)
@@ -217,13 +218,13 @@ Namespace Infragistics.Win.UltraWinToolbars
         End Sub
     End Class
 
-    ''' <summary>A toolbar: a ToolStrip in the dock area of its position, ordered by row and column.</summary>
+    ''' <summary>A toolbar: a ToolStrip in the dock area of its position, ordered by row and column; the tools that don't fit go to its overflow button.</summary>
     Public Class UltraToolbar
         Private ReadOnly _manager As UltraToolbarsManager
         Private _position As DockedPosition = DockedPosition.Top
         Private _row, _column As Integer
         Private _visible As Boolean = True
-        Friend ReadOnly Strip As New ToolStrip With {.Dock = DockStyle.None, .AutoSize = True}
+        Friend ReadOnly Strip As New ToolStrip With {.Dock = DockStyle.None, .AutoSize = False}
         Public ReadOnly Property Key As String
         Public ReadOnly Property Tools As ToolsCollection
         Public Property FloatingLocation As Point
@@ -233,7 +234,6 @@ Namespace Infragistics.Win.UltraWinToolbars
             _manager = manager
             Me.Key = key
             Tools = New ToolsCollection(Function() _manager, Sub(tool) Strip.Items.Add(tool.CreateItem(False)))
-            AddHandler Strip.Resize, Sub() _manager.Arrange()
         End Sub
         Public Property DockedPosition As DockedPosition
             Get
@@ -296,9 +296,11 @@ Namespace Infragistics.Win.UltraWinToolbars
         Inherits Panel
         Public Property DockedPosition As DockedPosition
 
-        ''' <summary>Places the toolbars row by row (column by column at the sides) and sizes the area to them.</summary>
+        ''' <summary>Places the toolbars row by row (column by column at the sides) and sizes the area to them.
+        ''' A row too long for the area shares it among its toolbars in proportion to their full lengths.</summary>
         Friend Sub Arrange(bars As IEnumerable(Of UltraToolbar))
             Dim across = DockedPosition = DockedPosition.Top OrElse DockedPosition = DockedPosition.Bottom
+            Dim room = If(across, Width, Height)
             Dim offset = 0
             For Each row In bars.OrderBy(Function(b) b.DockedRow).ThenBy(Function(b) b.DockedColumn).GroupBy(Function(b) b.DockedRow)
                 Dim pos = 0, thickness = 0
@@ -306,9 +308,15 @@ Namespace Infragistics.Win.UltraWinToolbars
                     Dim style = If(across, ToolStripLayoutStyle.HorizontalStackWithOverflow, ToolStripLayoutStyle.VerticalStackWithOverflow)
                     If bar.Strip.LayoutStyle <> style Then bar.Strip.LayoutStyle = style
                     If bar.Strip.Parent IsNot Me Then Controls.Add(bar.Strip)
-                    bar.Strip.Location = If(across, New Point(pos, offset), New Point(offset, pos))
-                    pos += If(across, bar.Strip.Width, bar.Strip.Height)
-                    thickness = Math.Max(thickness, If(across, bar.Strip.Height, bar.Strip.Width))
+                Next
+                Dim full = row.ToDictionary(Function(b) b, Function(b) b.Strip.GetPreferredSize(Size.Empty))
+                Dim wanted = full.Values.Sum(Function(s) If(across, s.Width, s.Height))
+                For Each bar In row
+                    Dim length = If(across, full(bar).Width, full(bar).Height)
+                    If wanted > room Then length = length * room \ wanted
+                    bar.Strip.Bounds = If(across, New Rectangle(pos, offset, length, full(bar).Height), New Rectangle(offset, pos, full(bar).Width, length))
+                    pos += length
+                    thickness = Math.Max(thickness, If(across, full(bar).Height, full(bar).Width))
                 Next
                 offset += thickness
             Next
@@ -376,6 +384,7 @@ Namespace Infragistics.Win.UltraWinToolbars
                 Dim dock = {DockStyle.Top, DockStyle.Bottom, DockStyle.Left, DockStyle.Right}(CInt(position))
                 Dim created As New UltraToolbarsDockArea With {.DockedPosition = position, .Dock = dock, .Size = New Size(0, 0)}
                 _container.Controls.Add(created)
+                AddHandler created.Resize, Sub() Arrange()
                 created.SendToBack()
                 _areas(position) = created
             End If
