@@ -237,6 +237,14 @@ Public Class WorkoutJobsTests
         Assert.Equal(1, Links(workout))
         Dim userNode As UltraTreeNode = form.GetUsersTree().GetNodeByKey("Assign test" & user)
         Assert.Equal(workout, CInt(userNode.DataKey))
+        ' Opened from the users tree, it saves under its own name without asking and keeps its description.
+        form.GetUsersTree().ActiveNode = userNode
+        RightClickNode(form.GetUsersTree(), userNode, -1776959322)
+        form.DragListView().Items(0).Selected = True
+        Key(Keys.Delete)
+        form.GetButton2().PerformClick()
+        Assert.Equal("1:180/5/2/0.25", StoredStages(workout))
+        Assert.Equal("Assign test stages", Stored("Assign test").Description)
         ' Renamed from the users tree, the workout takes the new name in both trees and the table.
         form.GetUsersTree().ActiveNode = userNode
         ClickTool(-1776959221)

@@ -585,10 +585,10 @@ Partial Public NotInheritable Class MainForm
         Return TotalTimeLabel
     End Function
     Friend Function GetUserWorkoutNameLabel() As System.Windows.Forms.Label
-        Return UserWorkoutNameLabel
+        Return DataKeyLabel
     End Function
     Friend Function GetUserWorkoutDescriptionLabel() As System.Windows.Forms.Label
-        Return UserWorkoutDescriptionLabel
+        Return NotesLabel
     End Function
     Friend Function GetDurationLabel() As System.Windows.Forms.Label
         Return DurationLabel

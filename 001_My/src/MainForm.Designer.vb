@@ -92,8 +92,6 @@ Partial Class MainForm
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
     Friend WithEvents WorkoutTitleLabel As System.Windows.Forms.Label
     Friend WithEvents TotalTimeLabel As System.Windows.Forms.Label
-    Friend WithEvents UserWorkoutNameLabel As System.Windows.Forms.Label
-    Friend WithEvents UserWorkoutDescriptionLabel As System.Windows.Forms.Label
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
@@ -300,8 +298,6 @@ Partial Class MainForm
         Me.DescriptionLabel = New System.Windows.Forms.Label()
         Me.WorkoutTitleLabel = New System.Windows.Forms.Label()
         Me.TotalTimeLabel = New System.Windows.Forms.Label()
-        Me.UserWorkoutNameLabel = New System.Windows.Forms.Label()
-        Me.UserWorkoutDescriptionLabel = New System.Windows.Forms.Label()
         Me.DurationLabel = New System.Windows.Forms.Label()
         Me.IntervalLabel = New System.Windows.Forms.Label()
         Me.ThresholdLabel = New System.Windows.Forms.Label()
@@ -859,8 +855,6 @@ Partial Class MainForm
         pDesigner.Controls.Add(Me.DescriptionLabel)
         pDesigner.Controls.Add(Me.WorkoutNameLabel)
         pDesigner.Controls.Add(Me.TotalTimeLabel)
-        pDesigner.Controls.Add(Me.UserWorkoutNameLabel)
-        pDesigner.Controls.Add(Me.UserWorkoutDescriptionLabel)
         pDesigner.Controls.Add(Me.DurationLabel)
         pDesigner.Controls.Add(Me.IntervalLabel)
         pDesigner.Controls.Add(Me.ThresholdLabel)

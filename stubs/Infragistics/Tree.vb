@@ -344,8 +344,15 @@ Namespace Infragistics.Win.UltraWinTree
             Return Nothing
         End Function
 
+        ''' <summary>Always expands each node through Expanded, so a node without children raises BeforeExpand, where it loads them.</summary>
         Public Overloads Sub ExpandAll(type As ExpandAllType)
-            ExpandAll()
+            If type = ExpandAllType.Always Then ExpandEach(Nodes) Else ExpandAll()
+        End Sub
+        Private Shared Sub ExpandEach(list As TreeNodesCollection)
+            For Each n In list.List.ToArray()
+                n.Expanded = True
+                ExpandEach(n.Nodes)
+            Next
         End Sub
         ''' <summary>Sorts every node list by the Sort of its parent node's Override, else of the tree's.</summary>
         Public Sub RefreshSort()
