@@ -349,7 +349,7 @@ Namespace Infragistics.Win.UltraWinTree
             If type = ExpandAllType.Always Then ExpandEach(Nodes) Else ExpandAll()
         End Sub
         Private Shared Sub ExpandEach(list As TreeNodesCollection)
-            For Each n In list.List.ToArray()
+            For Each n In list.List
                 n.Expanded = True
                 ExpandEach(n.Nodes)
             Next
