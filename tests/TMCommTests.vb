@@ -48,6 +48,15 @@ Public Class TMCommTests
         Assert.Equal(4.5, tm.GetElevation())
         Assert.True(tm.SetIncline(-2.5))
         Assert.Equal(-2.5, tm.GetElevation())
+        ' A culture whose decimal separator is a comma reads the same elevation.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.True(tm.SetIncline(4.5))
+            Assert.Equal(4.5, tm.GetElevation())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>

@@ -42,6 +42,8 @@ Partial Public NotInheritable Class AboutDialog
         }
         player.LoadAsync()
         player.Play()
+        player.Stream.Dispose()
+        player.Dispose()
         CloseLink.LinkVisited = True
         Process.Start(StringResolver.ResolveString(-1776955399))
 

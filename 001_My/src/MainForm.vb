@@ -605,7 +605,7 @@ Partial Public NotInheritable Class MainForm
     ''' position.
     ''' </summary>
     <DllImport("user32", EntryPoint:="DeleteMenu")>
-    Private Shared Function DeleteMenu(ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
+    Private Shared Function DeleteMenu(ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
     End Function
 
     ''' <summary>
@@ -614,7 +614,7 @@ Partial Public NotInheritable Class MainForm
     ''' does not destroy it.
     ''' </summary>
     <DllImport("user32", EntryPoint:="GetSystemMenu")>
-    Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Long) As Long
+    Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Integer) As IntPtr
     End Function
 
 #Region "Constructors"

@@ -335,7 +335,7 @@ Public Class TMComm
             serialComm.InBufferCount = 0
             serialComm.OutBufferCount = 0
             ' The command value is sent as one raw character, not as digits.
-            serialComm.Output = Trim(Chr(&HA8)) + Trim(Chr(Command))
+            serialComm.Output = Trim(Chr(&HA8)) + Chr(Command)
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
@@ -503,9 +503,9 @@ Public Class TMComm
 
             ' Same layout as GetSpeed; a leading "3" marks a negative elevation.
             If byteArrData1 = 51 Then 'We are getting a (-)value (-)x.x percent
-                Return CDbl("-" + Chr(byteArrData2) + Chr(byteArrData3) + "." + Chr(byteArrData4))
+                Return CDbl("-" + Chr(byteArrData2) + Chr(byteArrData3) + System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator + Chr(byteArrData4))
             Else
-                Return CDbl(Chr(byteArrData1) + Chr(byteArrData2) + Chr(byteArrData3) + "." + Chr(byteArrData4))
+                Return CDbl(Chr(byteArrData1) + Chr(byteArrData2) + Chr(byteArrData3) + System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator + Chr(byteArrData4))
             End If
 
         Catch
