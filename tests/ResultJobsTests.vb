@@ -129,6 +129,26 @@ Public Class ResultJobsTests
     End Sub
 
     <Fact>
+    Public Sub AnalysisOfAResultStoredAtALowerSampleRateAsksAboutTheUnits()
+        Dim form As MainForm = Start(DialogResult.Cancel)
+        Dim nodes() As UltraTreeNode = StoreUserWithTwoResults(form)
+        Dim result As PerformanceTrainerProDBDataSet.ResultsRow = form.GetDatasetSource().GetSessionsTable().FindByResultID(CInt(nodes(0).DataKey))
+        result.PaceUnits = form.GetPaceUnitsCombo().Text
+        result.VertDistUnits = form.GetVertDistUnitsCombo().Text
+        result.DistanceUnits = form.GetDistanceUnitsCombo().Text
+        result.SpeedUnits = form.GetSpeedUnitsCombo().Text
+        result.WorkUnits = form.GetWorkUnitsCombo().Text
+        result.WeightUnits = form.GetModeCombo().Text
+        form.GetUserTree().ActiveNode = nodes(0)
+        Dim editUnits = Function() CBool(GetType(MainForm).GetMethod("EditUnitSettings", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing))
+        result.SampPerSecUnit = CStr(form.GetNumericEditor3().Value)
+        Assert.True(editUnits())
+        ' A lower stored rate is a mismatch too: the units dialog asks, and its Cancel stops the analysis.
+        result.SampPerSecUnit = CStr(form.GetNumericEditor3().Value - 1)
+        Assert.False(editUnits())
+    End Sub
+
+    <Fact>
     Public Sub ReportWithSplitsUsesTheWorkoutReportAndFillsTheSplitSlots()
         Dim form As MainForm = Start(DialogResult.OK)
         Dim nodes() As UltraTreeNode = StoreUserWithTwoResults(form)

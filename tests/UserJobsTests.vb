@@ -19,7 +19,7 @@ Public Class UserJobsTests
     ''' Fills the user dialog the next time it shows (Nothing leaves an editor as loaded) and presses its OK.
     ''' A message the dialog shows is answered by a timer of its own, as the harness's timer is busy then.
     ''' </summary>
-    Private Sub FillUserDialog(ByVal first As String, ByVal last As String, Optional ByVal code As String = Nothing)
+    Private Sub FillUserDialog(ByVal first As String, ByVal last As String, Optional ByVal code As String = Nothing, Optional ByVal password As String = Nothing)
         Dim done As Boolean = False
         ProgramHarness.FillIn = Sub(open)
                                     Dim dialog = TryCast(open, UserEditForm)
@@ -28,6 +28,7 @@ Public Class UserJobsTests
                                     dialog.FirstNameEditor.Text = first
                                     dialog.LastNameEditor.Text = last
                                     If code IsNot Nothing Then dialog.IdentificationNumberEditor.Text = code
+                                    If password IsNot Nothing Then dialog.PasswordEditor.Text = password
                                     Using answerer As New Timer With {.Interval = 200}
                                         AddHandler answerer.Tick, Sub()
                                                                       For Each message In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f IsNot dialog).ToArray()
@@ -72,6 +73,28 @@ Public Class UserJobsTests
         Dim stored = form.GetDeviceProfile().GetDataByName("Ann", "Adder")
         Assert.Equal(CInt(node.DataKey), stored.GetUsersRow(0).UsersID)
         Assert.Equal("A1", stored.GetUsersRow(0).IdentificationNumber)
+    End Sub
+
+    <Fact>
+    Public Sub AddAndEditStoreThePasswordOnlyAsASaltedHash()
+        FillUserDialog("Pat", "Private", Nothing, "secret1")
+        ClickTool(-1776958678)
+        FillUserDialog("Pia", "Private", Nothing, "secret1")
+        ClickTool(-1776958678)
+        Dim node = form.GetUsersTree().GetNodeByKey("Private" & separator & "Pia")
+        Dim stored As String = form.GetDeviceProfile().GetDataByName("Pat", "Private").GetUsersRow(0).Password
+        Assert.DoesNotContain("secret1", stored)
+        Assert.NotEqual(stored, form.GetDeviceProfile().GetDataByName("Pia", "Private").GetUsersRow(0).Password)
+
+        Activate(node)
+        FillUserDialog("Pia", "Private", Nothing, "secret2")
+        ClickTool(-1776959338)
+        stored = form.GetDeviceProfile().GetDataByName("Pia", "Private").GetUsersRow(0).Password
+        Assert.DoesNotContain("secret2", stored)
+        ' An edit that leaves the password alone keeps the stored hash.
+        FillUserDialog("Pia", "Privat")
+        ClickTool(-1776959338)
+        Assert.Equal(stored, form.GetDeviceProfile().GetDataByName("Pia", "Privat").GetUsersRow(0).Password)
     End Sub
 
     <Fact>
@@ -124,6 +147,32 @@ Public Class UserJobsTests
         Assert.Null(form.GetUsersTree().GetNodeByKey(node.Key))
         Assert.Equal(0, form.GetDeviceProfile().GetDataByName("Dan", "Deleted").Rows.Count)
         Assert.Equal(prefix, form.GetStatusBar().Panels(0).Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteThatFailsPartWayTellsTheUser()
+        Dim node = AddUser("Fay", "Failing", "")
+        Activate(node)
+        Dim adapter = form.GetSettingsAdapter()
+        Dim connection = adapter.Connection
+        Dim shown As Integer = 0
+        ProgramHarness.FillIn = Sub(open) shown += 1
+        ProgramHarness.Answer = DialogResult.Yes
+        Try
+            adapter.Connection = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName(), "db"))
+            ClickTool(-1776959357)
+        Finally
+            adapter.Connection = connection
+        End Try
+        ' The question, then the message that the delete failed.
+        Assert.Equal(2, shown)
+    End Sub
+
+    <Fact>
+    Public Sub SaveResultPromptHasTheEmailLabelOverTheEmailBox()
+        Using dialog As New PromptDialog()
+            Assert.InRange(dialog.txtEmail.Top - dialog.lblEmail.Bottom, 0, 8)
+        End Using
     End Sub
 
     ''' <summary>Pumps the window's messages until the status panel shows the text or the time is up.</summary>

@@ -400,7 +400,7 @@ Partial Public NotInheritable Class MainForm
             ' find the node. With no active node, the exception is logged and nothing changes.
             Dim lUserNode As UltraTreeNode = Me.GetUsersTree().ActiveNode
             lUserNode.Text = e.LastName & StringResolver.ResolveString(-1776957921) & e.FirstName
-            lUserNode.Key = e.LastName & StringResolver.ResolveString(-1776976606) & e.FirstName
+            lUserNode.Key = e.LastName & StringResolver.ResolveString(-1776957921) & e.FirstName
             lUserNode.DataKey = e.UsersID
 
             Me.GetUsersTree().ActiveNode = lUserNode
@@ -503,7 +503,7 @@ Partial Public NotInheritable Class MainForm
             Dim lUserRow As PerformanceTrainerProDBDataSet.UsersRow
             lUserRow = GetDatasetSource().GetUsersTable().FindByUserID(key)
 
-            If lUserRow.LastLoggedIn Is DBNull.Value Then
+            If lUserRow.IsLastLoggedInNull() Then
                 GetLastLoggedIn = String.Empty
             Else
                 GetLastLoggedIn = lUserRow.LastLoggedIn

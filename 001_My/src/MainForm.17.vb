@@ -104,9 +104,10 @@ Partial Public NotInheritable Class MainForm
                 GetContextExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997641)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
             End If
         Catch ex As Exception
-            ' Errors are only logged. If one Update throws, the earlier Updates are already saved,
-            ' AcceptChanges is skipped and the tree node stays.
+            ' If one Update throws, the earlier Updates are already saved, AcceptChanges is
+            ' skipped and the tree node stays, so the user is told the delete failed.
             Me.Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+            MsgBox("The user could not be deleted: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 #End Region
@@ -159,11 +160,10 @@ Partial Public NotInheritable Class MainForm
                 Return False
             End If
 
-            ' The sample-rate check only goes one way. A stored rate above the current value
-            ' counts as a mismatch, but a lower or equal rate passes. Or does not short-circuit,
-            ' so every column is read, and a null column in the typed row throws and ends in the
-            ' catch.
-            If resultRow.SampPerSecUnit > GetNumericEditor3().Value Or resultRow.PaceUnits <> GetPaceUnitsCombo().Text _
+            ' A stored rate above or below the current value counts as a mismatch. Or does not
+            ' short-circuit, so every column is read, and a null column in the typed row throws
+            ' and ends in the catch.
+            If resultRow.SampPerSecUnit <> GetNumericEditor3().Value Or resultRow.PaceUnits <> GetPaceUnitsCombo().Text _
                 Or resultRow.VertDistUnits <> GetVertDistUnitsCombo().Text Or resultRow.DistanceUnits <> GetDistanceUnitsCombo().Text _
                 Or resultRow.SpeedUnits <> GetSpeedUnitsCombo().Text Or resultRow.WorkUnits <> GetWorkUnitsCombo().Text _
                 Or resultRow.WeightUnits <> GetModeCombo().Text Then

@@ -465,8 +465,9 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OpenPromptDialog()
         Try
-            Dim form As New UserEditForm()
-            form.ShowDialog()
+            Using form As New UserEditForm()
+                form.ShowDialog()
+            End Using
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

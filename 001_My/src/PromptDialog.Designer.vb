@@ -76,7 +76,7 @@ Partial Class PromptDialog
         'lblEmail
         '
         Me.lblEmail.AutoSize = True
-        Me.lblEmail.Location = New System.Drawing.Point(15, 154)
+        Me.lblEmail.Location = New System.Drawing.Point(15, 108)
         Me.lblEmail.Name = "lblEmail"
         Me.lblEmail.Size = New System.Drawing.Size(38, 13)
         Me.lblEmail.TabIndex = 0
@@ -95,7 +95,7 @@ Partial Class PromptDialog
         'lblSave
         '
         Me.lblSave.AutoSize = True
-        Me.lblSave.Location = New System.Drawing.Point(12, 108)
+        Me.lblSave.Location = New System.Drawing.Point(12, 154)
         Me.lblSave.Name = "lblSave"
         Me.lblSave.Size = New System.Drawing.Size(71, 13)
         Me.lblSave.TabIndex = 0

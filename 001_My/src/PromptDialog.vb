@@ -37,7 +37,7 @@ Public Class PromptDialog
         My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
 
         'Query saved more
-        cmdShowMore.Tag = ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
+        cmdShowMore.Tag = Val(ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0))
 
         'Clear values
         txtError.Text = String.Empty

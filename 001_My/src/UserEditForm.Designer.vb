@@ -175,7 +175,7 @@ Partial Public NotInheritable Class UserEditForm
         '
         'HeightEditor
         '
-        Me.HeightEditor.FormatString = "0.# lbs"
+        Me.HeightEditor.FormatString = "0.# .in"
         Me.HeightEditor.Location = New System.Drawing.Point(208, 96)
         Me.HeightEditor.MaskInput = "nn0"
         Me.HeightEditor.MaxValue = 999
@@ -191,7 +191,7 @@ Partial Public NotInheritable Class UserEditForm
         '
         'WeightEditor
         '
-        Me.WeightEditor.FormatString = "0.# .in"
+        Me.WeightEditor.FormatString = "0.# lbs"
         Me.WeightEditor.Location = New System.Drawing.Point(208, 48)
         Me.WeightEditor.MaskInput = "nn0"
         Me.WeightEditor.MaxValue = 999
@@ -252,7 +252,7 @@ Partial Public NotInheritable Class UserEditForm
         Me.HeightLabel.Name = "HeightLabel"
         Me.HeightLabel.Size = New System.Drawing.Size(120, 16)
         Me.HeightLabel.TabIndex = 36
-        Me.HeightLabel.Text = "Weight in Pounds:"
+        Me.HeightLabel.Text = "Height in Inches:"
         '
         'WeightLabel
         '
@@ -261,7 +261,7 @@ Partial Public NotInheritable Class UserEditForm
         Me.WeightLabel.Name = "WeightLabel"
         Me.WeightLabel.Size = New System.Drawing.Size(120, 16)
         Me.WeightLabel.TabIndex = 35
-        Me.WeightLabel.Text = "Height in Inches:"
+        Me.WeightLabel.Text = "Weight in Pounds:"
         '
         'SexLabel
         '

@@ -100,7 +100,7 @@ Public NotInheritable Class UserEditForm
             row.LastName = LastNameEditor.Text
             row.FirstName = FirstNameEditor.Text
             row.UserId = UserIdEditor.Text
-            row.Password = PasswordEditor.Text
+            If row.IsPasswordNull() OrElse PasswordEditor.Text <> row.Password Then row.Password = HashPassword(PasswordEditor.Text)
             row.Sex = CStr(SexCombo.Value)
             row.Height = CDbl(HeightEditor.Value)
             row.Weight = CInt(WeightEditor.Value)
@@ -136,9 +136,18 @@ Public NotInheritable Class UserEditForm
 
         Catch ex As Exception
             MsgBox("Error: " + ex.TargetSite.ToString())
+            MainForm.GetDatasetSource().GetUsersTable().RejectChanges()
         End Try
 
     End Sub
+
+    ''' <summary>A salted PBKDF2 hash of the password (salt and hash in one Base64 text, 40 characters), so the plain text is never stored.</summary>
+    Private Shared Function HashPassword(ByVal password As String) As String
+        Using derive As New System.Security.Cryptography.Rfc2898DeriveBytes(password, 8, 10000)
+            Return Convert.ToBase64String(derive.Salt.Concat(derive.GetBytes(20)).ToArray())
+        End Using
+    End Function
+
     Private Sub AddUser()
 
         Dim row As PerformanceTrainerProDBDataSet.UsersRow
@@ -172,7 +181,7 @@ Public NotInheritable Class UserEditForm
                 row.LastName = LastNameEditor.Text
                 row.FirstName = FirstNameEditor.Text
                 row.UserId = UserIdEditor.Text
-                row.Password = PasswordEditor.Text
+                row.Password = HashPassword(PasswordEditor.Text)
                 row.Sex = CStr(SexCombo.Value)
                 row.Height = CDbl(HeightEditor.Value)
                 row.Weight = CInt(WeightEditor.Value)
