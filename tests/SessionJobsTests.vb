@@ -371,6 +371,64 @@ Public Class SessionJobsTests
         Assert.False(CBool(Field("_alertActive").GetValue(form)))
     End Sub
 
+    ' Job 28: at each interval's finish time the incline becomes that of the interval that starts
+    <Fact>
+    Public Sub RaceSetsTheInclineOfTheIntervalThatStarts()
+        SelectNewUser("Ian", "Incline")
+        Dim stored = ResultJobsTests.StoreUserWithTwoResults(form)(0)
+        Dim readings As New PerformanceTrainerProDBDataSet.DataResultsDataTable()
+        form.GetThresholdSource().FillByResultID(readings, CInt(stored.DataKey))
+        For Each reading In readings
+            reading.Time /= 60
+        Next
+        form.GetThresholdSource().Update(readings)
+        form.GetUsersTree().ActiveNode = stored
+        ClickTool(-1776959465)
+        Do While form.CalcWorker.IsBusy
+            Application.DoEvents()
+        Loop
+        Assert.Equal({0.0F, 1.0F, 2.0F, 3.0F}, CType(Field("_elevations").GetValue(form), Single()))
+        form.GetCancelButton().PerformClick()
+        Wait(5000, Function() CInt(Field("_intervalIndex").GetValue(form)) = 1)
+        Assert.Equal(1.0F, Sample().Elevation)
+        Wait(5000, Function() CInt(Field("_intervalIndex").GetValue(form)) = 2)
+        Assert.Equal(2.0F, Sample().Elevation)
+    End Sub
+
+    ' Job 27 when the participant was registered before the start, as a code entered at the keypad does
+    <Fact>
+    Public Sub GroupSessionStartedAfterTheParticipantWasRegisteredStillRecordsThem()
+        Dim userId As Integer = SelectNewUser("Reg", "Group")
+        RunPrivate("StartOrRecordSession")
+        form.InvertCheck.Checked = True
+        StartSession(-1776958618)
+        Press(form, Keys.F11)
+        Wait(2200)
+        StopSession()
+        Dim own = StoredResults(userId).OrderBy(Function(r) r.ResultTables).Last()
+        Assert.True(CDbl(own.TimeTotal) >= 1)
+        Assert.NotEmpty(StoredReadings(own))
+    End Sub
+
+    ' Job 24 with the primary editor below zero: the arrows store the magnitude of the editor's new value
+    <Fact>
+    Public Sub PrimaryArrowsBelowZeroStoreTheNewValuesMagnitude()
+        Dim editor = form.SampleIntervalEditor
+        Dim minimum As Object = editor.MinValue
+        editor.MinValue = -5
+        Try
+            editor.Value = -3
+            Press(editor, Keys.Up)
+            Assert.Equal(1.5F, Sample().Speed)
+            editor.Value = -1.5
+            Press(editor, Keys.Down)
+            Assert.Equal(3.0F, Sample().Speed)
+        Finally
+            editor.Value = 0
+            editor.MinValue = minimum
+        End Try
+    End Sub
+
     ' Job 29
     <Fact>
     Public Sub HeartRateModeStepsTheTargetWithTheAdjustTimerAndTheBeltFollows()

@@ -70,6 +70,7 @@ Partial Public NotInheritable Class MainForm
                 Catch ex As Exception
                     MsgBox(StringResolver.ResolveString(-1776976635) & Environment.NewLine & Environment.NewLine & ex.TargetSite.ToString() & StringResolver.ResolveString(-1776976606) & ex.Source.ToString())
                     Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+                    Exit Sub
                 End Try
             End If
 

@@ -161,9 +161,10 @@ Partial Public NotInheritable Class MainForm
             ' The new ID is read back after Update, using DateTimeCompleted as the lookup key.
             _currentResult.ResultTables = ResultsTableAdapter.GetResultTablesByDate(_currentResult.DateTimeCompleted.ToString()).Value
             _columnIndex = _currentResult.ResultTables
-            ' _results is left as it is, and StartOrRecordSession takes its first-call path only
-            ' when _results is Nothing.
+            ' _results is cleared with them: StartOrRecordSession takes its first-call path only
+            ' when _results is Nothing, and starts the fresh recording there.
             If enableSpeedChange.Checked Then
+                _results = Nothing
                 Samples = Nothing
                 _intervals = Nothing
                 StartOrRecordSession()
@@ -323,6 +324,7 @@ Partial Public NotInheritable Class MainForm
             End If
             _isAddingRow = False
         Catch ex As Exception
+            _isAddingRow = False
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try
     End Sub

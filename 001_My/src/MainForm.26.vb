@@ -22,9 +22,9 @@ Partial Public NotInheritable Class MainForm
             'Setting the global variable to change pointer move value------------------
             Try
 
-                If GetSampleIntervalEditor().Value < 0 Then
-                    Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.Speed = CSng(valueText.TrimStart("-"c)) + stepSize
+                If GetSampleIntervalEditor().Value + stepSize < 0 Then
+                    Dim valueText As String = (GetSampleIntervalEditor().Value + stepSize).ToString
+                    _currentSample.Speed = CSng(valueText.TrimStart("-"c))
                 Else
                     _currentSample.Speed = (GetSampleIntervalEditor().Value + stepSize)
                 End If
@@ -50,9 +50,9 @@ Partial Public NotInheritable Class MainForm
             'Setting the global variable to change pointer move value-----------------------
             Try
 
-                If GetSampleIntervalEditor().Value < 0 Then
-                    Dim valueText As String = GetSampleIntervalEditor().Value.ToString
-                    _currentSample.Speed = CSng(valueText.TrimStart("-"c)) + stepSize
+                If GetSampleIntervalEditor().Value + stepSize < 0 Then
+                    Dim valueText As String = (GetSampleIntervalEditor().Value + stepSize).ToString
+                    _currentSample.Speed = CSng(valueText.TrimStart("-"c))
                 Else
                     _currentSample.Speed = (GetSampleIntervalEditor().Value + stepSize)
                 End If

@@ -204,13 +204,14 @@ Partial Public NotInheritable Class MainForm
                 End If
 
                 If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then
-                    ' The interval advances once the sample time reaches its finish time. The
-                    ' upper bound keeps _intervalIndex on the last element, so the final interval
-                    ' never moves past the end of the arrays.
+                    ' The interval advances once the sample time reaches its finish time, and the
+                    ' incline becomes that of the interval that starts. The upper bound keeps
+                    ' _intervalIndex on the last element, so the final interval never moves past
+                    ' the end of the arrays.
                     If _currentSample.Time >= _finishTimes(_intervalIndex) And
                     _intervalIndex < _finishTimes.Length - 1 Then
-                        If _currentSample.Elevation <> _elevations(_intervalIndex) Then
-                            _currentSample.Elevation = _elevations(_intervalIndex)
+                        If _currentSample.Elevation <> _elevations(_intervalIndex + 1) Then
+                            _currentSample.Elevation = _elevations(_intervalIndex + 1)
                         End If
                         ' The gauge shows distance covered since the interval's baseline. With
                         ' HorzDist 1.25 and a baseline of 1.00, it shows 0.25.
@@ -394,7 +395,7 @@ Partial Public NotInheritable Class MainForm
 
                     If _intervalSeconds Is Nothing Then
                         FinishSession()
-
+                        Exit Sub
                     End If
 
                     ' The label is 1-based, so interval index 0 shows as 1.
@@ -417,7 +418,7 @@ Partial Public NotInheritable Class MainForm
 
                     If _intervalDistances Is Nothing Then
                         FinishSession()
-
+                        Exit Sub
                     End If
 
                     GetRepetitionLabel().Text = _intervalIndex + 1
