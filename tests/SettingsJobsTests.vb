@@ -54,6 +54,40 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub EnteringSelectsTheStoredCounterItemAndLoadsPastAMissingOnOffValue()
+        Dim counter As Infragistics.Win.UltraWinEditors.UltraComboEditor = form.GetCounterCombo()
+        EnterSettings()
+        counter.SelectedIndex = 2
+        form.GetPresetCombo().Value = StringResolver.ResolveString(-1777003137)
+        LeaveSettings()
+        ' Another item selected, and one on/off value lost from the registry.
+        counter.SelectedIndex = 0
+        form.GetPresetCombo().Value = StringResolver.ResolveString(-1777003248)
+        Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(key, True)
+            k.DeleteValue(StringResolver.ResolveString(-1776977655))
+        End Using
+        EnterSettings()
+        Assert.Equal(2, counter.SelectedIndex)
+        Assert.Equal(String.Empty, counter.Items(0).DisplayText)
+        Assert.Equal(StringResolver.ResolveString(-1777003137), form.GetPresetCombo().Text)
+        LeaveSettings()
+    End Sub
+
+    <Fact>
+    Public Sub AStoredMaximumSpeedAboveTheEditorsCurrentLimitIsLoaded()
+        Dim speed As Infragistics.Win.UltraWinEditors.UltraNumericEditor = form.GetSeriesCountEditor()
+        EnterSettings()
+        form.GetSpeedUnitsCombo().Value = StringResolver.ResolveString(-1777005050)
+        LeaveSettings()
+        speed.Value = 1
+        speed.MaxValue = 10.0
+        EnterSettings()
+        Assert.Equal(30.0, CDbl(speed.MaxValue))
+        Assert.Equal(12.5, CDbl(speed.Value))
+        LeaveSettings()
+    End Sub
+
+    <Fact>
     Public Sub UnitCombosFillTheSettingsTheLabelsAndTheSpeedLimits()
         EnterSettings()
         form.GetDistanceUnitsCombo().Value = StringResolver.ResolveString(-1776979354)

@@ -66,6 +66,41 @@ Public Class WindowJobsTests
     End Sub
 
     <Fact>
+    Public Sub TheStyleIsSelectedAgainAtStartAndNoStyleStillSavesTheLayout()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        form.GetStyleCombo().SelectedIndex = 2
+        form = Restart(form, Sub()
+                             End Sub)
+        Assert.Equal(2, form.GetStyleCombo().SelectedIndex)
+        Assert.Equal(String.Empty, form.GetStyleCombo().Items(0).DisplayText)
+
+        ' No style selected: the values saved after it still come back.
+        Dim checked As Boolean = Not form.GetDisplayCheckBox1().Checked
+        form.GetStyleCombo().SelectedIndex = -1
+        form.GetDisplayCheckBox1().Checked = checked
+        form = Restart(form, Sub()
+                             End Sub)
+        Assert.Equal(checked, form.GetDisplayCheckBox1().Checked)
+    End Sub
+
+    <Fact>
+    Public Sub DefaultsStoppedPartwayAreWrittenInFullByTheNextCall()
+        Dim form As MainForm = ProgramHarness.StartMainForm()
+        Dim root As String = Id(-1776976181)
+        Dim write As MethodInfo = GetType(MainForm).GetMethod("SaveSettingsToRegistry", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim index As Integer = form.GetLogCountCombo().SelectedIndex
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(root)
+        ' No log count selected: writing the defaults stops at its value.
+        form.GetLogCountCombo().SelectedIndex = -1
+        write.Invoke(form, Nothing)
+        form.GetLogCountCombo().SelectedIndex = index
+        write.Invoke(form, Nothing)
+        Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(root)
+            Assert.Equal(form.GetDisplayCheckBox1().Checked.ToString(), k.GetValue(Id(-1776977655)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExitPromptAnsweredNoKeepsTheWindowOpen()
         Dim form As MainForm = ProgramHarness.StartMainForm()
         ProgramHarness.Answer = DialogResult.No

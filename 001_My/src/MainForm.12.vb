@@ -12,8 +12,8 @@ Partial Public NotInheritable Class MainForm
         Try
             ' Everything below runs only while the root key is missing. Once it exists, this
             ' method writes nothing, so values a user has changed are never overwritten. The root
-            ' key is created before any value is written, so if an exception stops the block
-            ' partway, the key stays and later calls skip the remaining values.
+            ' key is created before any value is written; if an exception stops the block partway,
+            ' the catch removes it again, so the next call writes every default.
             If _registry.DoesKeyExist(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181)) = False Then
                 ' The toolbar layout file is written before the root key exists. Any call that
                 ' finds the key missing writes it again.
@@ -56,9 +56,8 @@ Partial Public NotInheritable Class MainForm
                 Me.GetTextEditor1().Text = My.Application.Info.DirectoryPath & StringResolver.ResolveString(-1776977475)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), Me.GetTaskGeneratorLogEditor().Text)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), Me.GetTextEditor1().Text)
-                ' If no item is selected, this throws and the remaining values are skipped.
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), Me.GetLogModeCombo().SelectedItem.DisplayText)
-                ' The selected item itself is passed, not its display text as in the line above.
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), Me.GetLogModeCombo().Text)
+                ' The selected item itself is passed, not the combo's text as in the line above.
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), Me.GetLogCountCombo().SelectedItem)
 
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), Me.GetAutoConnectCheck().Checked.ToString)
@@ -100,7 +99,6 @@ Partial Public NotInheritable Class MainForm
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977356), StringResolver.ResolveString(-1776978028), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958577)).FloatingSize.Width)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977356), StringResolver.ResolveString(-1776977988), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958577)).Visible.ToString)
 
-                ' Unlike the first toolbar, this one gets no Visible value.
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978411), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedColumn)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978426), CStr(Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedPosition))
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978387), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedRow)
@@ -108,6 +106,7 @@ Partial Public NotInheritable Class MainForm
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977979), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingLocation.Y)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977939), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingSize.Height)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978028), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingSize.Width)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977988), Me.GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).Visible.ToString)
 
                 ' The same group key is looked up in three explorer bars. Each bar must contain
                 ' that group, or the lookup throws.
@@ -148,6 +147,7 @@ Partial Public NotInheritable Class MainForm
             ' Every exception from the block is logged here and not rethrown, so the caller cannot
             ' see that saving failed. Logger must already be set, or the handler itself throws.
             Me.Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
+            _registry.DeleteKey(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), True)
         End Try
     End Sub
 

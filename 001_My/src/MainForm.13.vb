@@ -49,6 +49,7 @@ Partial Public NotInheritable Class MainForm
             GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedRow = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978387), String.Empty), Integer)
             GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingSize = s
             GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingLocation = loc
+            GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).Visible = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977988), Boolean.TrueString), Boolean)
             ' The same group name is looked up in all three explorer bars, each reading its own
             ' value name.
             GetSecondaryExplorerBar().Groups(StringResolver.ResolveString(-1776997788)).Expanded = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977096), StringResolver.ResolveString(-1776978006), String.Empty), Boolean)
@@ -71,9 +72,8 @@ Partial Public NotInheritable Class MainForm
             ' Text values fall back to an empty string without raising.
             GetTitleEditor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), String.Empty)
             GetTextEditor1().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), String.Empty)
-            ' This writes the display text of whichever item is selected. With no selection,
-            ' SelectedItem is Nothing, so this throws and the reset runs.
-            GetStyleCombo().SelectedItem.DisplayText = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), String.Empty)
+            ' Setting the text selects the item with that display text.
+            GetStyleCombo().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), String.Empty)
             ' Assigns the stored string itself as the selected item.
             GetUnitCombo().SelectedItem = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), String.Empty)
             GetDisplayCheckBox1().Checked = CType(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), Boolean.TrueString), Boolean)

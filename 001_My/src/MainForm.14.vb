@@ -33,8 +33,6 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977356), StringResolver.ResolveString(-1776977939), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958577)).FloatingSize.Height)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977356), StringResolver.ResolveString(-1776978028), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958577)).FloatingSize.Width)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977356), StringResolver.ResolveString(-1776977988), CType(GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958577)).Visible, String))
-            ' For this toolbar the block ends at the floating width. No visibility value is
-            ' written under this key.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978411), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedColumn)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978426), CType(GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedPosition, String))
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978387), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).DockedRow)
@@ -42,6 +40,7 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977979), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingLocation.Y)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977939), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingSize.Height)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776978028), GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).FloatingSize.Width)
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976910), StringResolver.ResolveString(-1776977988), CType(GetToolbarsManager().Toolbars(StringResolver.ResolveString(-1776958597)).Visible, String))
             ' The same group key is looked up in three explorer bars. Each bar's Expanded state
             ' goes under its own value name within one key.
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977096), StringResolver.ResolveString(-1776978006), GetSecondaryExplorerBar().Groups(StringResolver.ResolveString(-1776997788)).Expanded.ToString())
@@ -67,9 +66,9 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), GetCaptionEditor().Text)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), GetTextEditor1().Text)
 
-            ' If no item is selected, SelectedItem is Nothing and this line throws. The values
-            ' after it, and SaveSettings, are then not written.
-            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), GetStyleComboEditor().SelectedItem.DisplayText)
+            ' The combo's text is the selected item's display text, or what was typed when no item
+            ' is selected.
+            _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), GetStyleComboEditor().Text)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), GetUnitsComboBox().SelectedItem)
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), GetDisplayCheckBox1().Checked.ToString())
             _registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977615), GetDisplayCheckBox2().Checked.ToString())

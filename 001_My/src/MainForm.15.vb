@@ -36,9 +36,7 @@ Partial Public NotInheritable Class MainForm
             _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978637), GetNumericEditor3().Value)
             _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), GetHeaderEditor().Text)
             _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), GetTextEditor1().Text)
-            ' This needs a selected item. If SelectedItem is Nothing, the exception ends the save
-            ' here, and the later values are not written.
-            _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), GetCounterCombo().SelectedItem.DisplayText)
+            _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), GetCounterCombo().Text)
             _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), GetMailCounterCombo().SelectedItem)
 
             ' Booleans are stored through ToString as "True" or "False", which CBool in
@@ -163,24 +161,21 @@ Partial Public NotInheritable Class MainForm
                 Settings.Metricsystem = GetModeCombo().Text
                 GetHeaderEditor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977573), String.Empty)
                 GetTextEditor1().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977578), String.Empty)
-                ' This changes the display text of the item that is already selected and does not
-                ' pick a matching item. If nothing is selected, it throws, and the Catch ends
-                ' loading.
-                GetCounterCombo().SelectedItem.DisplayText = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), String.Empty)
+                ' Setting the text selects the item with that display text.
+                GetCounterCombo().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977595), String.Empty)
                 GetMailCounterCombo().SelectedItem = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977567), String.Empty)
-                ' CBool throws on an empty string. If a value is missing, the Catch ends loading,
-                ' and the remaining controls and Apply calls are skipped.
-                GetHRTickerOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), String.Empty))
-                GetRRTickerOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977615), String.Empty))
-                GetShowSpeedOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978215), String.Empty))
-                GetAverageHROption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978225), String.Empty))
-                GetAutoPauseOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978187), String.Empty))
+                ' A missing value comes up True, as the layout load reads these names.
+                GetHRTickerOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977655), Boolean.TrueString))
+                GetRRTickerOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776977615), Boolean.TrueString))
+                GetShowSpeedOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978215), Boolean.TrueString))
+                GetAverageHROption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978225), Boolean.TrueString))
+                GetAutoPauseOption().Checked = CBool(_registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978187), Boolean.TrueString))
                 GetFileNameEditor().Text = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978275), String.Empty)
 
-                ' Value is restored before MaxValue, so the stored value is applied while the old
-                ' maximum is still in force.
-                GetSeriesCountEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), String.Empty)
+                ' MaxValue is restored before Value, so the stored value is applied against the
+                ' stored maximum rather than the editor's current one.
                 GetSeriesCountEditor().MaxValue = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), String.Empty)
+                GetSeriesCountEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), String.Empty)
                 GetPresetCombo().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), String.Empty)
                 Settings.DefaultDuration = GetPresetCombo().Text
                 GetProfileDurationEditor().Value = _registry.QueryValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), String.Empty)
