@@ -144,7 +144,7 @@ Public Class ResultJobsTests
         ' Distances 3, 8, 15, 16: 5 is first reached at minute 2, 10 at minute 3, 15 at minute 4.
         Dim report As PerformanceTrainerProDBDataSet.ReportsRow = form.GetDatasetSource().GetExercisesTable()(0)
         Assert.Equal("TTLPReports.rpt_Workout.rdlc", form.GetReportViewer().LocalReport.ReportEmbeddedResource)
-        Assert.Equal("2", report.SplitData1)
+        Assert.Equal("2.00", report.SplitData1)
         Assert.Equal("3.00", report.SplitData2)
         Assert.Equal("4.00", report.SplitData3)
         Assert.Equal("0.00", report.SplitData4)
@@ -285,5 +285,70 @@ Public Class ResultJobsTests
         Assert.Equal(0, readings.Rows.Count)
         Assert.Null(nodes(0).Parent)
         Assert.Same(nodes(1).Parent, form.GetUsersTree().ActiveNode)
+    End Sub
+
+    ''' <summary>Runs the export worker's job on this thread, the result of key to file, and returns its Result: the error the user is shown, empty once written.</summary>
+    Private Shared Function Export(form As MainForm, key As Integer, file As String) As Object
+        form.GetExportDialog().FileName = file
+        Dim e As New System.ComponentModel.DoWorkEventArgs(key)
+        Run(form, "ExportResultsWork", form.ExportWorker, e)
+        Return e.Result
+    End Function
+
+    <Fact>
+    Public Sub ExportWritesDecimalPointsInAnyCultureAndTellsAFailedWrite()
+        Dim form As MainForm = Start(DialogResult.OK)
+        Dim key As Integer = StoreResult(form, 1, "Culture", 2.5)
+        Dim file As String = IO.Path.GetTempFileName()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal(String.Empty, Export(form, key, file))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim lines() As String = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        ' Speed 2.5 for a minute: distance 2.5, METs 3.75, pace 24.
+        Assert.Equal("60,2.5,2.5,3.75,0,0,0,24,100,120", lines(1))
+        ' A folder cannot be opened as the file (access denied): the error comes back to be shown.
+        Assert.NotEqual(String.Empty, Export(form, key, IO.Path.GetTempPath()))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedSaveOfASessionsReadingsIsTold()
+        Dim form As MainForm = Start(DialogResult.OK)
+        Dim told As Integer = 0
+        ProgramHarness.FillIn = Sub(dialog) told += 1
+        Dim readings As RecordTableAdapter2 = form.GetThresholdSource()
+        Dim kept As Mono.Data.Sqlite.SqliteConnection = readings.Connection
+        ' The readings' database cannot be opened, so their update fails.
+        readings.Connection = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), "no such folder", "db.mdb"))
+        ' The save worker's job and its completion, run on this thread one after the other.
+        Dim e As New System.ComponentModel.DoWorkEventArgs(Nothing)
+        Try
+            Run(form, "SaveEditedResults", form.GetSaveWorker(), e)
+        Finally
+            readings.Connection = kept
+        End Try
+        Run(form, "ResetAfterSave", form.GetSaveWorker(), New System.ComponentModel.RunWorkerCompletedEventArgs(e.Result, Nothing, False))
+        Assert.Equal(1, told)
+    End Sub
+
+    <Fact>
+    Public Sub AResultsChartLoadsOnTheWindowsThread()
+        Dim form As MainForm = Start(DialogResult.OK)
+        ' Evening's report: speeds 5, 6, 6.
+        form.GetUsersTree().ActiveNode = StoreUserWithTwoResults(form)(1)
+        ' Windows Forms refuses a control's handle to other threads when it checks, as under a debugger.
+        Dim checking As Boolean = Control.CheckForIllegalCrossThreadCalls
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            ClickTool(form, -1776959453)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = checking
+        End Try
+        Assert.Equal({5.0, 6, 6}, YValues(form.GetChart(), 1))
+        Assert.Equal("5.67 MPH", form.GetDatasetSource().GetExercisesTable()(0).AverageSpeed)
     End Sub
 End Class

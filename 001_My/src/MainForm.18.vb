@@ -15,10 +15,10 @@ Partial Public NotInheritable Class MainForm
             If GetMainTabControl().ActiveTab.Key <> StringResolver.ResolveString(-1776999716) Then GetExplorerBar().Groups(StringResolver.ResolveString(-1776958470)).EnsureGroupInView()
             GetDetailTabControl().Tabs(StringResolver.ResolveString(-1776958470)).Selected = True
             GetMainTabControl().Tabs(StringResolver.ResolveString(-1776999716)).Selected = True
+            If dr Is Nothing Then Return
             GetStatusBar().Panels("Workout").Text = "Workout: " & dr.WorkoutName
             Dim j As Integer = 0
             Dim k As Integer = 0
-            If dr Is Nothing Then Return
             If dr.ProgramType = "Steady State" Then
                 _isLoaded = False
             Else
@@ -358,7 +358,7 @@ Partial Public NotInheritable Class MainForm
                     End If
                 End If
             Next
-            rr.SplitData1 = Format(ServiceInfo(1), "##0")
+            rr.SplitData1 = Format(ServiceInfo(1), "###0.00")
             rr.SplitData2 = Format(ServiceInfo(2), "###0.00")
             rr.SplitData3 = Format(ServiceInfo(3), "###0.00")
             rr.SplitData4 = Format(ServiceInfo(4), "###0.00")

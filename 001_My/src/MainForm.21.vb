@@ -64,6 +64,14 @@ Partial Public NotInheritable Class MainForm
                 AppContext.GetForms().GetSaveWorkoutDialog().GetWorkoutNameTextBox().Focus()
 
                 If b = MsgBoxResult.Yes Then
+                    ' A workout found by its fob key takes the new name. Its users' nodes are keyed by
+                    ' the name plus the user ID, so key and text change together.
+                    If StageRows.Length = 0 Then
+                        For Each user As PerformanceTrainerProDBDataSet.UsersRow In GetDatasetSource().GetUsersTable().Rows
+                            Dim userNode As UltraTreeNode = GetUsersTree().GetNodeByKey(drWorkoutSaved.WorkoutName & user.UsersID.ToString)
+                            If userNode IsNot Nothing Then userNode.Text = WorkoutName : userNode.Key = WorkoutName & user.UsersID.ToString
+                        Next
+                    End If
                     drWorkoutSaved.Description = Description
                     drWorkoutSaved.ModifyDate = CStr(DateAndTime.Now)
                     drWorkoutSaved.WorkoutName = WorkoutName
@@ -137,7 +145,7 @@ Partial Public NotInheritable Class MainForm
             ChannelIndex = drWorkoutSaved.WorkoutsID
 
             LinkWorkoutToUser(drWorkoutSaved.WorkoutsID)
-            ' AddWorkoutTreeNode skips workouts that already have a node, so saving over an
+            ' AddWorkoutTreeNode only renames a workout's existing node, so saving over an
             ' existing workout adds no duplicate.
             AddWorkoutTreeNode(drWorkoutSaved)
 
@@ -151,6 +159,7 @@ Partial Public NotInheritable Class MainForm
             ' RejectChanges reverts only the in-memory dataset. A workout row already sent by
             ' UpdateWorkouts and accepted stays in the database.
             GetDatasetSource().RejectChanges()
+            GetDatasetSource().EnforceConstraints = True
             MsgBox(StringResolver.ResolveString(-1776957912) & eX.TargetSite.ToString)
         End Try
 
@@ -336,8 +345,8 @@ Partial Public NotInheritable Class MainForm
             smagpy = CStr(e.WorkoutsID)
 
             ' Nodes are keyed by the workout ID as text. DeleteTreeItem finds them with the same
-            ' CStr(WorkoutID) key.
-            If parent.Nodes.Exists(smagpy) Then Exit Sub
+            ' CStr(WorkoutID) key. An existing node only takes the workout's current name.
+            If parent.Nodes.Exists(smagpy) Then parent.Nodes(smagpy).Text = e.WorkoutName : Exit Sub
 
             parent = parent.Nodes.Add(smagpy, e.WorkoutName)
             parent.DataKey = e.WorkoutsID
@@ -575,6 +584,8 @@ Partial Public NotInheritable Class MainForm
             GetDatasetSource().AcceptChanges()
         Catch eX As Exception
             Logger.WriteLogEntry(eX.Message, eX.StackTrace, StringResolver.ResolveString(-1777008623))
+            GetDatasetSource().RejectChanges()
+            MsgBox(StringResolver.ResolveString(-1776957912) & eX.TargetSite.ToString)
         End Try
 
     End Sub

@@ -363,10 +363,11 @@ Partial Public NotInheritable Class MainForm
 
             idx = 0
             ' An empty series returns 0, the function's default value. Any exception caught below
-            ' also returns 0.
+            ' also returns 0. A single point gives its own value.
             If series.XValues.Count <= 0 Then
                 Exit Function
             End If
+            If series.Count = 1 Then Return series.YValues.Value(0)
 
             ' Scans for the first point whose x is greater than xValue, so the x values must be
             ' ascending. The index test comes first so that AndAlso never reads past lastIndex.
@@ -415,6 +416,7 @@ Partial Public NotInheritable Class MainForm
             If series.XValues.Count <= 0 Then
                 Exit Function
             End If
+            If series.Count = 1 Then Return series.YValues.Value(0)
 
             Do While idx <= lastIndex AndAlso series.XValues.Value(idx) <= xValue
                 idx += 1

@@ -113,6 +113,11 @@ Partial Public NotInheritable Class MainForm
         Dim intCourseID As Integer
 
         Try
+            ' The chart belongs to the window's thread, so the worker hands the load to it.
+            If InvokeRequired Then
+                Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf LoadChartDataWork), sender, e)
+                Exit Sub
+            End If
             ' The worker argument is the ResultID. A value CInt cannot convert throws, and the
             ' exception is only logged.
             intCourseID = CInt(e.Argument)
@@ -318,7 +323,7 @@ Partial Public NotInheritable Class MainForm
             ReDim _pace(0 To dsDeleteCourses.Rows.Count - 1)
 
             ' Write the readings to the export file
-            Dim objStreamWriter As System.IO.StreamWriter
+            Dim objStreamWriter As System.IO.StreamWriter = Nothing
             Try
                 ' False overwrites any existing file instead of appending to it. Encoding.Default
                 ' writes in the system's ANSI code page.
@@ -328,20 +333,26 @@ Partial Public NotInheritable Class MainForm
                 objStreamWriter.WriteLine("Time:,Distance (Miles),Speed (MPH),METs,Vertical Distance (Feet),Work,Elevation,Pace,Work Per Hour,Heart Rate")
 
                 Dim intLoop As Integer
+                ' Numbers are written with a decimal point whatever the culture, since a comma
+                ' separates the fields.
+                Dim inv As IFormatProvider = System.Globalization.CultureInfo.InvariantCulture
                 ' Each line must list the values in the same order as the header: Time, Distance,
                 ' Speed, METs, VertDist, Work, Elevation, Pace, WorkPerHour, HeartRate.
                 For intLoop = 0 To dsDeleteCourses.Rows.Count - 1
                     dtrowResults = CType(dsDeleteCourses.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
-                    objStreamWriter.WriteLine((CType(dtrowResults.Time, Double)).ToString & "," & (CType(dtrowResults.Distance, Double).ToString & "," & CType(dtrowResults.Speed, Double).ToString & "," & _
-                                                                  CType(dtrowResults.METs, Double).ToString & "," & CType(dtrowResults.VertDist, Double).ToString & "," & CType(dtrowResults.Work, Double).ToString & "," & CType(dtrowResults.Elevation, Double).ToString & "," & _
-                                                                  CType(dtrowResults.Pace, Double).ToString & "," & CType(dtrowResults.WorkPerHour, Double).ToString) & "," & dtrowResults.HeartRate.ToString)
+                    objStreamWriter.WriteLine((CType(dtrowResults.Time, Double)).ToString(inv) & "," & (CType(dtrowResults.Distance, Double).ToString(inv) & "," & CType(dtrowResults.Speed, Double).ToString(inv) & "," & _
+                                                                  CType(dtrowResults.METs, Double).ToString(inv) & "," & CType(dtrowResults.VertDist, Double).ToString(inv) & "," & CType(dtrowResults.Work, Double).ToString(inv) & "," & CType(dtrowResults.Elevation, Double).ToString(inv) & "," & _
+                                                                  CType(dtrowResults.Pace, Double).ToString(inv) & "," & CType(dtrowResults.WorkPerHour, Double).ToString(inv)) & "," & dtrowResults.HeartRate.ToString(inv))
                 Next
                 objStreamWriter.Close()
             Catch ex As System.IO.IOException
                 e.Result = ex.Message
+            Finally
+                If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
             End Try
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
+            e.Result = ex.Message
         End Try
     End Sub
 
@@ -478,7 +489,9 @@ Partial Public NotInheritable Class MainForm
 
                 _resultsTable = Nothing
                 _resultsTable = New PerformanceTrainerProDBDataSet.DataResultsDataTable()
-            Catch
+            Catch ex As Exception
+                Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)
+                e.Result = ex.Message
                 _resultsTable = Nothing
                 _resultsTable = New PerformanceTrainerProDBDataSet.DataResultsDataTable()
             End Try
@@ -501,6 +514,8 @@ Partial Public NotInheritable Class MainForm
 
             ' Hide progress
             My.Forms.SplashForm.Close()
+            ' A failed save is told, as the export tells its error.
+            If e.Result IsNot Nothing Then MsgBox(e.Result, MsgBoxStyle.Exclamation, AppException)
 
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)

@@ -316,7 +316,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub CaptureWindow()
         Try
             Dim myGraphics As Graphics = GetCaptureArea().CreateGraphics()
+            Dim previousBitmap As Bitmap = _captureBitmap
             _captureBitmap = New Bitmap(GetCaptureArea().ClientRectangle.Width, GetCaptureArea().ClientRectangle.Height, myGraphics)
+            If previousBitmap IsNot Nothing Then previousBitmap.Dispose()
             Dim memoryGraphics As Graphics = Graphics.FromImage(_captureBitmap)
             ' While an HDC is held, its Graphics cannot be used, so both handles are released
             ' right after the copy.
@@ -327,6 +329,8 @@ Partial Public NotInheritable Class MainForm
             BitBlt(memoryIntPtr, 0, 0, GetCaptureArea().ClientRectangle.Width, GetCaptureArea().ClientRectangle.Height, myIntPtr, 0, 0, 13369376)
             myGraphics.ReleaseHdc(myIntPtr)
             memoryGraphics.ReleaseHdc(memoryIntPtr)
+            myGraphics.Dispose()
+            memoryGraphics.Dispose()
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
