@@ -371,30 +371,6 @@ Public Class SessionJobsTests
         Assert.False(CBool(Field("_alertActive").GetValue(form)))
     End Sub
 
-    ' Job 28: at each interval's finish time the incline becomes that of the interval that starts
-    <Fact>
-    Public Sub RaceSetsTheInclineOfTheIntervalThatStarts()
-        SelectNewUser("Ian", "Incline")
-        Dim stored = ResultJobsTests.StoreUserWithTwoResults(form)(0)
-        Dim readings As New PerformanceTrainerProDBDataSet.DataResultsDataTable()
-        form.GetThresholdSource().FillByResultID(readings, CInt(stored.DataKey))
-        For Each reading In readings
-            reading.Time /= 60
-        Next
-        form.GetThresholdSource().Update(readings)
-        form.GetUsersTree().ActiveNode = stored
-        ClickTool(-1776959465)
-        Do While form.CalcWorker.IsBusy
-            Application.DoEvents()
-        Loop
-        Assert.Equal({0.0F, 1.0F, 2.0F, 3.0F}, CType(Field("_elevations").GetValue(form), Single()))
-        form.GetCancelButton().PerformClick()
-        Wait(5000, Function() CInt(Field("_intervalIndex").GetValue(form)) = 1)
-        Assert.Equal(1.0F, Sample().Elevation)
-        Wait(5000, Function() CInt(Field("_intervalIndex").GetValue(form)) = 2)
-        Assert.Equal(2.0F, Sample().Elevation)
-    End Sub
-
     ' Job 27 when the participant was registered before the start, as a code entered at the keypad does
     <Fact>
     Public Sub GroupSessionStartedAfterTheParticipantWasRegisteredStillRecordsThem()

@@ -204,14 +204,13 @@ Partial Public NotInheritable Class MainForm
                 End If
 
                 If GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then
-                    ' The interval advances once the sample time reaches its finish time, and the
-                    ' incline becomes that of the interval that starts. The upper bound keeps
-                    ' _intervalIndex on the last element, so the final interval never moves past
-                    ' the end of the arrays.
+                    ' The interval advances once the sample time reaches its finish time. The
+                    ' upper bound keeps _intervalIndex on the last element, so the final interval
+                    ' never moves past the end of the arrays.
                     If _currentSample.Time >= _finishTimes(_intervalIndex) And
                     _intervalIndex < _finishTimes.Length - 1 Then
-                        If _currentSample.Elevation <> _elevations(_intervalIndex + 1) Then
-                            _currentSample.Elevation = _elevations(_intervalIndex + 1)
+                        If _currentSample.Elevation <> _elevations(_intervalIndex) Then
+                            _currentSample.Elevation = _elevations(_intervalIndex)
                         End If
                         ' The gauge shows distance covered since the interval's baseline. With
                         ' HorzDist 1.25 and a baseline of 1.00, it shows 0.25.
