@@ -225,7 +225,7 @@ Public Class ResultJobsTests
         Dim atX As MethodInfo = GetType(MainForm).GetMethod("GetYAtCursor", BindingFlags.Instance Or BindingFlags.NonPublic)
         Assert.Equal(4.5, CDbl(atX.Invoke(form, {speed, 2.5 * 0.01666 * 60})), 2)
         Dim moved As Object = Activator.CreateInstance(GetType(Steema.TeeChart.Tools.CursorChangeEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {2.5 * 0.01666 * 60}, Nothing)
-        form.OnChartCursorChanged(form.GetCursorTool1, CType(moved, Steema.TeeChart.Tools.CursorChangeEventArgs))
+        form.OnChartCursorChanged(form.MainChartCursor, CType(moved, Steema.TeeChart.Tools.CursorChangeEventArgs))
         Assert.StartsWith(StringResolver.ResolveString(-1776980985), form.GetPrimaryChart().Header.Text)
     End Sub
 

@@ -75,25 +75,25 @@ Partial Public NotInheritable Class MainForm
         Return SaveDialog
     End Function
     Friend Function GetUsersTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetNavigationTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetUserTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetProgramTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetTreeAdmin() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetToolboxTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetResultsTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Friend Function GetSecondaryExplorerBar() As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
         Return SecondaryExplorerBar
@@ -105,13 +105,13 @@ Partial Public NotInheritable Class MainForm
         Return SecondaryExplorerBar
     End Function
     Friend Function GetWorkoutsTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return DeviceTree
+        Return WorkoutsTree
     End Function
     Friend Function GetWorkoutTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return DeviceTree
+        Return WorkoutsTree
     End Function
     Friend Function GetTreeConfiguration() As Infragistics.Win.UltraWinTree.UltraTree
-        Return DeviceTree
+        Return WorkoutsTree
     End Function
     Friend Function GetPrimaryExplorerBar() As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
         Return PrimaryExplorerBar
@@ -939,76 +939,76 @@ Partial Public NotInheritable Class MainForm
         Return DeviceCombo
     End Function
     Friend Function GetDatasetSource() As PerformanceTrainerProDBDataSet
-        Return SelectedRecord
+        Return TrainerDataSet
     End Function
     Friend Function GetDeviceProfile() As OleDbTableAdapter
-        Return Config
+        Return UsersAdapter
     End Function
     Friend Function GetSessionsSource() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetSessionsAdapter() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetResultsTableAdapter() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetRouteList() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetNameLookup() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetProgramRepository() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Friend Function GetReadingSource() As ItemsTableAdapter
-        Return Reader
+        Return UserWorkoutsAdapter
     End Function
     Friend Function GetThresholdSource() As RecordTableAdapter2
-        Return ResultsStore
+        Return ReadingsAdapter
     End Function
     Friend Function GetWorkoutsAdapter() As RecordTableAdapter4
-        Return Profile
+        Return WorkoutsAdapter
     End Function
     Friend Function GetWorkoutList() As RecordTableAdapter4
-        Return Profile
+        Return WorkoutsAdapter
     End Function
     Friend Function GetSettingsAdapter() As RecordTableAdapter4
-        Return Profile
+        Return WorkoutsAdapter
     End Function
     Friend Function GetWorkoutRepository() As RecordTableAdapter4
-        Return Profile
+        Return WorkoutsAdapter
     End Function
     Friend Function GetChannelSettingsSource() As RecordTableAdapter5
-        Return Writer
+        Return ReportsAdapter
     End Function
     Friend Function GetAlarmSource() As RecordTableAdapter
-        Return Device
+        Return StagesAdapter
     End Function
     Friend Function GetUsersBindingSource() As System.Windows.Forms.BindingSource
-        Return DeviceSource
+        Return UsersSource
     End Function
     Friend Function GetScanSource() As System.Windows.Forms.BindingSource
         Return SessionSource
     End Function
     Friend Function GetWorkoutsBindingSource() As System.Windows.Forms.BindingSource
-        Return ProfileSource
+        Return WorkoutsSource
     End Function
     Friend Function GetWorkoutPropertiesGroup() As System.Windows.Forms.BindingSource
-        Return ProfileSource
+        Return WorkoutsSource
     End Function
     Friend Function GetProgramBindingSource() As System.Windows.Forms.BindingSource
-        Return ReaderSource
+        Return UserWorkoutsSource
     End Function
     Friend Function GetUsersProgramsBindingSource() As System.Windows.Forms.BindingSource
-        Return ReaderSource
+        Return UserWorkoutsSource
     End Function
     Friend Function GetChannelSource() As System.Windows.Forms.BindingSource
         Return ResultsSource
     End Function
     Friend Function GetSettingsSource() As System.Windows.Forms.BindingSource
-        Return WriterSource
+        Return ReportsSource
     End Function
     Friend Function GetRecordSource() As System.Windows.Forms.BindingSource
         Return EntriesSource
@@ -1055,13 +1055,13 @@ Partial Public NotInheritable Class MainForm
 
     ' Names the older pieces use for the same controls.
     Private Function UltraTree4() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Private Function MainTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return NavigationTree
+        Return UsersTree
     End Function
     Private Function UltraTree6() As Infragistics.Win.UltraWinTree.UltraTree
-        Return DeviceTree
+        Return WorkoutsTree
     End Function
     Private Function UltraTabControl5() As Infragistics.Win.UltraWinTabControl.UltraTabControl
         Return MainTabs
@@ -1143,10 +1143,10 @@ Partial Public NotInheritable Class MainForm
         Return RedrawWorker
     End Function
     Private Function ResultsTableAdapter() As RecordTableAdapter3
-        Return Session
+        Return ResultsAdapter
     End Function
     Private Function SettingsTableAdapter() As RecordTableAdapter4
-        Return Profile
+        Return WorkoutsAdapter
     End Function
 
     ' Names the gauge demo uses for the main form's controls.

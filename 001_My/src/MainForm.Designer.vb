@@ -164,9 +164,9 @@ Partial Class MainForm
         Me.OpenDialog = New System.Windows.Forms.OpenFileDialog()
         Me.ImportDialog = New System.Windows.Forms.OpenFileDialog()
         Me.SaveDialog = New System.Windows.Forms.SaveFileDialog()
-        Me.NavigationTree = New Infragistics.Win.UltraWinTree.UltraTree()
+        Me.UsersTree = New Infragistics.Win.UltraWinTree.UltraTree()
         Me.SecondaryExplorerBar = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar()
-        Me.DeviceTree = New Infragistics.Win.UltraWinTree.UltraTree()
+        Me.WorkoutsTree = New Infragistics.Win.UltraWinTree.UltraTree()
         Me.PrimaryExplorerBar = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar()
         Me.TertiaryExplorerBar = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar()
         Me.HistoryBar = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar()
@@ -371,20 +371,20 @@ Partial Class MainForm
         Me.ConnectButton = New System.Windows.Forms.Button()
         Me.ForwardCreepButton = New System.Windows.Forms.Button()
         Me.ReverseCreepButton = New System.Windows.Forms.Button()
-        Me.SelectedRecord = New PerformanceTrainerProDBDataSet()
-        Me.Config = New OleDbTableAdapter()
-        Me.Session = New RecordTableAdapter3()
-        Me.Reader = New ItemsTableAdapter()
-        Me.ResultsStore = New RecordTableAdapter2()
-        Me.Profile = New RecordTableAdapter4()
-        Me.Writer = New RecordTableAdapter5()
-        Me.Device = New RecordTableAdapter()
-        Me.DeviceSource = New System.Windows.Forms.BindingSource()
+        Me.TrainerDataSet = New PerformanceTrainerProDBDataSet()
+        Me.UsersAdapter = New OleDbTableAdapter()
+        Me.ResultsAdapter = New RecordTableAdapter3()
+        Me.UserWorkoutsAdapter = New ItemsTableAdapter()
+        Me.ReadingsAdapter = New RecordTableAdapter2()
+        Me.WorkoutsAdapter = New RecordTableAdapter4()
+        Me.ReportsAdapter = New RecordTableAdapter5()
+        Me.StagesAdapter = New RecordTableAdapter()
+        Me.UsersSource = New System.Windows.Forms.BindingSource()
         Me.SessionSource = New System.Windows.Forms.BindingSource()
-        Me.ProfileSource = New System.Windows.Forms.BindingSource()
-        Me.ReaderSource = New System.Windows.Forms.BindingSource()
+        Me.WorkoutsSource = New System.Windows.Forms.BindingSource()
+        Me.UserWorkoutsSource = New System.Windows.Forms.BindingSource()
         Me.ResultsSource = New System.Windows.Forms.BindingSource()
-        Me.WriterSource = New System.Windows.Forms.BindingSource()
+        Me.ReportsSource = New System.Windows.Forms.BindingSource()
         Me.EntriesSource = New System.Windows.Forms.BindingSource()
         Me.PollWorker = New System.ComponentModel.BackgroundWorker()
         Me.WatchdogWorker = New System.ComponentModel.BackgroundWorker()
@@ -401,8 +401,8 @@ Partial Class MainForm
         Me.refreshTimer = New System.Timers.Timer()
         Me.SampleTimer = New System.Timers.Timer()
         Me.RideTimer = New System.Windows.Forms.Timer()
-        Me.GetCursorTool1 = New Steema.TeeChart.Tools.CursorTool(Me.MainChart.Chart)
-        Me.GetCursorTool2 = New Steema.TeeChart.Tools.CursorTool(Me.SecondaryChart.Chart)
+        Me.MainChartCursor = New Steema.TeeChart.Tools.CursorTool(Me.MainChart.Chart)
+        Me.SecondaryChartCursor = New Steema.TeeChart.Tools.CursorTool(Me.SecondaryChart.Chart)
         Me.SeriesOne = New Steema.TeeChart.Styles.Line()
         Me.SeriesTwo = New Steema.TeeChart.Styles.Line()
         Me.SeriesThree = New Steema.TeeChart.Styles.Line()
@@ -541,10 +541,10 @@ Partial Class MainForm
         Me.MainTabs.Dock = System.Windows.Forms.DockStyle.Fill
         Me.HelpProvider.HelpNamespace = "App.htm"
         Me.CloseButton.Text = StringResolver.ResolveString(-1776958470)
-        Me.NavigationTree.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.UsersTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SecondaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.SecondaryExplorerBar.Height = 220
-        Me.DeviceTree.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.WorkoutsTree.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PrimaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.PrimaryExplorerBar.Height = 200
         Me.TertiaryExplorerBar.Dock = System.Windows.Forms.DockStyle.Fill
@@ -700,7 +700,7 @@ Partial Class MainForm
         Me.UnitCombo.Items.Add(2, "2")
         Me.UnitCombo.SelectedIndex = 0
         Me.SeriesCountEditor.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
-        Me.WriterSource.DataSource = Me.SelectedRecord.GetExercisesTable()
+        Me.ReportsSource.DataSource = Me.TrainerDataSet.GetExercisesTable()
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005050), StringResolver.ResolveString(-1777005050))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777005015), StringResolver.ResolveString(-1777005015))
         Me.UnitSelector.Items.Add(StringResolver.ResolveString(-1777004584), StringResolver.ResolveString(-1777004584))
@@ -723,7 +723,7 @@ Partial Class MainForm
         For i As Integer = 0 To 4
             Me.IconList.Images.Add(New System.Drawing.Bitmap(16, 16))
         Next
-        Me.DeviceTree.Nodes.Add(StringResolver.ResolveString(-1776958615), StringResolver.ResolveString(-1776958615))
+        Me.WorkoutsTree.Nodes.Add(StringResolver.ResolveString(-1776958615), StringResolver.ResolveString(-1776958615))
         '
         'MainTabs: one page per content key
         '
@@ -976,12 +976,12 @@ Partial Class MainForm
         Dim gUsers As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776969708), StringResolver.ResolveString(-1776969708))
         Me.ExplorerContainer.Height = 420
         gUsers.Container = Me.ExplorerContainer
-        Me.ExplorerContainer.Controls.Add(Me.NavigationTree)
+        Me.ExplorerContainer.Controls.Add(Me.UsersTree)
         Me.ExplorerContainer.Controls.Add(Me.SecondaryExplorerBar)
         Dim gWorkouts As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776958615), StringResolver.ResolveString(-1776958615))
         Me.ExplorerBarHost.Height = 400
         gWorkouts.Container = Me.ExplorerBarHost
-        Me.ExplorerBarHost.Controls.Add(Me.DeviceTree)
+        Me.ExplorerBarHost.Controls.Add(Me.WorkoutsTree)
         Me.ExplorerBarHost.Controls.Add(Me.PrimaryExplorerBar)
         Dim gRun As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = Me.NavigationBar.Groups.Add(StringResolver.ResolveString(-1776958470), StringResolver.ResolveString(-1776958470))
         Dim freeButton As New System.Windows.Forms.Button()
@@ -1099,23 +1099,23 @@ Partial Class MainForm
         AddHandler Me.SecondaryExplorerBar.ItemClick, AddressOf OnExplorerItemSelected
         AddHandler Me.TertiaryExplorerBar.ItemClick, AddressOf OnRecorderExplorerItemClick
         AddHandler Me.PrintDocument.PrintPage, AddressOf HandlePrintPage
-        AddHandler Me.NavigationTree.KeyDown, AddressOf HandleExplorerKeyDown
-        AddHandler Me.NavigationTree.MouseEnterElement, AddressOf EnableLevel2LabelEdit
-        AddHandler Me.NavigationTree.MouseDown, AddressOf HandleLevel2MouseDown
-        AddHandler Me.NavigationTree.AfterSelect, AddressOf ShowSelectedNodeDetails
-        AddHandler Me.NavigationTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
-        AddHandler Me.NavigationTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
-        AddHandler Me.NavigationTree.MouseDoubleClick, AddressOf HandleTreeSelection
-        AddHandler Me.NavigationTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
-        AddHandler Me.NavigationTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
-        AddHandler Me.DeviceTree.KeyDown, AddressOf HandleTreeKeyDown
-        AddHandler Me.DeviceTree.MouseEnterElement, AddressOf EnableLevel1LabelEdit
-        AddHandler Me.DeviceTree.MouseDown, AddressOf HandleLevel1MouseDown
-        AddHandler Me.DeviceTree.BeforeExpand, AddressOf HandleBeforeNodeExpand
-        AddHandler Me.DeviceTree.AfterSelect, AddressOf ShowWorkoutNodeDetails
-        AddHandler Me.DeviceTree.MouseDoubleClick, AddressOf OnTreeNodeClick
-        AddHandler Me.DeviceTree.AfterLabelEdit, AddressOf OnUserNodeEdited
-        AddHandler Me.DeviceTree.BeforeLabelEdit, AddressOf OnUserNodeBeforeEdit
+        AddHandler Me.UsersTree.KeyDown, AddressOf HandleExplorerKeyDown
+        AddHandler Me.UsersTree.MouseEnterElement, AddressOf EnableLevel2LabelEdit
+        AddHandler Me.UsersTree.MouseDown, AddressOf HandleLevel2MouseDown
+        AddHandler Me.UsersTree.AfterSelect, AddressOf ShowSelectedNodeDetails
+        AddHandler Me.UsersTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
+        AddHandler Me.UsersTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
+        AddHandler Me.UsersTree.MouseDoubleClick, AddressOf HandleTreeSelection
+        AddHandler Me.UsersTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
+        AddHandler Me.UsersTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
+        AddHandler Me.WorkoutsTree.KeyDown, AddressOf HandleTreeKeyDown
+        AddHandler Me.WorkoutsTree.MouseEnterElement, AddressOf EnableLevel1LabelEdit
+        AddHandler Me.WorkoutsTree.MouseDown, AddressOf HandleLevel1MouseDown
+        AddHandler Me.WorkoutsTree.BeforeExpand, AddressOf HandleBeforeNodeExpand
+        AddHandler Me.WorkoutsTree.AfterSelect, AddressOf ShowWorkoutNodeDetails
+        AddHandler Me.WorkoutsTree.MouseDoubleClick, AddressOf OnTreeNodeClick
+        AddHandler Me.WorkoutsTree.AfterLabelEdit, AddressOf OnUserNodeEdited
+        AddHandler Me.WorkoutsTree.BeforeLabelEdit, AddressOf OnUserNodeBeforeEdit
         AddHandler freeButton.Click, AddressOf SelectDefaultTab
         AddHandler programButton.Click, AddressOf OnFirstTabSelected
         AddHandler raceButton.Click, AddressOf OnSecondTabSelected

@@ -54,7 +54,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents SeriesFive As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesSix As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesSeven As Steema.TeeChart.Styles.Line
-    Friend WithEvents GetCursorTool1 As Steema.TeeChart.Tools.CursorTool
+    Friend WithEvents MainChartCursor As Steema.TeeChart.Tools.CursorTool
     Friend WithEvents SeriesEight As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesNine As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesTen As Steema.TeeChart.Styles.Line
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents SeriesTwelve As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesThirteen As Steema.TeeChart.Styles.Line
     Friend WithEvents SeriesFourteen As Steema.TeeChart.Styles.Line
-    Friend WithEvents GetCursorTool2 As Steema.TeeChart.Tools.CursorTool
+    Friend WithEvents SecondaryChartCursor As Steema.TeeChart.Tools.CursorTool
     Friend WithEvents ValueLabel As System.Windows.Forms.Label
     Friend WithEvents TimeLabel As System.Windows.Forms.Label
     Friend WithEvents EnableAlarmCheck As Infragistics.Win.UltraWinEditors.UltraCheckEditor
@@ -135,7 +135,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents DockLeft As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
     Friend WithEvents PrimaryExplorerBar As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
     Friend WithEvents SecondaryExplorerBar As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
-    Friend WithEvents DeviceTree As Infragistics.Win.UltraWinTree.UltraTree
+    Friend WithEvents WorkoutsTree As Infragistics.Win.UltraWinTree.UltraTree
     Friend WithEvents IconList As System.Windows.Forms.ImageList
     Friend WithEvents ToolbarsManager As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
     Friend WithEvents FilterGroup As System.Windows.Forms.GroupBox
@@ -149,7 +149,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents LegendContainer As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarContainerControl
     Friend WithEvents PreviewLabel As System.Windows.Forms.Label
     Friend WithEvents PreviewUnitLabel As System.Windows.Forms.Label
-    Friend WithEvents NavigationTree As Infragistics.Win.UltraWinTree.UltraTree
+    Friend WithEvents UsersTree As Infragistics.Win.UltraWinTree.UltraTree
     Friend WithEvents SettingsContainer As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarContainerControl
     Friend WithEvents ChannelContainer As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarContainerControl
     Friend WithEvents AlarmContainer As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarContainerControl
@@ -334,18 +334,18 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents ChannelLabel As System.Windows.Forms.Label
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents EntriesSource As System.Windows.Forms.BindingSource
-    Friend WithEvents SelectedRecord As PerformanceTrainerProDBDataSet
-    Friend WithEvents Session As RecordTableAdapter3
+    Friend WithEvents TrainerDataSet As PerformanceTrainerProDBDataSet
+    Friend WithEvents ResultsAdapter As RecordTableAdapter3
     Friend WithEvents SessionSource As System.Windows.Forms.BindingSource
-    Friend WithEvents Profile As RecordTableAdapter4
-    Friend WithEvents ProfileSource As System.Windows.Forms.BindingSource
-    Friend WithEvents Reader As ItemsTableAdapter
-    Friend WithEvents ReaderSource As System.Windows.Forms.BindingSource
-    Friend WithEvents Writer As RecordTableAdapter5
-    Friend WithEvents WriterSource As System.Windows.Forms.BindingSource
-    Friend WithEvents Device As RecordTableAdapter
-    Friend WithEvents DeviceSource As System.Windows.Forms.BindingSource
-    Friend WithEvents Config As OleDbTableAdapter
+    Friend WithEvents WorkoutsAdapter As RecordTableAdapter4
+    Friend WithEvents WorkoutsSource As System.Windows.Forms.BindingSource
+    Friend WithEvents UserWorkoutsAdapter As ItemsTableAdapter
+    Friend WithEvents UserWorkoutsSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ReportsAdapter As RecordTableAdapter5
+    Friend WithEvents ReportsSource As System.Windows.Forms.BindingSource
+    Friend WithEvents StagesAdapter As RecordTableAdapter
+    Friend WithEvents UsersSource As System.Windows.Forms.BindingSource
+    Friend WithEvents UsersAdapter As OleDbTableAdapter
     Friend WithEvents AutoStartCheck As System.Windows.Forms.CheckBox
     ''' <summary>
     ''' PollTimer and WatchdogTimer follow the same threading rules as RefreshTimer, and their
@@ -365,7 +365,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents HysteresisEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents AlertCheck As System.Windows.Forms.CheckBox
     Friend WithEvents ResultsSource As System.Windows.Forms.BindingSource
-    Friend WithEvents ResultsStore As RecordTableAdapter2
+    Friend WithEvents ReadingsAdapter As RecordTableAdapter2
     Friend WithEvents ResultsWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents ResultsLabel As System.Windows.Forms.Label
     Friend WithEvents ResizeCheck As System.Windows.Forms.CheckBox
@@ -628,10 +628,10 @@ Partial Public NotInheritable Class MainForm
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        AddHandler GetCursorTool1.Change, AddressOf OnChartCursorChanged
+        AddHandler MainChartCursor.Change, AddressOf OnChartCursorChanged
         ' Handlers attached with AddHandler are not moved when the field is reassigned, unlike
         ' Handles clauses. A new cursor tool instance needs its own AddHandler.
-        AddHandler GetCursorTool2.Change, AddressOf OnCursorChanged
+        AddHandler SecondaryChartCursor.Change, AddressOf OnCursorChanged
     End Sub
 #End Region
 
