@@ -109,8 +109,8 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LoadChartDataWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim dsDeleteCourses As New PerformanceTrainerProDBDataSet.DataResultsDataTable
-        Dim intCourseID As Integer
+        Dim readings As New PerformanceTrainerProDBDataSet.DataResultsDataTable
+        Dim resultId As Integer
 
         Try
             ' The chart belongs to the window's thread, so the worker hands the load to it.
@@ -120,26 +120,26 @@ Partial Public NotInheritable Class MainForm
             End If
             ' The worker argument is the ResultID. A value CInt cannot convert throws, and the
             ' exception is only logged.
-            intCourseID = CInt(e.Argument)
-            Call GetThresholdSource().FillByResultID(dsDeleteCourses, intCourseID)
+            resultId = CInt(e.Argument)
+            Call GetThresholdSource().FillByResultID(readings, resultId)
 
             ' The rows are read through DefaultView so they come in ReadingNumber order. The Rows
             ' collection itself stays in fill order, so any loop indexing into it directly would
             ' break that order.
-            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
+            readings.DefaultView.Sort = readings.DumbKeyColumn.ColumnName
             Dim row As PerformanceTrainerProDBDataSet.DataResultsRow
             ' With zero rows, the bounds 0 To -1 give empty arrays and the loop below does not
             ' run.
-            Dim speed(0 To dsDeleteCourses.Rows.Count - 1) As Single
-            Dim Time(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim Speed1(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim Pace(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim Mets(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim VertDist(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim Work(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim Elevation(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim HR(0 To dsDeleteCourses.Rows.Count - 1) As Double
-            Dim WorkPerHour(0 To dsDeleteCourses.Rows.Count - 1) As Double
+            Dim Times(0 To readings.Rows.Count - 1) As Single
+            Dim Speed(0 To readings.Rows.Count - 1) As Double
+            Dim Distance(0 To readings.Rows.Count - 1) As Double
+            Dim Pace(0 To readings.Rows.Count - 1) As Double
+            Dim Mets(0 To readings.Rows.Count - 1) As Double
+            Dim VertDist(0 To readings.Rows.Count - 1) As Double
+            Dim Work(0 To readings.Rows.Count - 1) As Double
+            Dim Elevation(0 To readings.Rows.Count - 1) As Double
+            Dim HR(0 To readings.Rows.Count - 1) As Double
+            Dim WorkPerHour(0 To readings.Rows.Count - 1) As Double
             ' Only series 0 is checked. The other six series are assumed to be empty whenever
             ' series 0 is empty, because every load fills all seven together.
             If GetChart().Series(0).Count <> 0 Then
@@ -153,17 +153,16 @@ Partial Public NotInheritable Class MainForm
             End If
 
             Dim intRowIndex As Integer
-            For intRowIndex = 0 To dsDeleteCourses.Rows.Count - 1
-                row = CType(dsDeleteCourses.DefaultView.Item(intRowIndex).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
+            For intRowIndex = 0 To readings.Rows.Count - 1
+                row = CType(readings.DefaultView.Item(intRowIndex).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
                 ' The X values are each reading's Time scaled by 0.01666 and narrowed to Single.
                 ' For example, a Time of 300 plots at about 4.998. All seven series share this
                 ' array, so they line up point for point.
-                speed(intRowIndex) = CType(row.Time * 0.01666, Single)
+                Times(intRowIndex) = CType(row.Time * 0.01666, Single)
                 ' Distance is rounded by passing it through gcstrDoubleFormat as text and then
                 ' converting it back to Double.
-                Speed1(intRowIndex) = Format(row.Distance, gcstrDoubleFormat).ToString
-                ' The array named Time holds each row's Speed value and is plotted on series 1.
-                Time(intRowIndex) = row.Speed
+                Distance(intRowIndex) = Format(row.Distance, gcstrDoubleFormat)
+                Speed(intRowIndex) = row.Speed
                 Elevation(intRowIndex) = row.Elevation
                 WorkPerHour(intRowIndex) = row.WorkPerHour
                 HR(intRowIndex) = row.HeartRate
@@ -176,13 +175,13 @@ Partial Public NotInheritable Class MainForm
             ' Any zoom left over from the previous result is reset before the new points are
             ' added.
             Call GetChart().Page.Chart.Zoom.Undo()
-            Call GetChart().Series(0).Add(speed, Speed1) ' Distance
-            Call GetChart().Series(1).Add(speed, Time) ' Speed
-            Call GetChart().Series(2).Add(speed, Elevation) 'Elevation
-            Call GetChart().Series(3).Add(speed, HR) 'HR
-            Call GetChart().Series(4).Add(speed, Pace) 'Pace
-            Call GetChart().Series(5).Add(speed, Mets) 'Mets
-            Call GetChart().Series(6).Add(speed, WorkPerHour) 'Work
+            Call GetChart().Series(0).Add(Times, Distance) ' Distance
+            Call GetChart().Series(1).Add(Times, Speed) ' Speed
+            Call GetChart().Series(2).Add(Times, Elevation) 'Elevation
+            Call GetChart().Series(3).Add(Times, HR) 'HR
+            Call GetChart().Series(4).Add(Times, Pace) 'Pace
+            Call GetChart().Series(5).Add(Times, Mets) 'Mets
+            Call GetChart().Series(6).Add(Times, WorkPerHour) 'Work
 
             ' When any elevation is below zero, the right axis floor drops to -6. Otherwise the
             ' floor is held at 0.
@@ -288,9 +287,9 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub ExportResultsWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim dsDeleteCourses As New PerformanceTrainerProDBDataSet.DataResultsDataTable
+        Dim readings As New PerformanceTrainerProDBDataSet.DataResultsDataTable
         Dim dtrowResults As PerformanceTrainerProDBDataSet.DataResultsRow
-        Dim intCourseID As Integer
+        Dim resultId As Integer
 
         Try
             ' An empty Result means the export succeeded. ShowExportError shows a message only
@@ -298,9 +297,9 @@ Partial Public NotInheritable Class MainForm
             e.Result = String.Empty
 
             ' Load the results data
-            intCourseID = CInt(e.Argument)
-            Call GetThresholdSource().FillByResultID(dsDeleteCourses, intCourseID)
-            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
+            resultId = CInt(e.Argument)
+            Call GetThresholdSource().FillByResultID(readings, resultId)
+            readings.DefaultView.Sort = readings.DumbKeyColumn.ColumnName
 
             ' Clear the data arrays
             _sampleTimes = Nothing
@@ -313,14 +312,14 @@ Partial Public NotInheritable Class MainForm
             _pace = Nothing
 
             ' Create new data arrays
-            ReDim _sampleTimes(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _distances(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _filteredY(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _elevations2(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _mets(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _resampledY(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _heartRate(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _pace(0 To dsDeleteCourses.Rows.Count - 1)
+            ReDim _sampleTimes(0 To readings.Rows.Count - 1)
+            ReDim _distances(0 To readings.Rows.Count - 1)
+            ReDim _filteredY(0 To readings.Rows.Count - 1)
+            ReDim _elevations2(0 To readings.Rows.Count - 1)
+            ReDim _mets(0 To readings.Rows.Count - 1)
+            ReDim _resampledY(0 To readings.Rows.Count - 1)
+            ReDim _heartRate(0 To readings.Rows.Count - 1)
+            ReDim _pace(0 To readings.Rows.Count - 1)
 
             ' Write the readings to the export file
             Dim objStreamWriter As System.IO.StreamWriter = Nothing
@@ -338,8 +337,8 @@ Partial Public NotInheritable Class MainForm
                 Dim inv As IFormatProvider = System.Globalization.CultureInfo.InvariantCulture
                 ' Each line must list the values in the same order as the header: Time, Distance,
                 ' Speed, METs, VertDist, Work, Elevation, Pace, WorkPerHour, HeartRate.
-                For intLoop = 0 To dsDeleteCourses.Rows.Count - 1
-                    dtrowResults = CType(dsDeleteCourses.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
+                For intLoop = 0 To readings.Rows.Count - 1
+                    dtrowResults = CType(readings.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
                     objStreamWriter.WriteLine((CType(dtrowResults.Time, Double)).ToString(inv) & "," & (CType(dtrowResults.Distance, Double).ToString(inv) & "," & CType(dtrowResults.Speed, Double).ToString(inv) & "," & _
                                                                   CType(dtrowResults.METs, Double).ToString(inv) & "," & CType(dtrowResults.VertDist, Double).ToString(inv) & "," & CType(dtrowResults.Work, Double).ToString(inv) & "," & CType(dtrowResults.Elevation, Double).ToString(inv) & "," & _
                                                                   CType(dtrowResults.Pace, Double).ToString(inv) & "," & CType(dtrowResults.WorkPerHour, Double).ToString(inv)) & "," & dtrowResults.HeartRate.ToString(inv))
@@ -375,15 +374,15 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PrepareChartArrays(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim intCourseID As Integer
-        Dim dsDeleteCourses As New PerformanceTrainerProDBDataSet.DataResultsDataTable
+        Dim resultId As Integer
+        Dim readings As New PerformanceTrainerProDBDataSet.DataResultsDataTable
         Dim dtrowResults As PerformanceTrainerProDBDataSet.DataResultsRow
 
         Try
             ' Load the results data
-            intCourseID = CInt(e.Argument)
-            Call GetThresholdSource().FillByResultID(dsDeleteCourses, intCourseID)
-            dsDeleteCourses.DefaultView.Sort = dsDeleteCourses.DumbKeyColumn.ColumnName
+            resultId = CInt(e.Argument)
+            Call GetThresholdSource().FillByResultID(readings, resultId)
+            readings.DefaultView.Sort = readings.DumbKeyColumn.ColumnName
 
             _sampleTimes = Nothing
             _distances = Nothing
@@ -394,18 +393,18 @@ Partial Public NotInheritable Class MainForm
             _mets = Nothing
             _resampledY = Nothing
 
-            ReDim _sampleTimes(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _distances(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _filteredY(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _elevations2(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _mets(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _resampledY(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _heartRate(0 To dsDeleteCourses.Rows.Count - 1)
-            ReDim _pace(0 To dsDeleteCourses.Rows.Count - 1)
+            ReDim _sampleTimes(0 To readings.Rows.Count - 1)
+            ReDim _distances(0 To readings.Rows.Count - 1)
+            ReDim _filteredY(0 To readings.Rows.Count - 1)
+            ReDim _elevations2(0 To readings.Rows.Count - 1)
+            ReDim _mets(0 To readings.Rows.Count - 1)
+            ReDim _resampledY(0 To readings.Rows.Count - 1)
+            ReDim _heartRate(0 To readings.Rows.Count - 1)
+            ReDim _pace(0 To readings.Rows.Count - 1)
 
             Dim intLoop As Integer
-            For intLoop = 0 To dsDeleteCourses.Rows.Count - 1
-                dtrowResults = CType(dsDeleteCourses.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
+            For intLoop = 0 To readings.Rows.Count - 1
+                dtrowResults = CType(readings.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
                 ' This uses the same Time scaling as the chart load, so these arrays match the
                 ' plotted X values.
                 _sampleTimes(intLoop) = CType(dtrowResults.Time * 0.01666, Single)
