@@ -123,18 +123,18 @@ Partial Public NotInheritable Class MainForm
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776978140), Me.GetOptionCheck7().Checked.ToString)
                 _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994783), Me.GetOptionCheck8().Checked.ToString)
 
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994431), (Me.GetThresholdEditor().Value).ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776977896), StringResolver.ResolveString(-1776994431), Me.GetThresholdEditor().Value.ToString)
 
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), (Me.GetSeriesCountEditor().Value).ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978742), Me.GetSeriesCountEditor().Value.ToString)
                 ' The editor's upper bound is stored alongside its value.
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), (Me.GetSeriesCountEditor().MaxValue).ToString)
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), (Me.GetPresetCombo().Value).ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978691), Me.GetSeriesCountEditor().MaxValue.ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978791), Me.GetPresetCombo().Value.ToString)
 
                 ' ToString follows the current culture. Under a comma-decimal culture, 0.1 is
                 ' stored as "0,1", so whatever reads these values back must parse them with the
                 ' same culture.
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), (Me.GetAddUpToEditor().Value).ToString)
-                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), (Me.GetComputerDelayEditor().Value).ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978804), Me.GetAddUpToEditor().Value.ToString)
+                _registry.CreateValue(clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, StringResolver.ResolveString(-1776976181), StringResolver.ResolveString(-1776978765), Me.GetComputerDelayEditor().Value.ToString)
 
                 ' This runs only after every value above has been written, because an exception
                 ' anywhere earlier jumps straight to the catch. Invalidate repaints the form after

@@ -147,7 +147,7 @@ Partial Public NotInheritable Class MainForm
                     SelectWorkoutNode(Me.UltraTree4)
                     ' The tab and its dock group are only revealed when that tab is not already
                     ' active.
-                    If Not If((Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Active), True, False) Then
+                    If Not Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Active Then
                         Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Visible = True
                         Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Selected = True
                         Me.UltraDockManager1.Groups(StringResolver.ResolveString(-1777000467)).Visible = True

@@ -47,8 +47,6 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub UpdateChartSeries(ByVal trgtChart As TChart)
 
-        Dim RndVar As New Random()
-
         ' Repainting is held off while points are added, then the chart is redrawn once at the
         ' end.
         trgtChart.AutoRepaint = False
@@ -339,9 +337,9 @@ Partial Public NotInheritable Class MainForm
                 ' Speed, METs, VertDist, Work, Elevation, Pace, WorkPerHour, HeartRate.
                 For intLoop = 0 To readings.Rows.Count - 1
                     dtrowResults = CType(readings.DefaultView.Item(intLoop).Row, PerformanceTrainerProDBDataSet.DataResultsRow)
-                    objStreamWriter.WriteLine((CType(dtrowResults.Time, Double)).ToString(inv) & "," & (CType(dtrowResults.Distance, Double).ToString(inv) & "," & CType(dtrowResults.Speed, Double).ToString(inv) & "," & _
-                                                                  CType(dtrowResults.METs, Double).ToString(inv) & "," & CType(dtrowResults.VertDist, Double).ToString(inv) & "," & CType(dtrowResults.Work, Double).ToString(inv) & "," & CType(dtrowResults.Elevation, Double).ToString(inv) & "," & _
-                                                                  CType(dtrowResults.Pace, Double).ToString(inv) & "," & CType(dtrowResults.WorkPerHour, Double).ToString(inv)) & "," & dtrowResults.HeartRate.ToString(inv))
+                    objStreamWriter.WriteLine(dtrowResults.Time.ToString(inv) & "," & dtrowResults.Distance.ToString(inv) & "," & dtrowResults.Speed.ToString(inv) & "," & _
+                                                                  dtrowResults.METs.ToString(inv) & "," & dtrowResults.VertDist.ToString(inv) & "," & dtrowResults.Work.ToString(inv) & "," & dtrowResults.Elevation.ToString(inv) & "," & _
+                                                                  dtrowResults.Pace.ToString(inv) & "," & dtrowResults.WorkPerHour.ToString(inv) & "," & dtrowResults.HeartRate.ToString(inv))
                 Next
                 objStreamWriter.Close()
             Catch ex As System.IO.IOException
