@@ -187,13 +187,13 @@ Partial Public NotInheritable Class MainForm
                 ' resolved prefixes followed by the parent's DataKey; any other parent does
                 ' nothing. Level-1 nodes are not handled here.
                 Case 2
-                    Dim Key0 As String = StringResolver.ResolveString(-1776976889) + activeNode.Parent.DataKey.ToString
-                    Dim Key1 As String = StringResolver.ResolveString(-1776976844) + activeNode.Parent.DataKey.ToString
+                    Dim historyKey As String = StringResolver.ResolveString(-1776976889) + activeNode.Parent.DataKey.ToString
+                    Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) + activeNode.Parent.DataKey.ToString
                     Dim parentKey As String = activeNode.Parent.Key
                     Select Case parentKey
-                        Case Key0
+                        Case historyKey
                             RunWorkoutAnalysis()
-                        Case Key1
+                        Case workoutsKey
                             PlotWorkoutChart(GetUserTree())
                     End Select
             End Select

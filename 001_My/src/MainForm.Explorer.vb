@@ -177,14 +177,14 @@ Partial Public NotInheritable Class MainForm
                         ' Level-2 nodes are routed by their parent's key, built as a fixed prefix
                         ' plus the parent's DataKey, so the parent key must follow that pattern to
                         ' match either case.
-                        Dim today As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Dim tomorrow As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
                         Select Case Me.UltraTree4.ActiveNode.Parent.Key
-                            Case today
+                            Case historyKey
                                 ' Delete is ignored while the label is being edited, so the key
                                 ' goes to the text editor instead.
                                 If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteSelectedNode()
-                            Case tomorrow
+                            Case workoutsKey
                                 If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteActiveTreeNode()
                         End Select
                 End Select
@@ -194,12 +194,12 @@ Partial Public NotInheritable Class MainForm
                     Case 0
                         If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else ExpandWorkoutTree()
                     Case 2
-                        Dim today As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Dim tomorrow As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
+                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
                         Select Case Me.UltraTree4.ActiveNode.Parent.Key
-                            Case today
+                            Case historyKey
                                 If Not Me.UltraTree4.ActiveNode.IsEditing Then RunWorkoutAnalysis()
-                            Case tomorrow
+                            Case workoutsKey
                                 If Not Me.UltraTree4.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UltraTree4)
                         End Select
                 End Select

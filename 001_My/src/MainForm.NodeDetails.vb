@@ -37,12 +37,12 @@ Partial Public NotInheritable Class MainForm
                         ' The lookup runs after the command states have been changed. If no users
                         ' row matches Node.DataKey, the commands are already updated but the
                         ' labels still show the previously selected node.
-                        Dim NodeInfoX As PerformanceTrainerProDBDataSet.UsersRow = CType(GetDatasetSource().GetUsersTable().Rows.Find(Node.DataKey), PerformanceTrainerProDBDataSet.UsersRow)
-                        If NodeInfoX Is Nothing Then Exit Sub
+                        Dim NodeInfo As PerformanceTrainerProDBDataSet.UsersRow = CType(GetDatasetSource().GetUsersTable().Rows.Find(Node.DataKey), PerformanceTrainerProDBDataSet.UsersRow)
+                        If NodeInfo Is Nothing Then Exit Sub
                         GetLiveStatusLabel().Text = String.Empty
                         GetSetsLabel().Text = String.Empty
                         GetLiveValueLabel().Text = StringResolver.ResolveString(-1776957202)
-                        GetNotesLabel().Text = NodeInfoX.OtherInfo
+                        GetNotesLabel().Text = NodeInfo.OtherInfo
                         GetRepsLabel().Text = StringResolver.ResolveString(-1776957930)
                         GetDataKeyLabel().Text = Node.Text
                         GetProgramTypeLabel().Text = String.Empty
@@ -113,11 +113,11 @@ Partial Public NotInheritable Class MainForm
                     GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997100)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
                     GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997084)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
                     GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997641)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.False
-                    Dim NodeInfoW As PerformanceTrainerProDBDataSet.UsersRow = CType(GetDatasetSource().GetUsersTable().Rows.Find(Node.DataKey), PerformanceTrainerProDBDataSet.UsersRow)
+                    Dim NodeInfo As PerformanceTrainerProDBDataSet.UsersRow = CType(GetDatasetSource().GetUsersTable().Rows.Find(Node.DataKey), PerformanceTrainerProDBDataSet.UsersRow)
                     GetLiveStatusLabel().Text = String.Empty
                     GetSetsLabel().Text = String.Empty
                     GetLiveValueLabel().Text = StringResolver.ResolveString(-1776957202)
-                    GetNotesLabel().Text = NodeInfoW.OtherInfo
+                    GetNotesLabel().Text = NodeInfo.OtherInfo
                     GetRepsLabel().Text = StringResolver.ResolveString(-1776957930)
                     GetDataKeyLabel().Text = Node.Parent.ToString
                     GetProgramTypeLabel().Text = Me.GetLastLoggedIn(CInt(Node.Parent.DataKey))
@@ -126,14 +126,14 @@ Partial Public NotInheritable Class MainForm
                 Case 2
                     ' Level 2 nodes are classified by their parent's Key, which is expected to be
                     ' a resolved prefix followed by the parent's DataKey. For example, a parent
-                    ' with DataKey 7 matches NodeNew only if its Key is that prefix followed by
+                    ' with DataKey 7 matches historyKey only if its Key is that prefix followed by
                     ' "7". A parent key matching neither prefix changes nothing.
-                    Dim NodeNew As String = StringResolver.ResolveString(-1776976889) & Node.Parent.DataKey.ToString
-                    Dim NodeEdit As String = StringResolver.ResolveString(-1776976844) & Node.Parent.DataKey.ToString
+                    Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Node.Parent.DataKey.ToString
+                    Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Node.Parent.DataKey.ToString
                     Select Case Node.Parent.Key
-                        ' New-program branch: enables and shows the first three group items, hides
+                        ' History branch: enables and shows the first three group items, hides
                         ' the remaining six, and swaps the toolbar tools to the matching set.
-                        Case NodeNew
+                        Case historyKey
                             GetToolbarsManager().SetContextMenuUltra(GetProgramTree(), StringResolver.ResolveString(-1776959126))
                             GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776959453)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
                             GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776959428)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
@@ -173,10 +173,10 @@ Partial Public NotInheritable Class MainForm
                             ' Level 2 details use a taller group, 260 against 220 for user nodes,
                             ' to fit the extra text shown for programs and workouts.
                             GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997788)).Settings.ContainerHeight = 260
-                        ' Edit branch: the mirror of the new-program branch. It enables and shows
+                        ' Workouts branch: the mirror of the history branch. It enables and shows
                         ' the last three group items and hides the rest. Only the item enabled
                         ' flags set here are changed; the others keep their previous state.
-                        Case NodeEdit
+                        Case workoutsKey
                             GetToolbarsManager().SetContextMenuUltra(GetProgramTree(), StringResolver.ResolveString(-1776959126))
                             GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997100)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
                             GetProgramExplorerBar().Groups(StringResolver.ResolveString(-1776997704)).Items(StringResolver.ResolveString(-1776997084)).Settings.Enabled = Infragistics.Win.DefaultableBoolean.True
