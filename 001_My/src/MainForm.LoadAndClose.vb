@@ -29,7 +29,6 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ProcessKeyDown(ByVal e As Keys)
 
-        Dim keyConverter As New KeysConverter
         Select Case e
             Case Keys.F5
                 ' The export only runs when the matching tab is active.

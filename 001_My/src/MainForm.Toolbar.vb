@@ -172,13 +172,13 @@ Partial Public NotInheritable Class MainForm
     ''' leads to editing the admin tree's active node. A missing active node throws, and the error
     ''' is logged.
     ''' </summary>
-    Public Sub BeginEditActiveNode(ByVal e As Infragistics.Win.UltraWinTree.UltraTree)
+    Public Sub BeginEditActiveNode(ByVal tree As Infragistics.Win.UltraWinTree.UltraTree)
         Try
-            If e Is Nothing Then
+            If tree Is Nothing Then
                 Exit Sub
             End If
 
-            If e Is GetTreeConfiguration() Then
+            If tree Is GetTreeConfiguration() Then
                 GetTreeConfiguration.ActiveNode.BeginEdit()
             Else
                 GetTreeAdmin.ActiveNode.BeginEdit()
