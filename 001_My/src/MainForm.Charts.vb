@@ -6,9 +6,6 @@ Partial Public NotInheritable Class MainForm
 
 #Region ":: Data Members"
 
-    '  **********************Charts members*********************************
-
-
 #End Region
 
 #Region ":: Methods"
@@ -577,8 +574,6 @@ Partial Public NotInheritable Class MainForm
 #End Region
 
 #Region ":: DLL Imports"
-
-    '" to remove the form close button
 
 #End Region
 

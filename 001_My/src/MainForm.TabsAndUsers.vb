@@ -195,7 +195,7 @@ Partial Public NotInheritable Class MainForm
 
     'end outlook style tabs
 
-#Region "observations"
+#Region "Field check boxes"
 
     Private Sub UpdatePanelVisibility()
         Try
@@ -292,10 +292,6 @@ Partial Public NotInheritable Class MainForm
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try
-
-    End Sub
-
-    Private Sub OnPlaceholderEvent(sender As Object, e As EventArgs)
 
     End Sub
 

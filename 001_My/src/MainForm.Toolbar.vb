@@ -337,7 +337,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 #End Region
-#Region "Print Test"
+#Region "Printing"
     Private Sub HandlePrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Try
             ' The image is drawn unscaled, offset by the printer's hard margins. If no capture
