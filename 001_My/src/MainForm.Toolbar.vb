@@ -172,13 +172,13 @@ Partial Public NotInheritable Class MainForm
     ''' leads to editing the admin tree's active node. A missing active node throws, and the error
     ''' is logged.
     ''' </summary>
-    Public Sub BeginEditActiveNode(ByVal e As Infragistics.Win.UltraWinTree.UltraTree)
+    Public Sub BeginEditActiveNode(ByVal tree As Infragistics.Win.UltraWinTree.UltraTree)
         Try
-            If e Is Nothing Then
+            If tree Is Nothing Then
                 Exit Sub
             End If
 
-            If e Is GetTreeConfiguration() Then
+            If tree Is GetTreeConfiguration() Then
                 GetTreeConfiguration.ActiveNode.BeginEdit()
             Else
                 GetTreeAdmin.ActiveNode.BeginEdit()
@@ -337,7 +337,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 #End Region
-#Region "Print Test"
+#Region "Printing"
     Private Sub HandlePrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Try
             ' The image is drawn unscaled, offset by the printer's hard margins. If no capture
