@@ -1,8 +1,8 @@
 Public NotInheritable Class UserEditForm
     Inherits Form
 
-    Dim us, ui, up As String
-    Dim user As Integer = 0
+    Dim originalNodeText, originalFirstName, originalLastName As String
+    Dim editedUsersId As Integer = 0
     Dim hasChanges As Boolean = False
     Dim checker As Boolean = False
     Dim isBusy As Boolean = False
@@ -16,16 +16,16 @@ Public NotInheritable Class UserEditForm
         InitializeComponent()
     End Sub
 
-    'blnExclusive is set to true when this dialog is loaded and
+    'MainForm.InputLocked is set to true when this dialog is loaded and
     'set to false when this dialog is closed
     Private Sub UserEditForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         If MainForm.EditRequested Then
             'Show original value if form is closed without updating
-            If us <> MainForm.GetTreeAdmin().ActiveNode.Text Then MainForm.ShowSelectedNodeDetails(Nothing, Nothing)
+            If originalNodeText <> MainForm.GetTreeAdmin().ActiveNode.Text Then MainForm.ShowSelectedNodeDetails(Nothing, Nothing)
         End If
 
         MainForm.EditRequested = False
-        user = 0
+        editedUsersId = 0
         MainForm.InputLocked = False
     End Sub
 
@@ -42,11 +42,11 @@ Public NotInheritable Class UserEditForm
 
 
         If MainForm.EditRequested Then
-            us = MainForm.GetTreeAdmin().ActiveNode.Text
-            DisplayEmpInfo()
+            originalNodeText = MainForm.GetTreeAdmin().ActiveNode.Text
+            ShowUserDetails()
 
-            ui = FirstNameEditor.Text
-            up = LastNameEditor.Text
+            originalFirstName = FirstNameEditor.Text
+            originalLastName = LastNameEditor.Text
 
         End If
     End Sub
@@ -59,13 +59,13 @@ Public NotInheritable Class UserEditForm
     End Sub
 
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
-        ToOptions()
+        SaveUser()
     End Sub
 
     Private Sub SecondSaveButton_Click(sender As Object, e As EventArgs) Handles SecondSaveButton.Click
-        ToOptions()
+        SaveUser()
     End Sub
-    Private Sub ToOptions()
+    Private Sub SaveUser()
         If MainForm.EditRequested Then
             UpdateUser()
         Else
@@ -76,7 +76,7 @@ Public NotInheritable Class UserEditForm
     Private Sub UpdateUser()
 
         Try
-            Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
+            Dim nameView As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
 
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
 
@@ -85,8 +85,8 @@ Public NotInheritable Class UserEditForm
             End If
 
 
-            If (ui <> FirstNameEditor.Text) Or (up <> LastNameEditor.Text) Then
-                If (dv.FindRows(New Object() {LastNameEditor.Value, FirstNameEditor.Value}).Length <> Nothing) Then
+            If (originalFirstName <> FirstNameEditor.Text) Or (originalLastName <> LastNameEditor.Text) Then
+                If (nameView.FindRows(New Object() {LastNameEditor.Value, FirstNameEditor.Value}).Length <> Nothing) Then
                     MsgBox("User Full Name Already Exist.  Please use another Full Name.")
                     Return
                 End If
@@ -95,7 +95,7 @@ Public NotInheritable Class UserEditForm
             Dim row As PerformanceTrainerProDBDataSet.UsersRow
 
             row = DirectCast(MainForm.GetDatasetSource().GetUsersTable().Rows.Find(MainForm.SelectedDataKey), PerformanceTrainerProDBDataSet.UsersRow)
-            row.UsersID = user
+            row.UsersID = editedUsersId
             row.IdentificationNumber = CStr(IdentificationNumberEditor.Value)
             row.LastName = LastNameEditor.Text
             row.FirstName = FirstNameEditor.Text
@@ -151,10 +151,10 @@ Public NotInheritable Class UserEditForm
     Private Sub AddUser()
 
         Dim row As PerformanceTrainerProDBDataSet.UsersRow
-        Dim dv As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
+        Dim nameView As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969683) & "," & StringResolver.ResolveString(-1776969254), DataViewRowState.CurrentRows)
 
 
-        Dim check_id As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969728), DataViewRowState.CurrentRows)
+        Dim idView As New DataView(MainForm.GetDatasetSource().GetUsersTable(), String.Empty, StringResolver.ResolveString(-1776969728), DataViewRowState.CurrentRows)
 
         Try
             If (FirstNameEditor.Text = [String].Empty) Or (LastNameEditor.Text = [String].Empty) Then
@@ -163,12 +163,12 @@ Public NotInheritable Class UserEditForm
                 Return
             End If
 
-            If (dv.FindRows(New Object() {LastNameEditor.Value, FirstNameEditor.Value}).Length <> Nothing) Then
+            If (nameView.FindRows(New Object() {LastNameEditor.Value, FirstNameEditor.Value}).Length <> Nothing) Then
                 MsgBox("Employee Name Already Exist.  Please use another Name.")
                 Return
             Else
                 If IdentificationNumberEditor.Value <> String.Empty Then
-                    If (check_id.FindRows(New Object() {IdentificationNumberEditor.Value}).Length <> Nothing) Then
+                    If (idView.FindRows(New Object() {IdentificationNumberEditor.Value}).Length <> Nothing) Then
                         MsgBox("Employee ID Already Exist.  Please use another ID.")
                         Return
                     End If
@@ -218,10 +218,10 @@ Public NotInheritable Class UserEditForm
         End Try
     End Sub
 
-    Private Sub DisplayEmpInfo()
+    Private Sub ShowUserDetails()
         Try
             Dim row As PerformanceTrainerProDBDataSet.UsersRow = DirectCast(MainForm.GetDatasetSource().GetUsersTable().Rows.Find(MainForm.SelectedDataKey), PerformanceTrainerProDBDataSet.UsersRow)
-            user = row.UsersID
+            editedUsersId = row.UsersID
             IdentificationNumberEditor.Text = row.IdentificationNumber
             LastNameEditor.Text = row.LastName
             FirstNameEditor.Text = row.FirstName
