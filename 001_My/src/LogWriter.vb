@@ -18,13 +18,13 @@ Public Class LogWriter
         fs.Close()
 
     End Sub
-    Public Sub WriteLogEntry(ByVal e As String, ByVal code As String, ByVal user As String)
+    Public Sub WriteLogEntry(ByVal errorText As String, ByVal details As String, ByVal user As String)
         ' Each call appends a five-line entry ending with a blank line, so entries stay separated.
         Dim fs As New IO.FileStream(Application.StartupPath & "\v6\logs\btc.log", IO.FileMode.Append, IO.FileAccess.Write)
         Dim r As New IO.StreamWriter(fs)
         r.Write("User - " & user & vbCrLf)
-        r.Write("Error code - " & e & vbCrLf)
-        r.Write("Message - " & code & vbCrLf)
+        r.Write("Error code - " & errorText & vbCrLf)
+        r.Write("Message - " & details & vbCrLf)
         r.Write("Date - " & DateTime.Now.ToString() & vbCrLf)
         r.Write(vbCrLf)
         r.Close()

@@ -3,7 +3,7 @@ Public Class NodePickerForm
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
         ' Read once, so every checked record attaches under the same node.
-        Dim tNode As Integer = MainForm.GetTreeConfiguration().ActiveNode.DataKey
+        Dim workoutId As Integer = MainForm.GetTreeConfiguration().ActiveNode.DataKey
 
         For i = 0 To PagesGrid.Rows.Count - 1
             ' Checked cells hold "1", the column's TrueValue (Mono's grid stores True instead);
@@ -11,7 +11,7 @@ Public Class NodePickerForm
             If CBool(PagesGrid.Rows(i).Cells("Select").Value) Then
                 ' The key passed on comes from the hidden LongDescription column and must convert
                 ' to Integer.
-                MainForm.AssignUserToWorkout(CInt(PagesGrid.Rows(i).Cells("LongDescription").Value), tNode)
+                MainForm.AssignUserToWorkout(CInt(PagesGrid.Rows(i).Cells("LongDescription").Value), workoutId)
             End If
         Next
 

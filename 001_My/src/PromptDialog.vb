@@ -1,5 +1,5 @@
 Public Class PromptDialog
-    Private ObjRegistry As New NGSRegistry.clsNGSRegistry
+    Private registry As New NGSRegistry.clsNGSRegistry
 
     Friend Function GetNameEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
         Return txtEmail
@@ -26,9 +26,9 @@ Public Class PromptDialog
     Private Sub frmError_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         'Save more shown?
         If cmdShowMore.Tag = 1 Then
-            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 1)
+            registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 1)
         Else
-            ObjRegistry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
+            registry.CreateValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0)
         End If
     End Sub
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -37,7 +37,7 @@ Public Class PromptDialog
         My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
 
         'Query saved more
-        cmdShowMore.Tag = Val(ObjRegistry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0))
+        cmdShowMore.Tag = Val(registry.QueryValue(NGSRegistry.clsNGSRegistry.ERegistryPossibleRoots.HKEY_CURRENT_USER, PROGRAM_REGISTRY_ROOT, "ExpandMore", 0))
 
         'Clear values
         txtError.Text = String.Empty
@@ -57,11 +57,11 @@ Public Class PromptDialog
     End Sub
 #End Region
 #Region "E-Mail"
-    Private Sub txtError_AfterEnterEditMode(sender As Object, e As EventArgs) Handles txtEmail.AfterEnterEditMode
+    Private Sub txtEmail_AfterEnterEditMode(sender As Object, e As EventArgs) Handles txtEmail.AfterEnterEditMode
         'Select all the text so we can easily modify it
         txtEmail.SelectAll()
     End Sub
-    Private Sub txtError_Enter(sender As Object, e As EventArgs) Handles txtEmail.Enter
+    Private Sub txtEmail_Enter(sender As Object, e As EventArgs) Handles txtEmail.Enter
         'Select all the text so we can easily modify it
         txtEmail.SelectAll()
     End Sub
@@ -81,7 +81,7 @@ Public Class PromptDialog
             Me.Close()
         End If
     End Sub
-    Private Sub btnShowMore_Click(sender As Object, e As EventArgs) Handles cmdShowMore.Click
+    Private Sub cmdShowMore_Click(sender As Object, e As EventArgs) Handles cmdShowMore.Click
         'Toggle more shown
         If cmdShowMore.Tag = 1 Then
             ' Height and image must change with the Tag, since Load and Deactivate read only the
