@@ -8,7 +8,7 @@ Namespace My
             Me.IsSingleInstance = True
             Me.EnableVisualStyles = True
             Me.SaveMySettingsOnExit = True
-            ' The application ends when frmMain_DR closes, even if other forms are still open.
+            ' The application ends when MainForm closes, even if other forms are still open.
             Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
         End Sub
 
