@@ -38,7 +38,7 @@ Partial Public NotInheritable Class AboutDialog
     End Sub
     Public Sub PlayAndOpenLink()
         Dim player As SoundPlayer = New SoundPlayer With {
-            .Stream = AppResources.GetStreamResource4()
+            .Stream = AppResources.GetLinkClickSound()
         }
         player.LoadAsync()
         player.Play()

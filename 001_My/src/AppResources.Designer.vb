@@ -59,28 +59,28 @@ Friend Module AppResources
     '''<summary>
     '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream.
     '''</summary>
-    Friend Function GetStreamResource2() As System.IO.UnmanagedMemoryStream
+    Friend Function GetGoBeepSound() As System.IO.UnmanagedMemoryStream
         Return GetResourceManager().GetStream(StringResolver.ResolveString(-1776959636), resourceCulture)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream.
     '''</summary>
-    Friend Function GetStreamResource3() As System.IO.UnmanagedMemoryStream
+    Friend Function GetCountdownBeepSound() As System.IO.UnmanagedMemoryStream
         Return GetResourceManager().GetStream(StringResolver.ResolveString(-1776959717), resourceCulture)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmapResource3() As System.Drawing.Bitmap
+    Friend Function GetBannerImage() As System.Drawing.Bitmap
         Return CType(GetResourceManager().GetObject(StringResolver.ResolveString(-1776959722), resourceCulture), System.Drawing.Bitmap)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream.
     '''</summary>
-    Friend Function GetStreamResource4() As System.IO.UnmanagedMemoryStream
+    Friend Function GetLinkClickSound() As System.IO.UnmanagedMemoryStream
         Return GetResourceManager().GetStream(StringResolver.ResolveString(-1776959690), resourceCulture)
     End Function
 
@@ -94,7 +94,7 @@ Friend Module AppResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmapResource5() As System.Drawing.Bitmap
+    Friend Function GetExpandImage() As System.Drawing.Bitmap
         Return CType(GetResourceManager().GetObject(StringResolver.ResolveString(-1776960309), resourceCulture), System.Drawing.Bitmap)
     End Function
 
@@ -129,14 +129,14 @@ Friend Module AppResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmapResource9() As System.Drawing.Bitmap
+    Friend Function GetCollapseImage() As System.Drawing.Bitmap
         Return CType(GetResourceManager().GetObject(StringResolver.ResolveString(-1776960323), resourceCulture), System.Drawing.Bitmap)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmapResource10() As System.Drawing.Bitmap
+    Friend Function GetTaskIconImage() As System.Drawing.Bitmap
         Return CType(GetResourceManager().GetObject(StringResolver.ResolveString(-1776960341), resourceCulture), System.Drawing.Bitmap)
     End Function
 End Module

@@ -9,11 +9,11 @@ Public Class CountdownForm
             lblCountDown.Text = "Go!"
             ' Repaints Go! before the blocking play below holds the UI thread.
             Application.DoEvents()
-            My.Computer.Audio.Play(AppResources.GetStreamResource2(), AudioPlayMode.WaitToComplete)
+            My.Computer.Audio.Play(AppResources.GetGoBeepSound(), AudioPlayMode.WaitToComplete)
             Me.Close()
         Else
             lblCountDown.Text -= 1
-            My.Computer.Audio.Play(AppResources.GetStreamResource3(), AudioPlayMode.Background)
+            My.Computer.Audio.Play(AppResources.GetCountdownBeepSound(), AudioPlayMode.Background)
         End If
     End Sub
 #End Region
@@ -21,7 +21,7 @@ Public Class CountdownForm
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
         lblCountDown.Text = 5
         ' Blocks until this beep ends, so the form shows and ticks start only after.
-        My.Computer.Audio.Play(AppResources.GetStreamResource3(), AudioPlayMode.WaitToComplete)
+        My.Computer.Audio.Play(AppResources.GetCountdownBeepSound(), AudioPlayMode.WaitToComplete)
         tmrCountdown.Start()
     End Sub
 #End Region

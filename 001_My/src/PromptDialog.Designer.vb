@@ -128,7 +128,7 @@ Partial Class PromptDialog
         '
         'cmdShowMore
         '
-        Me.cmdShowMore.Image = AppResources.GetBitmapResource5()
+        Me.cmdShowMore.Image = AppResources.GetExpandImage()
         Me.cmdShowMore.Location = New System.Drawing.Point(90, 65)
         Me.cmdShowMore.Name = "cmdShowMore"
         Me.cmdShowMore.Size = New System.Drawing.Size(22, 23)

@@ -47,10 +47,10 @@ Public Class PromptDialog
             ' 354 shows the whole layout; 132 ends just below the buttons, which reach y 88,
             ' hiding the lower section.
             Me.Height = 354
-            cmdShowMore.Image = AppResources.GetBitmapResource9()
+            cmdShowMore.Image = AppResources.GetCollapseImage()
         Else
             Me.Height = 132
-            cmdShowMore.Image = AppResources.GetBitmapResource5()
+            cmdShowMore.Image = AppResources.GetExpandImage()
         End If
 
 
@@ -88,11 +88,11 @@ Public Class PromptDialog
             ' Tag.
             cmdShowMore.Tag = 0
             Me.Height = 132
-            cmdShowMore.Image = AppResources.GetBitmapResource5()
+            cmdShowMore.Image = AppResources.GetExpandImage()
         Else
             cmdShowMore.Tag = 1
             Me.Height = 354
-            cmdShowMore.Image = AppResources.GetBitmapResource9()
+            cmdShowMore.Image = AppResources.GetCollapseImage()
         End If
     End Sub
 #End Region

@@ -41,7 +41,7 @@ Partial Class SplashForm
         '
         'TaskIcon
         '
-        Me.TaskIcon.Image = CType(AppResources.GetBitmapResource10(), System.Drawing.Image)
+        Me.TaskIcon.Image = AppResources.GetTaskIconImage()
         Me.TaskIcon.Location = New System.Drawing.Point(40, 53)
         Me.TaskIcon.Name = "PictureBox3"
         Me.TaskIcon.Size = New System.Drawing.Size(32, 32)
@@ -51,7 +51,7 @@ Partial Class SplashForm
         'BottomBanner
         '
         Me.BottomBanner.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.BottomBanner.Image = CType(AppResources.GetBitmapResource3(), System.Drawing.Image)
+        Me.BottomBanner.Image = AppResources.GetBannerImage()
         Me.BottomBanner.Location = New System.Drawing.Point(0, 188)
         Me.BottomBanner.Name = "PictureBox4"
         Me.BottomBanner.Size = New System.Drawing.Size(349, 40)
@@ -62,7 +62,7 @@ Partial Class SplashForm
         'TopBanner
         '
         Me.TopBanner.Dock = System.Windows.Forms.DockStyle.Top
-        Me.TopBanner.Image = CType(AppResources.GetBitmapResource3(), System.Drawing.Image)
+        Me.TopBanner.Image = AppResources.GetBannerImage()
         Me.TopBanner.Location = New System.Drawing.Point(0, 0)
         Me.TopBanner.Name = "PictureBox2"
         Me.TopBanner.Size = New System.Drawing.Size(349, 40)
