@@ -36,7 +36,7 @@ Partial Class AboutDialog
         Me.CompanyLabel = New System.Windows.Forms.Label()
         Me.OkButton = New System.Windows.Forms.Button()
         Me.DescriptionBox = New System.Windows.Forms.TextBox()
-        Me.CloseLink = New System.Windows.Forms.LinkLabel()
+        Me.WebsiteLink = New System.Windows.Forms.LinkLabel()
         Me.MainLayout.SuspendLayout()
         CType(Me.LogoPicture, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -53,7 +53,7 @@ Partial Class AboutDialog
         Me.MainLayout.Controls.Add(Me.CompanyLabel, 1, 3)
         Me.MainLayout.Controls.Add(Me.OkButton, 1, 7)
         Me.MainLayout.Controls.Add(Me.DescriptionBox, 1, 5)
-        Me.MainLayout.Controls.Add(Me.CloseLink, 1, 4)
+        Me.MainLayout.Controls.Add(Me.WebsiteLink, 1, 4)
         Me.MainLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MainLayout.Location = New System.Drawing.Point(9, 9)
         Me.MainLayout.Name = "tableLayoutPanel"
@@ -156,16 +156,16 @@ Partial Class AboutDialog
         '
         'LinkLabel1
         '
-        Me.CloseLink.AutoSize = True
-        Me.CloseLink.BackColor = System.Drawing.Color.Transparent
-        Me.CloseLink.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.CloseLink.Location = New System.Drawing.Point(133, 92)
-        Me.CloseLink.Name = "LinkLabel1"
-        Me.CloseLink.Padding = New System.Windows.Forms.Padding(3, 0, 0, 0)
-        Me.CloseLink.Size = New System.Drawing.Size(260, 23)
-        Me.CloseLink.TabIndex = 82
-        Me.CloseLink.TabStop = True
-        Me.CloseLink.Text = "www.productsite.example "
+        Me.WebsiteLink.AutoSize = True
+        Me.WebsiteLink.BackColor = System.Drawing.Color.Transparent
+        Me.WebsiteLink.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.WebsiteLink.Location = New System.Drawing.Point(133, 92)
+        Me.WebsiteLink.Name = "LinkLabel1"
+        Me.WebsiteLink.Padding = New System.Windows.Forms.Padding(3, 0, 0, 0)
+        Me.WebsiteLink.Size = New System.Drawing.Size(260, 23)
+        Me.WebsiteLink.TabIndex = 82
+        Me.WebsiteLink.TabStop = True
+        Me.WebsiteLink.Text = "www.productsite.example "
         '
         'AboutBox
         '
@@ -193,6 +193,6 @@ Partial Class AboutDialog
     Friend WithEvents VersionLabel As System.Windows.Forms.Label
     Friend WithEvents CompanyLabel As System.Windows.Forms.Label
     Friend WithEvents CopyrightLabel As System.Windows.Forms.Label
-    Friend WithEvents CloseLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents WebsiteLink As System.Windows.Forms.LinkLabel
 
 End Class

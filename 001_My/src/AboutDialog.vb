@@ -27,7 +27,7 @@ Partial Public NotInheritable Class AboutDialog
     End Sub
 
     ' Open the corresponding URL when a user clicks on the link
-    Private Sub CloseLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles CloseLink.LinkClicked
+    Private Sub CloseLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles WebsiteLink.LinkClicked
         Try
             PlayAndOpenLink()
         Catch ' An error occurred (the User is displayed a message)
@@ -44,7 +44,7 @@ Partial Public NotInheritable Class AboutDialog
         player.Play()
         player.Stream.Dispose()
         player.Dispose()
-        CloseLink.LinkVisited = True
+        WebsiteLink.LinkVisited = True
         Process.Start(StringResolver.ResolveString(-1776955399))
 
     End Sub
