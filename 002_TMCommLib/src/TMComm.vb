@@ -50,12 +50,12 @@ Public Class TMComm
         System.Threading.Thread.Sleep(120)
         ' A creep nudge is 0xA7 followed by four digits; the first digit is 0 for forward or 3 for
         ' reverse. No reply is read, so this cannot report failure.
-        serialComm.Output = Trim(Chr(&HA7)) + Trim("0") + Trim("0") + Trim("0") + Trim("1")
+        serialComm.Output = Chr(&HA7) + "0001"
     End Sub
 
     Public Sub SendReverseCreepAdj()
         System.Threading.Thread.Sleep(120)
-        serialComm.Output = Trim(Chr(&HA7)) + Trim("3") + Trim("0") + Trim("0") + Trim("1")
+        serialComm.Output = Chr(&HA7) + "3001"
     End Sub
 
     ''' <summary>
@@ -190,11 +190,11 @@ Public Class TMComm
             If Speed < 1 And Speed >= 0 Then
                 ' Direction is appended as decimal text, so 0 adds "0" and 3 adds "3"; CByte
                 ' throws for values outside 0 to 255.
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & "00" & CStr(Speed * 10)
             ElseIf Speed >= 1 And Speed < 10 Then
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & "0" & CStr(Speed * 10)
             ElseIf Speed >= 10 Then
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & CStr(Speed * 10)
             End If
 
             System.Threading.Thread.Sleep(120)
@@ -239,11 +239,11 @@ Public Class TMComm
             serialComm.InBufferCount = 0
             serialComm.OutBufferCount = 0
             If Speed < 1 And Speed >= 0 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & "00" & CStr(Speed * 10)
             ElseIf Speed >= 1 And Speed < 10 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & "0" & CStr(Speed * 10)
             ElseIf Speed >= 10 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & CStr(Speed * 10)
             End If
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -292,11 +292,11 @@ Public Class TMComm
             serialComm.InBufferCount = 0
             serialComm.OutBufferCount = 0
             If Incline < 1 And Incline >= 0 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & "00" & CStr(Incline * 10)
             ElseIf Incline >= 1 And Incline < 10 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & Trim("0") + LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & "0" & CStr(Incline * 10)
             ElseIf Incline >= 10 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & CStr(Incline * 10)
             End If
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -626,17 +626,17 @@ Public Class TMComm
                 ' Several ranges send identical digits in this step; the pair sent in the second
                 ' step differs among more of them.
                 Case "0 - 5.0"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "0 - 10"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "2 - 7"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "2 - 12"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("3") + Trim("3")
+                    serialComm.Output = Chr(&HAB) + "33"
                 Case "4 - 9"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("3") + Trim("3")
+                    serialComm.Output = Chr(&HAB) + "33"
                 Case "ELEVATION_RANGE_6"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
             End Select
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -667,17 +667,17 @@ Public Class TMComm
                 serialComm.OutBufferCount = 0
                 Select Case dblElevationRange
                     Case "0 - 5.0"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("1") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "13"
                     Case "0 - 10"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "23"
                     Case "2 - 7"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("3") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "33"
                     Case "2 - 12"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("2")
+                        serialComm.Output = Chr(&HA6) + "22"
                     Case "4 - 9"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("3") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "33"
                     Case "ELEVATION_RANGE_6"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "23"
                 End Select
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
