@@ -65,7 +65,7 @@ Public Class TMComm
         Dim byteCommand As Integer
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As New Integer
+        Dim byteArrData As Integer
         Dim results As String
 
 
@@ -89,7 +89,7 @@ Public Class TMComm
 
         ' Each try waits 120 ms, so with no reply this gives up after about 1.2 s and returns
         ' False.
-        Do Until CInt(byteArrData) = byteCommand Or k >= 10
+        Do Until byteArrData = byteCommand Or k >= 10
             'Clear out and Buffer  
             serialComm.InBufferCount = 0
             ' Both buffers are emptied before each try so that a stale reply from an earlier
@@ -131,7 +131,7 @@ Public Class TMComm
     Public Function StopTM() As Boolean
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As New Integer
+        Dim byteArrData As Integer
         Dim results As String
 
         If serialComm.PortOpen = False Then
@@ -173,7 +173,7 @@ Public Class TMComm
         Speed = Format(Speed, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -229,7 +229,7 @@ Public Class TMComm
         Speed = Format(Speed, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -274,7 +274,7 @@ Public Class TMComm
         Incline = Format(Incline, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -325,7 +325,7 @@ Public Class TMComm
     Public Function SetOpenLoopIncline(ByVal Command As Integer) As Boolean
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
