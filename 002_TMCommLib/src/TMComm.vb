@@ -936,7 +936,6 @@ Public Class TMComm
                 If i Then
                     Exit For
                 End If
-                i = False
             Next
             If i Then
                 AutoSetCommPort = s1
@@ -946,8 +945,7 @@ Public Class TMComm
             End If
             System.Windows.Forms.Cursor.Current = TempCursor
         Catch
-
-            AutoSetCommPort = -1
+            ' An error gives the text "False", not "-1".
             isConnected = False
             AutoSetCommPort = False
         End Try
