@@ -923,22 +923,22 @@ Public Class TMComm
     ''' Probes each serial port in turn and shows a wait cursor meanwhile.
     ''' </summary>
     Public Function AutoSetCommPort() As String
-        Dim i As Boolean = False
-        Dim s1 As String = String.Empty
+        Dim found As Boolean = False
+        Dim portName As String = String.Empty
         Dim TempCursor As System.Windows.Forms.Cursor
         TempCursor = System.Windows.Forms.Cursor.Current
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Try
-            ' s1 is declared outside the loop, so after Exit For it still holds the name of the
+            ' portName is declared outside the loop, so after Exit For it still holds the name of the
             ' port that answered.
-            For Each s1 In My.Computer.Ports.SerialPortNames
-                i = SerialConnect(s1)
-                If i Then
+            For Each portName In My.Computer.Ports.SerialPortNames
+                found = SerialConnect(portName)
+                If found Then
                     Exit For
                 End If
             Next
-            If i Then
-                AutoSetCommPort = s1
+            If found Then
+                AutoSetCommPort = portName
             Else
                 ' Assigning -1 to the String result gives "-1" when no port answered.
                 AutoSetCommPort = -1
@@ -969,13 +969,13 @@ Public Class TMComm
         End Try
     End Function
 
-    Private Function SerialConnect(ByVal s1 As String) As Boolean
+    Private Function SerialConnect(ByVal portName As String) As Boolean
         Try
             ' Any port opened earlier is closed first, so each candidate is probed on its own.
             If isConnected = True Then
                 CloseCommPort()
             End If
-            If SetAndOpenCommPort(s1) = True Then
+            If SetAndOpenCommPort(portName) = True Then
                 isConnected = True
                 ' A port counts as the treadmill only after a status reply with code 208. A start
                 ' and then a stop are sent afterwards, and their results are ignored.
