@@ -50,12 +50,12 @@ Public Class TMComm
         System.Threading.Thread.Sleep(120)
         ' A creep nudge is 0xA7 followed by four digits; the first digit is 0 for forward or 3 for
         ' reverse. No reply is read, so this cannot report failure.
-        serialComm.Output = Trim(Chr(&HA7)) + Trim("0") + Trim("0") + Trim("0") + Trim("1")
+        serialComm.Output = Chr(&HA7) + "0001"
     End Sub
 
     Public Sub SendReverseCreepAdj()
         System.Threading.Thread.Sleep(120)
-        serialComm.Output = Trim(Chr(&HA7)) + Trim("3") + Trim("0") + Trim("0") + Trim("1")
+        serialComm.Output = Chr(&HA7) + "3001"
     End Sub
 
     ''' <summary>
@@ -65,7 +65,7 @@ Public Class TMComm
         Dim byteCommand As Integer
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As New Integer
+        Dim byteArrData As Integer
         Dim results As String
 
 
@@ -89,7 +89,7 @@ Public Class TMComm
 
         ' Each try waits 120 ms, so with no reply this gives up after about 1.2 s and returns
         ' False.
-        Do Until CInt(byteArrData) = byteCommand Or k >= 10
+        Do Until byteArrData = byteCommand Or k >= 10
             'Clear out and Buffer  
             serialComm.InBufferCount = 0
             ' Both buffers are emptied before each try so that a stale reply from an earlier
@@ -131,7 +131,7 @@ Public Class TMComm
     Public Function StopTM() As Boolean
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As New Integer
+        Dim byteArrData As Integer
         Dim results As String
 
         If serialComm.PortOpen = False Then
@@ -173,7 +173,7 @@ Public Class TMComm
         Speed = Format(Speed, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -190,11 +190,11 @@ Public Class TMComm
             If Speed < 1 And Speed >= 0 Then
                 ' Direction is appended as decimal text, so 0 adds "0" and 3 adds "3"; CByte
                 ' throws for values outside 0 to 255.
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & "00" & CStr(Speed * 10)
             ElseIf Speed >= 1 And Speed < 10 Then
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & "0" & CStr(Speed * 10)
             ElseIf Speed >= 10 Then
-                serialComm.Output = Trim(Chr(&HA3)) & CByte(Direction) & LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&HA3) & CByte(Direction) & CStr(Speed * 10)
             End If
 
             System.Threading.Thread.Sleep(120)
@@ -229,7 +229,7 @@ Public Class TMComm
         Speed = Format(Speed, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -239,11 +239,11 @@ Public Class TMComm
             serialComm.InBufferCount = 0
             serialComm.OutBufferCount = 0
             If Speed < 1 And Speed >= 0 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & "00" & CStr(Speed * 10)
             ElseIf Speed >= 1 And Speed < 10 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & Trim("0") + LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & "0" & CStr(Speed * 10)
             ElseIf Speed >= 10 Then
-                serialComm.Output = Trim(Chr(&H80)) & CByte(Direction) & LTrim(CStr(Speed * 10))
+                serialComm.Output = Chr(&H80) & CByte(Direction) & CStr(Speed * 10)
             End If
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -274,7 +274,7 @@ Public Class TMComm
         Incline = Format(Incline, "0.0")
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -292,11 +292,11 @@ Public Class TMComm
             serialComm.InBufferCount = 0
             serialComm.OutBufferCount = 0
             If Incline < 1 And Incline >= 0 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & Trim("0") + Trim("0") + LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & "00" & CStr(Incline * 10)
             ElseIf Incline >= 1 And Incline < 10 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & Trim("0") + LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & "0" & CStr(Incline * 10)
             ElseIf Incline >= 10 Then
-                serialComm.Output = Trim(Chr(&HA4)) & CByte(Direction) & LTrim(CStr(Incline * 10))
+                serialComm.Output = Chr(&HA4) & CByte(Direction) & CStr(Incline * 10)
             End If
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -325,7 +325,7 @@ Public Class TMComm
     Public Function SetOpenLoopIncline(ByVal Command As Integer) As Boolean
         Dim k As Integer
         Dim byteArr() As Byte
-        Dim byteArrData As Integer = Nothing
+        Dim byteArrData As Integer
         Dim results As String
 
         System.Threading.Thread.Sleep(120)
@@ -626,17 +626,17 @@ Public Class TMComm
                 ' Several ranges send identical digits in this step; the pair sent in the second
                 ' step differs among more of them.
                 Case "0 - 5.0"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "0 - 10"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "2 - 7"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
                 Case "2 - 12"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("3") + Trim("3")
+                    serialComm.Output = Chr(&HAB) + "33"
                 Case "4 - 9"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("3") + Trim("3")
+                    serialComm.Output = Chr(&HAB) + "33"
                 Case "ELEVATION_RANGE_6"
-                    serialComm.Output = Trim(Chr(&HAB)) + Trim("0") + Trim("0")
+                    serialComm.Output = Chr(&HAB) + "00"
             End Select
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
@@ -667,17 +667,17 @@ Public Class TMComm
                 serialComm.OutBufferCount = 0
                 Select Case dblElevationRange
                     Case "0 - 5.0"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("1") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "13"
                     Case "0 - 10"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "23"
                     Case "2 - 7"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("3") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "33"
                     Case "2 - 12"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("2")
+                        serialComm.Output = Chr(&HA6) + "22"
                     Case "4 - 9"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("3") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "33"
                     Case "ELEVATION_RANGE_6"
-                        serialComm.Output = Trim(Chr(&HA6)) + Trim("2") + Trim("3")
+                        serialComm.Output = Chr(&HA6) + "23"
                 End Select
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
@@ -923,31 +923,29 @@ Public Class TMComm
     ''' Probes each serial port in turn and shows a wait cursor meanwhile.
     ''' </summary>
     Public Function AutoSetCommPort() As String
-        Dim i As Boolean = False
-        Dim s1 As String = String.Empty
+        Dim found As Boolean = False
+        Dim portName As String = String.Empty
         Dim TempCursor As System.Windows.Forms.Cursor
         TempCursor = System.Windows.Forms.Cursor.Current
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Try
-            ' s1 is declared outside the loop, so after Exit For it still holds the name of the
+            ' portName is declared outside the loop, so after Exit For it still holds the name of the
             ' port that answered.
-            For Each s1 In My.Computer.Ports.SerialPortNames
-                i = SerialConnect(s1)
-                If i Then
+            For Each portName In My.Computer.Ports.SerialPortNames
+                found = SerialConnect(portName)
+                If found Then
                     Exit For
                 End If
-                i = False
             Next
-            If i Then
-                AutoSetCommPort = s1
+            If found Then
+                AutoSetCommPort = portName
             Else
                 ' Assigning -1 to the String result gives "-1" when no port answered.
                 AutoSetCommPort = -1
             End If
             System.Windows.Forms.Cursor.Current = TempCursor
         Catch
-
-            AutoSetCommPort = -1
+            ' An error gives the text "False", not "-1".
             isConnected = False
             AutoSetCommPort = False
         End Try
@@ -971,13 +969,13 @@ Public Class TMComm
         End Try
     End Function
 
-    Private Function SerialConnect(ByVal s1 As String) As Boolean
+    Private Function SerialConnect(ByVal portName As String) As Boolean
         Try
             ' Any port opened earlier is closed first, so each candidate is probed on its own.
             If isConnected = True Then
                 CloseCommPort()
             End If
-            If SetAndOpenCommPort(s1) = True Then
+            If SetAndOpenCommPort(portName) = True Then
                 isConnected = True
                 ' A port counts as the treadmill only after a status reply with code 208. A start
                 ' and then a stop are sent afterwards, and their results are ignored.
