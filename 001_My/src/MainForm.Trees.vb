@@ -519,15 +519,15 @@ Partial Public NotInheritable Class MainForm
     ''' Null and empty lookups both become String.Empty. A lookup that throws is logged and returns
     ''' the resolved fallback text.
     ''' </summary>
-    Private Function ResolveName(ByVal XID As String) As String
+    Private Function ResolveName(ByVal dateTimeCompleted As String) As String
         Try
-            Dim lSIN As String
-            lSIN = GetNameLookup().FindName(XID)
+            Dim lName As String
+            lName = GetNameLookup().FindName(dateTimeCompleted)
 
-            If String.IsNullOrEmpty(lSIN) Then
+            If String.IsNullOrEmpty(lName) Then
                 ResolveName = String.Empty
             Else
-                ResolveName = lSIN
+                ResolveName = lName
             End If
 
 
@@ -541,15 +541,15 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Same rules as ResolveName, applied to the label lookup.
     ''' </summary>
-    Private Function ResolveLabel(ByVal TrainerDSN As String) As String
+    Private Function ResolveLabel(ByVal workoutName As String) As String
         Try
-            Dim lMEID As String
-            lMEID = GetWorkoutsAdapter().FindLabel(TrainerDSN)
+            Dim lLabel As String
+            lLabel = GetWorkoutsAdapter().FindLabel(workoutName)
 
-            If String.IsNullOrEmpty(lMEID) Then
+            If String.IsNullOrEmpty(lLabel) Then
                 ResolveLabel = String.Empty
             Else
-                ResolveLabel = lMEID
+                ResolveLabel = lLabel
             End If
 
         Catch ex As Exception
