@@ -51,7 +51,7 @@ Partial Public Class MainForm
     ''' one place. For example, with 3 rows and index 1 selected, the new order is row 0, blank, row
     ''' 1, row 2, renumbered 01 to 04.
     ''' </summary>
-    Private Sub ApplyGvenExerciseTimeToSubsequentRows()
+    Private Sub InsertExerciseRecorderRow()
         Dim listviewitmcnt As Integer 'exercise row count as array qty
         Dim newreccrd() As ListItemValues   'temp varible for relaying row data
         Dim i, j As Integer 'counter index
@@ -221,9 +221,9 @@ Partial Public Class MainForm
                         indxholder(i) = (j + 1)
                     Else
                         If CbxIntensHR.Checked = False Then
-                            p1(i) = AccumilatedTIME(j + 1)
+                            p1(i) = AccumulatedTime(j + 1)
                         Else
-                            p2(i) = AccumilatedTIMEstrength(j + 1)
+                            p2(i) = AccumulatedPoints(j + 1)
                         End If
                         intensityHRVals(i) = itm.SubItems(2).Text
                         intensityBaseVals(i) = itm.SubItems(3).Text
@@ -232,9 +232,9 @@ Partial Public Class MainForm
                 End If
                 i = i + 1
                 If CbxIntensHR.Checked = False Then
-                    p1(i) = AccumilatedTIME(j + 1)
+                    p1(i) = AccumulatedTime(j + 1)
                 Else
-                    p2(i) = AccumilatedTIMEstrength(j + 1)
+                    p2(i) = AccumulatedPoints(j + 1)
                 End If
                 intensityHRVals(i) = itm.SubItems(2).Text
                 intensityBaseVals(i) = itm.SubItems(3).Text
@@ -259,7 +259,7 @@ Partial Public Class MainForm
             End If
             GetDurationLabel().Text = Me.AddAllExerciseTime()
             ' After the loop j equals the row count, so this is the points total for all rows.
-            GetIntervalLabel().Text = Format(AccumilatedTIMEstrength(j), StringResolver.ResolveString(-1777001431))
+            GetIntervalLabel().Text = Format(AccumulatedPoints(j), StringResolver.ResolveString(-1777001431))
             GetThresholdLabel().Text = Format(Frcw(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
             GetSecondaryChart2().Refresh()
             EnableMainPanel()
@@ -346,7 +346,7 @@ Partial Public Class MainForm
     ''' Sums the time of the first rowCount rows, so rowCount 0 gives 0. A parse failure also gives
     ''' 0, which plots at the origin.
     ''' </summary>
-    Private Function AccumilatedTIME(ByVal rowCount As Integer) As Double
+    Private Function AccumulatedTime(ByVal rowCount As Integer) As Double
         Dim i As Integer
         Dim totTime As Double = 0
         i = 0
@@ -354,17 +354,17 @@ Partial Public Class MainForm
             For i = 0 To rowCount - 1
                 totTime += ParseMinutesToSeconds(DragListView().Items(i).SubItems(1).Text)
             Next
-            AccumilatedTIME = totTime
+            AccumulatedTime = totTime
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
-            AccumilatedTIME = 0
+            AccumulatedTime = 0
         End Try
     End Function
 
     ''' <summary>
     ''' Sums column 4 of the first rowCount rows, with the same zero result on failure.
     ''' </summary>
-    Private Function AccumilatedTIMEstrength(ByVal rowCount As Integer) As Double
+    Private Function AccumulatedPoints(ByVal rowCount As Integer) As Double
         Dim i As Integer
         Dim totPoints As Double = 0
         i = 0
@@ -372,10 +372,10 @@ Partial Public Class MainForm
             For i = 0 To rowCount - 1
                 totPoints += CDbl(DragListView().Items(i).SubItems(4).Text)
             Next
-            AccumilatedTIMEstrength = totPoints
+            AccumulatedPoints = totPoints
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
-            AccumilatedTIMEstrength = 0
+            AccumulatedPoints = 0
         End Try
     End Function
 #End Region
@@ -386,7 +386,7 @@ Partial Public Class MainForm
                 Case StringResolver.ResolveString(-1776998099)
                     AddListRow()
                 Case StringResolver.ResolveString(-1776992561)
-                    ApplyGvenExerciseTimeToSubsequentRows()
+                    InsertExerciseRecorderRow()
                 Case StringResolver.ResolveString(-1776992528)
                     StoreSelectedRecorderRow()
                 Case StringResolver.ResolveString(-1776992541)

@@ -525,7 +525,7 @@ Partial Public Class MainForm
                 Case Keys.Control Or Keys.X
                     CutExerciseRecorderRow()
                 Case Keys.Control Or Keys.I
-                    ApplyGvenExerciseTimeToSubsequentRows()
+                    InsertExerciseRecorderRow()
             End Select
         Catch ex As Exception
             '-- Update the error log... --
