@@ -24,7 +24,7 @@ Partial Public NotInheritable Class MainForm
             Else
                 _isLoaded = True
             End If
-            Dim dv As DataView = LoadItemView(dr.WorkoutsID)
+            Dim dv As DataView = LoadStagesView(dr.WorkoutsID)
             If dv Is Nothing Then Return
             _workoutDescription = dr.Description
             _intervalSeconds = Nothing

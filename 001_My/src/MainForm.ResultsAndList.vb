@@ -18,7 +18,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub PlotResults(ByVal resultId As Integer, ByVal chartIndex As Integer)
         Try
-            Dim result As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource.GetSessionsTable.FindByResultID(resultId.ToString)
+            Dim result As PerformanceTrainerProDBDataSet.ResultsRow = GetDatasetSource.GetSessionsTable.FindByResultID(resultId)
             ' An unknown id exits here, before the worker starts or any chart is cleared, so both
             ' charts keep their current contents.
             If result Is Nothing = True Then Exit Sub
@@ -229,7 +229,7 @@ Partial Public Class MainForm
     ''' named relation. It returns Nothing, not an empty array, when no parent matches or on error,
     ''' so callers must check for Nothing.
     ''' </summary>
-    Private Function GetItemRows(ByVal id As Integer) As System.Data.DataRow()
+    Private Function GetUserResultRows(ByVal id As Integer) As System.Data.DataRow()
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969708)))
@@ -268,10 +268,10 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Same lookup as GetItemRows but follows a different child relation. It has the same Nothing
+    ''' Same lookup as GetUserResultRows but follows a different child relation. It has the same Nothing
     ''' results for no parent row or an error.
     ''' </summary>
-    Private Function GetGroupRows(ByVal id As Integer) As System.Data.DataRow()
+    Private Function GetUserWorkoutRows(ByVal id As Integer) As System.Data.DataRow()
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776969708)))
@@ -289,7 +289,7 @@ Partial Public Class MainForm
     ''' Refills the shared details table for id and returns a filtered, sorted view of it, or
     ''' Nothing when it is empty or on error.
     ''' </summary>
-    Private Function LoadItemView(ByVal id As Integer) As System.Data.DataView
+    Private Function LoadStagesView(ByVal id As Integer) As System.Data.DataView
         Try
             '-- Clear the existing data.. --
             GetDatasetSource.GetResultsDetailsTable.Clear()
@@ -312,10 +312,10 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Same pattern as GetItemRows on a different parent table and relation. It returns Nothing
+    ''' Same pattern as GetUserResultRows on a different parent table and relation. It returns Nothing
     ''' when there is no match or on error.
     ''' </summary>
-    Private Function GetNoteRows(ByVal id As Integer) As System.Data.DataRow()
+    Private Function GetWorkoutUserRows(ByVal id As Integer) As System.Data.DataRow()
         Try
             '-- Return the child data.... --
             Dim view As New DataView(GetDatasetSource.GetTableCollection()(StringResolver.ResolveString(-1776970779)))
@@ -390,7 +390,7 @@ Partial Public Class MainForm
             Dim row As System.Data.DataRow
             Dim index As Integer = 0
             '-- Get the data... --
-            view = LoadItemView(id)
+            view = LoadStagesView(id)
             ' An id with no rows exits before the list is cleared, so the previous entries stay on
             ' screen.
             If view Is Nothing = True Then Exit Sub

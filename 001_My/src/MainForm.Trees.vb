@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm
                     'Retrieve the user's history from the database
                     ''''''''''''''''''''''''''''''''''''''''''''''
                     Dim lResultsRows() As DataRow
-                    lResultsRows = GetItemRows(CInt(e.DataKey))
+                    lResultsRows = GetUserResultRows(CInt(e.DataKey))
 
                     e.Nodes.Clear()
 
@@ -290,7 +290,7 @@ Partial Public NotInheritable Class MainForm
                     'Retrieve the user's workouts from the database
                     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                     Dim lUserWorkoutRows() As DataRow
-                    lUserWorkoutRows = GetGroupRows(CInt(e.DataKey))
+                    lUserWorkoutRows = GetUserWorkoutRows(CInt(e.DataKey))
 
                     e.Nodes.Clear()
 
@@ -596,7 +596,7 @@ Partial Public NotInheritable Class MainForm
 
             For Each lWorkoutRow In GetDatasetSource().GetSettingsTable().Rows
 
-                lUserPrograms = Me.GetNoteRows(CInt(lWorkoutRow.WorkoutsID.ToString))
+                lUserPrograms = Me.GetWorkoutUserRows(lWorkoutRow.WorkoutsID)
 
                 ' Only an empty array counts as unused. A Nothing result skips the workout, so it
                 ' is kept.

@@ -289,7 +289,7 @@ Partial Public NotInheritable Class MainForm
                 _isLoaded = True
             End If
 
-            Dim stagesView As DataView = Me.LoadItemView(workoutRow.WorkoutsID)
+            Dim stagesView As DataView = Me.LoadStagesView(workoutRow.WorkoutsID)
 
             If stagesView Is Nothing Then
                 Exit Sub
