@@ -7,8 +7,8 @@ Partial Public NotInheritable Class MainForm
     Friend Sub SaveWorkout(ByVal WorkoutName As String, ByVal FobKey As String, ByVal Description As String)
 
         Dim dvWorkouts As DataView
-        Dim dvUsersPrograms As DataView
-        Dim StageRows As DataRowView() = Nothing
+        Dim dvWorkoutsByFobKey As DataView
+        Dim NameRows As DataRowView() = Nothing
         Dim FOBRows As DataRowView() = Nothing
         Dim drWorkoutSaved As PerformanceTrainerProDBDataSet.WorkoutsRow
         Dim ListItem As ListViewItem
@@ -19,7 +19,7 @@ Partial Public NotInheritable Class MainForm
         ' FindRows searches on a view's sort key, so each sort string must name the column that
         ' holds the value later passed to FindRows.
         dvWorkouts = New DataView(GetDatasetSource().GetSettingsTable(), String.Empty, StringResolver.ResolveString(-1776970862), DataViewRowState.CurrentRows)
-        dvUsersPrograms = New DataView(GetDatasetSource().GetSettingsTable(), String.Empty, StringResolver.ResolveString(-1776970934), DataViewRowState.CurrentRows)
+        dvWorkoutsByFobKey = New DataView(GetDatasetSource().GetSettingsTable(), String.Empty, StringResolver.ResolveString(-1776970934), DataViewRowState.CurrentRows)
 
         ' Accepting here marks any pending stage rows as unchanged, so the UpdateStages calls
         ' below write only rows added or deleted during this save.
@@ -34,22 +34,22 @@ Partial Public NotInheritable Class MainForm
             End If
             GetDatasetSource().GetSettingsTable().DefaultView.AllowEdit = True
             GetDatasetSource().GetResultsDetailsTable().DefaultView.AllowEdit = True
-            StageRows = dvWorkouts.FindRows(WorkoutName)
+            NameRows = dvWorkouts.FindRows(WorkoutName)
             'check to see if there is a fob key
             FOBRows = Nothing
-            FOBRows = dvUsersPrograms.FindRows(FobKey)
+            FOBRows = dvWorkoutsByFobKey.FindRows(FobKey)
             ' An empty fob key never counts as a match. A workout is treated as existing only when
             ' its name matches, or when a non-empty fob key matches.
-            If StageRows.Length <> 0 Or (FOBRows.Length <> 0 And FobKey <> String.Empty) Then
+            If NameRows.Length <> 0 Or (FOBRows.Length <> 0 And FobKey <> String.Empty) Then
                 'workout already exists
-                If StageRows.Length <> 0 Then
+                If NameRows.Length <> 0 Then
                     ' When both the name and the fob key match, the row found by name is the one
                     ' overwritten.
-                    drWorkoutSaved = CType(StageRows(0).Row, PerformanceTrainerProDBDataSet.WorkoutsRow)
+                    drWorkoutSaved = CType(NameRows(0).Row, PerformanceTrainerProDBDataSet.WorkoutsRow)
                 Else
                     drWorkoutSaved = CType(FOBRows(0).Row, PerformanceTrainerProDBDataSet.WorkoutsRow)
                 End If
-                If StageRows.Length <> 0 Then
+                If NameRows.Length <> 0 Then
                     b = MsgBox(StringResolver.ResolveString(-1776979613) _
                        & drWorkoutSaved.WorkoutName & StringResolver.ResolveString(-1776979654), _
                         MsgBoxStyle.YesNo)
@@ -66,7 +66,7 @@ Partial Public NotInheritable Class MainForm
                 If b = MsgBoxResult.Yes Then
                     ' A workout found by its fob key takes the new name. Its users' nodes are keyed by
                     ' the name plus the user ID, so key and text change together.
-                    If StageRows.Length = 0 Then
+                    If NameRows.Length = 0 Then
                         For Each user As PerformanceTrainerProDBDataSet.UsersRow In GetDatasetSource().GetUsersTable().Rows
                             Dim userNode As UltraTreeNode = GetUsersTree().GetNodeByKey(drWorkoutSaved.WorkoutName & user.UsersID.ToString)
                             If userNode IsNot Nothing Then userNode.Text = WorkoutName : userNode.Key = WorkoutName & user.UsersID.ToString
@@ -266,7 +266,7 @@ Partial Public NotInheritable Class MainForm
     Friend Sub LinkWorkoutToUser(ByVal WorkoutsID As Integer)
 
         Dim dvUsersPrograms As DataView
-        Dim FOBRows As DataRowView()
+        Dim LinkRows As DataRowView()
         Dim drUsersPrograms As PerformanceTrainerProDBDataSet.RefUsersProgramsRow
 
         ' FindRows is given {UserID, WorkoutsID}, so this sort must list the user column first and
@@ -284,10 +284,10 @@ Partial Public NotInheritable Class MainForm
 
             Try
 
-                FOBRows = dvUsersPrograms.FindRows(New Object() {UserID, WorkoutsID})
+                LinkRows = dvUsersPrograms.FindRows(New Object() {UserID, WorkoutsID})
                 ' An existing link exits before the tree is touched, so linking the same workout
                 ' to the same user twice never adds a second child node.
-                If FOBRows.Length = 0 Then
+                If LinkRows.Length = 0 Then
 
                     drUsersPrograms = GetDatasetSource().GetReportsTable().NewRefUsersProgramsRow
                     drUsersPrograms.UsersID = UserID
@@ -336,19 +336,19 @@ Partial Public NotInheritable Class MainForm
         Dim parent As UltraTreeNode
         'added key search functionality, removed linear search
 
-        Dim smagpy As String
+        Dim workoutKey As String
 
         Try
             ' New workouts always go under the first root node.
             parent = GetWorkoutsTree().Nodes(0)
 
-            smagpy = CStr(e.WorkoutsID)
+            workoutKey = CStr(e.WorkoutsID)
 
             ' Nodes are keyed by the workout ID as text. DeleteTreeItem finds them with the same
             ' CStr(WorkoutID) key. An existing node only takes the workout's current name.
-            If parent.Nodes.Exists(smagpy) Then parent.Nodes(smagpy).Text = e.WorkoutName : Exit Sub
+            If parent.Nodes.Exists(workoutKey) Then parent.Nodes(workoutKey).Text = e.WorkoutName : Exit Sub
 
-            parent = parent.Nodes.Add(smagpy, e.WorkoutName)
+            parent = parent.Nodes.Add(workoutKey, e.WorkoutName)
             parent.DataKey = e.WorkoutsID
             If e.ProgramType = StringResolver.ResolveString(-1777005687) Then
                 parent.Override.NodeAppearance.Image = AppResources.GetBitmapResource4()
