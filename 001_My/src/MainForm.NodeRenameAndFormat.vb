@@ -202,8 +202,8 @@ Partial Public NotInheritable Class MainForm
 
         Dim user As PerformanceTrainerProDBDataSet.UsersRow
 
-        Dim nodeValidate As String
-        Dim nodeValidate1 As String
+        Dim historyNodeKey As String
+        Dim workoutsNodeKey As String
 
 
         Try
@@ -230,12 +230,12 @@ Partial Public NotInheritable Class MainForm
                 ' The parent's key, a resolved prefix plus its DataKey, decides whether the edited
                 ' node is a route or a workout. A parent matching neither keeps the new text with
                 ' nothing saved.
-                nodeValidate = StringResolver.ResolveString(-1776976889) & parentNode.DataKey.ToString
-                nodeValidate1 = StringResolver.ResolveString(-1776976844) & parentNode.DataKey.ToString
+                historyNodeKey = StringResolver.ResolveString(-1776976889) & parentNode.DataKey.ToString
+                workoutsNodeKey = StringResolver.ResolveString(-1776976844) & parentNode.DataKey.ToString
 
                 ' Routes get only the empty-name check. No duplicate check runs for them.
                 Select Case parentNode.Key
-                    Case nodeValidate
+                    Case historyNodeKey
                         'this is a route pending change
 
                         GetDatasetSource().GetSessionsTable().FindByResultID(CInt(GetToolboxTree().ActiveNode.DataKey)).CustomName = workoutName
@@ -246,7 +246,7 @@ Partial Public NotInheritable Class MainForm
 
                         GetDatasetSource().AcceptChanges()
 
-                    Case nodeValidate1
+                    Case workoutsNodeKey
 
                         'this is a workout pending change
 
@@ -385,7 +385,7 @@ Partial Public NotInheritable Class MainForm
         End Try
 
     End Function
-    Private Function ParseTimeToSeconds(ByVal speedString As String) As Double
+    Private Function ParseTimeToSeconds(ByVal timeText As String) As Double
 
         Dim result As Double
 
@@ -400,11 +400,11 @@ Partial Public NotInheritable Class MainForm
             ' Fields are read at fixed positions 0-1, 3-4 and 6-7, whatever the characters at 2
             ' and 5 are. Example: "01:02:05" gives 3600 + 120 + 5 = 3725. An empty string gives 0.
             ' A shorter, null or non-numeric string throws, is logged, and also gives 0.
-            If speedString.Length <> 0 Then
+            If timeText.Length <> 0 Then
 
-                hou = CDbl(speedString.Substring(0, 2)) * 3600
-                minu = CDbl(speedString.Substring(3, 2)) * 60
-                sec = CDbl(speedString.Substring(6, 2))
+                hou = CDbl(timeText.Substring(0, 2)) * 3600
+                minu = CDbl(timeText.Substring(3, 2)) * 60
+                sec = CDbl(timeText.Substring(6, 2))
 
             End If
 
