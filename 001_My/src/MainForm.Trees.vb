@@ -188,7 +188,7 @@ Partial Public NotInheritable Class MainForm
                 'Build the nodeKey and nodeText
                 Dim lNodeKey As String
                 Dim lNodeText As String
-                Dim lMEID As Integer
+                Dim lUserId As Integer
 
                 'Build the display text
                 If lUserRow.LastName = StringResolver.ResolveString(-1776960261) And _
@@ -202,12 +202,12 @@ Partial Public NotInheritable Class MainForm
                     lNodeKey = lUserRow.LastName & StringResolver.ResolveString(-1776957921) & lUserRow.FirstName
                 End If
 
-                lMEID = lUserRow.UsersID
+                lUserId = lUserRow.UsersID
 
                 'Add the user as a root node.
                 Dim MENode As UltraTreeNode
                 MENode = Me.GetUsersTree().Nodes.Add(lNodeKey, lNodeText)
-                MENode.DataKey = lMEID
+                MENode.DataKey = lUserId
 
                 If lUserRow.LastName = StringResolver.ResolveString(-1776960261) And _
                     lUserRow.FirstName = StringResolver.ResolveString(-1776965726) Then
@@ -223,15 +223,15 @@ Partial Public NotInheritable Class MainForm
                 End If
 
                 'Add a history node
-                MENode.Nodes.Add(StringResolver.ResolveString(-1776976889) & lMEID.ToString, StringResolver.ResolveString(-1776965726)).DataKey = lMEID
+                MENode.Nodes.Add(StringResolver.ResolveString(-1776976889) & lUserId.ToString, StringResolver.ResolveString(-1776965726)).DataKey = lUserId
 
                 'Add the workouts node
                 If Not (lUserRow.LastName = StringResolver.ResolveString(-1776960261) And _
                     lUserRow.FirstName = StringResolver.ResolveString(-1776965726)) Then
                     ' The special user gets a history node but no workouts node.
                     Dim wNode As UltraTreeNode
-                    wNode = MENode.Nodes.Add(StringResolver.ResolveString(-1776976844) & lMEID.ToString, StringResolver.ResolveString(-1776958615))
-                    wNode.DataKey = lMEID
+                    wNode = MENode.Nodes.Add(StringResolver.ResolveString(-1776976844) & lUserId.ToString, StringResolver.ResolveString(-1776958615))
+                    wNode.DataKey = lUserId
                 End If
 
             Next
@@ -272,17 +272,17 @@ Partial Public NotInheritable Class MainForm
                         lResultsRow = lResultsRows(q)
                         Dim lTextKey As String
                         Dim lNodeText As String
-                        Dim lMEID As Integer
+                        Dim lResultTables As Integer
 
                         'Build the display text
                         lNodeText = lResultsRow.CustomName
                         ' The completion time is the node key, so this relies on no two results of
                         ' the tree having the same completion time.
                         lTextKey = lResultsRow.DateTimeCompleted
-                        lMEID = lResultsRow.ResultTables
+                        lResultTables = lResultsRow.ResultTables
                         Dim MENode As UltraTreeNode
                         MENode = e.Nodes.Add(lTextKey, lNodeText)
-                        MENode.DataKey = lMEID
+                        MENode.DataKey = lResultTables
                     Next
 
                 Case lWorkoutsNodeKey
@@ -315,17 +315,17 @@ Partial Public NotInheritable Class MainForm
 
                         Dim lTextKey As String
                         Dim lNodeText As String
-                        Dim lMEID As Integer
+                        Dim lWorkoutsID As Integer
 
                         'Build the display text
                         lNodeText = lWorkoutRow.WorkoutName
                         ' The user id is appended so the same workout can appear under several
                         ' users without two nodes sharing a key.
                         lTextKey = lWorkoutRow.WorkoutName & e.DataKey.ToString
-                        lMEID = lWorkoutRow.WorkoutsID
+                        lWorkoutsID = lWorkoutRow.WorkoutsID
                         Dim MENode As UltraTreeNode
                         MENode = e.Nodes.Add(lTextKey, lNodeText)
-                        MENode.DataKey = lMEID
+                        MENode.DataKey = lWorkoutsID
                         ' Workouts of this program type get their own icon. Others use image 4 of
                         ' the tree image list, which must hold at least five images.
                         If lWorkoutRow.ProgramType = StringResolver.ResolveString(-1777005687) Then
@@ -359,26 +359,26 @@ Partial Public NotInheritable Class MainForm
 
         Dim lNodeText As String
         Dim lNodeKey As String
-        Dim lMEID As Integer
+        Dim lUserId As Integer
 
         ' Unlike LoadTreeNodes, the special name pair is not checked here, so every user added
         ' gets the regular separator and a workouts node.
         lNodeText = e.LastName & StringResolver.ResolveString(-1776957921) & e.FirstName
         lNodeKey = e.LastName & StringResolver.ResolveString(-1776957921) & e.FirstName
-        lMEID = e.UsersID
+        lUserId = e.UsersID
 
         Dim MENode As UltraTreeNode
         ' There is no Try in this method, so an exception from Nodes.Add reaches the caller.
         MENode = Me.GetUsersTree().Nodes.Add(lNodeKey, lNodeText)
-        MENode.DataKey = lMEID
+        MENode.DataKey = lUserId
 
         Dim lNewNode As UltraTreeNode = MENode
 
         'Add a history node
-        MENode.Nodes.Add(StringResolver.ResolveString(-1776976889) & lMEID.ToString, StringResolver.ResolveString(-1776965726)).DataKey = lMEID
+        MENode.Nodes.Add(StringResolver.ResolveString(-1776976889) & lUserId.ToString, StringResolver.ResolveString(-1776965726)).DataKey = lUserId
 
         'Add the workouts node
-        MENode.Nodes.Add(StringResolver.ResolveString(-1776976844) & lMEID.ToString, StringResolver.ResolveString(-1776958615)).DataKey = lMEID
+        MENode.Nodes.Add(StringResolver.ResolveString(-1776976844) & lUserId.ToString, StringResolver.ResolveString(-1776958615)).DataKey = lUserId
 
         Me.GetUsersTree().ActiveNode = lNewNode
         lNewNode.Selected = True
