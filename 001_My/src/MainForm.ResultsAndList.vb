@@ -4,12 +4,6 @@ Imports Infragistics.Win.UltraWinTree
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Declarations "
-
-    '-- Comparision Data... -- 
-
-#End Region
-
 #Region " Main Routines... "
     ''' <summary>
     ''' Loads one stored result into a chart slot. chartIndex 0 moves the current primary plot into

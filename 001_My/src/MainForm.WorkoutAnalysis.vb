@@ -3,11 +3,6 @@ Imports Infragistics.Win.UltraWinTree
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-#Region " Declarations "
-    'Description
-
-#End Region
-
 #Region " Events "
 
 #Region " Context Menu Clicked "
@@ -146,9 +141,6 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-#Region " Functions - Public "
-#End Region
-
 #Region " Functions - Friend "
     Private Function EditUnitSettings() As Boolean
 
@@ -219,11 +211,6 @@ Partial Public NotInheritable Class MainForm
             Me.Logger.WriteLogEntry(e.Message, e.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try
     End Function
-#End Region
-
-#Region " Functions - Private "
-
-
 #End Region
 
 #Region " Subroutines "
