@@ -141,7 +141,7 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-#Region " Functions - Friend "
+#Region " Functions - Private "
     Private Function EditUnitSettings() As Boolean
 
         Try
