@@ -223,7 +223,7 @@ Partial Public Class MainForm
                         If CbxIntensHR.Checked = False Then
                             p1(i) = AccumulatedTime(j + 1)
                         Else
-                            p2(i) = AccumulatedPoints(j + 1)
+                            p2(i) = AccumulatedDistance(j + 1)
                         End If
                         intensityHRVals(i) = itm.SubItems(2).Text
                         intensityBaseVals(i) = itm.SubItems(3).Text
@@ -234,7 +234,7 @@ Partial Public Class MainForm
                 If CbxIntensHR.Checked = False Then
                     p1(i) = AccumulatedTime(j + 1)
                 Else
-                    p2(i) = AccumulatedPoints(j + 1)
+                    p2(i) = AccumulatedDistance(j + 1)
                 End If
                 intensityHRVals(i) = itm.SubItems(2).Text
                 intensityBaseVals(i) = itm.SubItems(3).Text
@@ -259,7 +259,7 @@ Partial Public Class MainForm
             End If
             GetDurationLabel().Text = Me.AddAllExerciseTime()
             ' After the loop j equals the row count, so this is the points total for all rows.
-            GetIntervalLabel().Text = Format(AccumulatedPoints(j), StringResolver.ResolveString(-1777001431))
+            GetIntervalLabel().Text = Format(AccumulatedDistance(j), StringResolver.ResolveString(-1777001431))
             GetThresholdLabel().Text = Format(Frcw(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
             GetSecondaryChart2().Refresh()
             EnableMainPanel()
@@ -364,7 +364,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Sums column 4 of the first rowCount rows, with the same zero result on failure.
     ''' </summary>
-    Private Function AccumulatedPoints(ByVal rowCount As Integer) As Double
+    Private Function AccumulatedDistance(ByVal rowCount As Integer) As Double
         Dim i As Integer
         Dim totPoints As Double = 0
         i = 0
@@ -372,10 +372,10 @@ Partial Public Class MainForm
             For i = 0 To rowCount - 1
                 totPoints += CDbl(DragListView().Items(i).SubItems(4).Text)
             Next
-            AccumulatedPoints = totPoints
+            AccumulatedDistance = totPoints
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
-            AccumulatedPoints = 0
+            AccumulatedDistance = 0
         End Try
     End Function
 #End Region
