@@ -3,11 +3,6 @@ Imports Infragistics.Win.UltraWinTree
 Partial Public NotInheritable Class MainForm
     Inherits Form
 
-#Region " Declarations "
-    'Description
-
-#End Region
-
 #Region " Events "
 
 #Region " Context Menu Clicked "
@@ -146,10 +141,7 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-#Region " Functions - Public "
-#End Region
-
-#Region " Functions - Friend "
+#Region " Functions - Private "
     Private Function EditUnitSettings() As Boolean
 
         Try
@@ -221,11 +213,6 @@ Partial Public NotInheritable Class MainForm
     End Function
 #End Region
 
-#Region " Functions - Private "
-
-
-#End Region
-
 #Region " Subroutines "
     Private Sub RunWorkoutAnalysis()
 
@@ -289,7 +276,7 @@ Partial Public NotInheritable Class MainForm
                 _isLoaded = True
             End If
 
-            Dim stagesView As DataView = Me.LoadItemView(workoutRow.WorkoutsID)
+            Dim stagesView As DataView = Me.LoadStagesView(workoutRow.WorkoutsID)
 
             If stagesView Is Nothing Then
                 Exit Sub
