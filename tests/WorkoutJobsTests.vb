@@ -27,8 +27,8 @@ Public Class WorkoutJobsTests
     ''' <summary>Selects a stage row and types its time, speed and incline, each editor left as a user tabs on.</summary>
     Private Sub EnterStage(ByVal row As Integer, ByVal time As String, ByVal speed As Double, ByVal incline As Double)
         form.DragListView().Items(row).Selected = True
-        form.pro_ComboEx_cls.Text = time
-        Raise(form.pro_ComboEx_cls, "OnValidated", EventArgs.Empty)
+        form.StageTimeEditor.Text = time
+        Raise(form.StageTimeEditor, "OnValidated", EventArgs.Empty)
         form.IntensityHR.Value = speed
         Raise(form.IntensityHR, "OnValidated", EventArgs.Empty)
         form.NumericEditor1.Value = incline

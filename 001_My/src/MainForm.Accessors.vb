@@ -558,7 +558,7 @@ Partial Public NotInheritable Class MainForm
         Return IntensityBase
     End Function
     Friend Function GetMinimumTargetTimeEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return pro_ComboEx_cls
+        Return StageTimeEditor
     End Function
     Friend Function GetProgramTypeCheckBox() As System.Windows.Forms.CheckBox
         Return CbxIntensHR
@@ -1054,50 +1054,11 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     ' Names the older pieces use for the same controls.
-    Private Function UltraTree4() As Infragistics.Win.UltraWinTree.UltraTree
-        Return UsersTree
-    End Function
-    Private Function MainTree() As Infragistics.Win.UltraWinTree.UltraTree
-        Return UsersTree
-    End Function
-    Private Function UltraTree6() As Infragistics.Win.UltraWinTree.UltraTree
-        Return WorkoutsTree
-    End Function
-    Private Function UltraTabControl5() As Infragistics.Win.UltraWinTabControl.UltraTabControl
-        Return MainTabs
-    End Function
-    Private Function UltraDockManager1() As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
-        Return NavigationBar
-    End Function
     Private Function UltraStatusBar1() As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
         Return StatusBar
     End Function
     Private Function ComparisonGauge() As Dundas.Gauges.WinControl.GaugeContainer
         Return BarGauge
-    End Function
-    Private Function CrystPhysicalEval() As Microsoft.Reporting.WinForms.ReportViewer
-        Return ReportViewer
-    End Function
-    Private Function m_NA_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowDistanceCheck
-    End Function
-    Private Function m_AvI_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowSpeedCheck
-    End Function
-    Private Function m_PmP_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowElevationCheck
-    End Function
-    Private Function m_PmE_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowHeartRateCheck
-    End Function
-    Private Function m_SN_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowPaceCheck
-    End Function
-    Private Function m_MC_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowMetsCheck
-    End Function
-    Private Function m_AP_CheckBoxSelectionEditor() As System.Windows.Forms.CheckBox
-        Return ShowWorkCheck
     End Function
     Private Function enableSpeedChange() As Infragistics.Win.UltraWinEditors.UltraCheckEditor
         Return InvertCheck
@@ -1109,13 +1070,13 @@ Partial Public NotInheritable Class MainForm
         Return HeaderEditor
     End Function
     Private Function FirstMaskedEditor() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return pro_ComboEx_cls
+        Return StageTimeEditor
     End Function
     Private Function SecondMaskedEditor() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
         Return IntensityHR
     End Function
     Private Function txtDesc() As Infragistics.Win.UltraWinEditors.UltraTextEditor
-        Return pro_ComboEx_cls
+        Return StageTimeEditor
     End Function
     Private Function nmbHours() As Infragistics.Win.UltraWinEditors.UltraNumericEditor
         Return IntensityHR

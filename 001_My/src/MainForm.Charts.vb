@@ -179,7 +179,7 @@ Partial Public NotInheritable Class MainForm
                 Case 0
                     ' This root is excluded from expanding the workout tree.
                     If GetUserTree().ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub
-                    ExpandWorkoutTree()
+                    ExpandSelectedUserNode()
                 ' Level-2 nodes dispatch on their parent's key. That key must be one of the two
                 ' resolved prefixes followed by the parent's DataKey; any other parent does
                 ' nothing. Level-1 nodes are not handled here.

@@ -79,7 +79,7 @@ Partial Class MainForm
     Friend WithEvents AuxCaptionLabel As System.Windows.Forms.Label
     Friend WithEvents partialWorkDone As System.Windows.Forms.Label
     Friend WithEvents counterIndex As System.Windows.Forms.Label
-    Friend WithEvents pro_ComboEx_cls As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents StageTimeEditor As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents IntensityHR As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents NumericEditor1 As Infragistics.Win.UltraWinEditors.UltraNumericEditor
     Friend WithEvents IntensityBase As Infragistics.Win.UltraWinEditors.UltraNumericEditor
@@ -282,7 +282,7 @@ Partial Class MainForm
         Me.YOffsetEditor = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.DragList = New DragNDrop.DragAndDropListView()
         Me.PreviewChart = New Steema.TeeChart.TChart()
-        Me.pro_ComboEx_cls = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
+        Me.StageTimeEditor = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
         Me.IntensityHR = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.NumericEditor1 = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
         Me.IntensityBase = New Infragistics.Win.UltraWinEditors.UltraNumericEditor()
@@ -839,7 +839,7 @@ Partial Class MainForm
         pRun.Controls.Add(Me.PeakLabel)
         pDesigner.Controls.Add(Me.DragList)
         pDesigner.Controls.Add(Me.PreviewChart)
-        pDesigner.Controls.Add(Me.pro_ComboEx_cls)
+        pDesigner.Controls.Add(Me.StageTimeEditor)
         pDesigner.Controls.Add(Me.IntensityHR)
         pDesigner.Controls.Add(Me.NumericEditor1)
         pDesigner.Controls.Add(Me.IntensityBase)
@@ -1140,12 +1140,12 @@ Partial Class MainForm
         AddHandler Me.DragList.DragDrop, AddressOf OnDragDrop
         AddHandler Me.NumericEditor1.Validated, AddressOf OnExerciseValueChanged
         AddHandler Me.IntensityHR.Validated, AddressOf OnIntensityValueChanged
-        AddHandler Me.pro_ComboEx_cls.Validated, AddressOf OnTimeValueChanged
+        AddHandler Me.StageTimeEditor.Validated, AddressOf OnTimeValueChanged
         AddHandler Me.IntensityBase.Validated, AddressOf OnDurationValueChanged
         AddHandler Me.AddButton.Click, AddressOf OnAddRowClick
         AddHandler Me.NumericEditor1.KeyDown, AddressOf OnExerciseKeyDown
         AddHandler Me.IntensityHR.KeyDown, AddressOf OnIntensityKeyDown
-        AddHandler Me.pro_ComboEx_cls.KeyDown, AddressOf OnHeartRateKeyDown
+        AddHandler Me.StageTimeEditor.KeyDown, AddressOf OnTimeKeyDown
         AddHandler Me.IntensityBase.KeyDown, AddressOf OnDurationKeyDown
         AddHandler Me.actionButton.Click, AddressOf ShowRecorderDialog
         AddHandler Me.SaveButton.Click, AddressOf OnEditWorkoutClick
@@ -1168,7 +1168,7 @@ Partial Class MainForm
         AddHandler Me.TextEditor1.Validating, AddressOf OnEditorValidating
         AddHandler Me.TextEditor1.Validated, AddressOf OnEditorValidated
         AddHandler Me.PreviewChart.ClickSeries, AddressOf OnSeriesListMouseDown
-        AddHandler Me.pro_ComboEx_cls.Enter, AddressOf OnFirstEditorEnter
+        AddHandler Me.StageTimeEditor.Enter, AddressOf OnFirstEditorEnter
         AddHandler Me.IntensityHR.Enter, AddressOf OnSecondEditorEnter
         AddHandler Me.NumericEditor1.Enter, AddressOf OnThirdEditorEnter
         AddHandler Me.SaveReadingsButton.Click, AddressOf SaveSettings

@@ -43,43 +43,43 @@ Partial Public NotInheritable Class MainForm
 
             ' Checkboxes map to chart series 0 to 6 by position. The chart needs at least seven
             ' series, or the indexer throws and no image is saved.
-            If m_NA_CheckBoxSelectionEditor.Checked = False Then
+            If ShowDistanceCheck.Checked = False Then
                 Me.GetChart.Series(0).Visible = False
             Else
                 Me.GetChart.Series(0).Visible = True
             End If
 
-            If m_AvI_CheckBoxSelectionEditor.Checked = False Then
+            If ShowSpeedCheck.Checked = False Then
                 Me.GetChart.Series(1).Visible = False
             Else
                 Me.GetChart.Series(1).Visible = True
             End If
 
-            If m_PmP_CheckBoxSelectionEditor.Checked = False Then
+            If ShowElevationCheck.Checked = False Then
                 Me.GetChart.Series(2).Visible = False
             Else
                 Me.GetChart.Series(2).Visible = True
             End If
 
-            If m_PmE_CheckBoxSelectionEditor.Checked = False Then
+            If ShowHeartRateCheck.Checked = False Then
                 Me.GetChart.Series(3).Visible = False
             Else
                 Me.GetChart.Series(3).Visible = True
             End If
 
-            If m_SN_CheckBoxSelectionEditor.Checked = False Then
+            If ShowPaceCheck.Checked = False Then
                 Me.GetChart.Series(4).Visible = False
             Else
                 Me.GetChart.Series(4).Visible = True
             End If
 
-            If m_MC_CheckBoxSelectionEditor.Checked = False Then
+            If ShowMetsCheck.Checked = False Then
                 Me.GetChart.Series(5).Visible = False
             Else
                 Me.GetChart.Series(5).Visible = True
             End If
 
-            If m_AP_CheckBoxSelectionEditor.Checked = False Then
+            If ShowWorkCheck.Checked = False Then
                 Me.GetChart.Series(6).Visible = False
             Else
                 Me.GetChart.Series(6).Visible = True
@@ -93,7 +93,7 @@ Partial Public NotInheritable Class MainForm
             Me.GetChart.Export.Image.PNG.Height = 314
             Me.GetChart.Export.Image.PNG.Save(My.Application.Info.DirectoryPath & StringResolver.ResolveString(-1776976871))
             ' The report is refreshed only after the PNG file has been written.
-            Me.CrystPhysicalEval.RefreshReport()
+            Me.ReportViewer.RefreshReport()
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
         End Try
@@ -122,19 +122,19 @@ Partial Public NotInheritable Class MainForm
                 Case StringResolver.ResolveString(-1776997287)
                     OpenPromptDialog()
                 Case StringResolver.ResolveString(-1776997258)
-                    Me.UltraTree4.CollapseAll()
+                    Me.UsersTree.CollapseAll()
                 Case StringResolver.ResolveString(-1776958575)
                     ResetSelection()
                 Case StringResolver.ResolveString(-1776997331)
-                    ExpandWorkoutTree()
+                    ExpandSelectedUserNode()
                 Case StringResolver.ResolveString(-1776996867)
                     EditRequested = True
-                    ' Needs an active node in UltraTree4; with none, this throws, the exception is
+                    ' Needs an active node in UsersTree; with none, this throws, the exception is
                     ' logged and the dialog does not open.
-                    SelectedDataKey = CInt(Me.UltraTree4.ActiveNode.DataKey)
+                    SelectedDataKey = CInt(Me.UsersTree.ActiveNode.DataKey)
                     My.Forms.UserEditForm.ShowDialog()
                 Case StringResolver.ResolveString(-1776996981)
-                    DeleteSelectedWorkout()
+                    DeleteSelectedUser()
                 Case StringResolver.ResolveString(-1776959465)
                     RunWorkoutAnalysis()
                 Case StringResolver.ResolveString(-1776959428)
@@ -142,16 +142,16 @@ Partial Public NotInheritable Class MainForm
                 Case StringResolver.ResolveString(-1776959453)
                     ExportReport()
                 Case StringResolver.ResolveString(-1776997100)
-                    PlotWorkoutChart(Me.UltraTree4)
+                    PlotWorkoutChart(Me.UsersTree)
                 Case StringResolver.ResolveString(-1776997084)
-                    SelectWorkoutNode(Me.UltraTree4)
+                    SelectWorkoutNode(Me.UsersTree)
                     ' The tab and its dock group are only revealed when that tab is not already
                     ' active.
-                    If Not Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Active Then
-                        Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Visible = True
-                        Me.UltraTabControl5.Tabs(StringResolver.ResolveString(-1777000467)).Selected = True
-                        Me.UltraDockManager1.Groups(StringResolver.ResolveString(-1777000467)).Visible = True
-                        Me.UltraDockManager1.Groups(StringResolver.ResolveString(-1777000467)).EnsureGroupInView()
+                    If Not Me.MainTabs.Tabs(StringResolver.ResolveString(-1777000467)).Active Then
+                        Me.MainTabs.Tabs(StringResolver.ResolveString(-1777000467)).Visible = True
+                        Me.MainTabs.Tabs(StringResolver.ResolveString(-1777000467)).Selected = True
+                        Me.NavigationBar.Groups(StringResolver.ResolveString(-1777000467)).Visible = True
+                        Me.NavigationBar.Groups(StringResolver.ResolveString(-1777000467)).EnsureGroupInView()
                     End If
                 Case StringResolver.ResolveString(-1776997641)
                     DeleteActiveTreeNode()
@@ -168,39 +168,39 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleExplorerKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Try
             ' The ActiveNode test guards both branches; F5 below works even with no active node.
-            If e.KeyCode = Keys.Delete And Not Me.UltraTree4.ActiveNode Is Nothing Then
-                Select Case Me.UltraTree4.ActiveNode.Level
+            If e.KeyCode = Keys.Delete And Not Me.UsersTree.ActiveNode Is Nothing Then
+                Select Case Me.UsersTree.ActiveNode.Level
                     Case 0
                         ' Nodes with this caption are never deleted or expanded from the keyboard.
-                        If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else DeleteSelectedWorkout()
+                        If Me.UsersTree.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else DeleteSelectedUser()
                     Case 2
                         ' Level-2 nodes are routed by their parent's key, built as a fixed prefix
                         ' plus the parent's DataKey, so the parent key must follow that pattern to
                         ' match either case.
-                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Select Case Me.UltraTree4.ActiveNode.Parent.Key
+                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UsersTree.ActiveNode.Parent.DataKey.ToString()
+                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UsersTree.ActiveNode.Parent.DataKey.ToString()
+                        Select Case Me.UsersTree.ActiveNode.Parent.Key
                             Case historyKey
                                 ' Delete is ignored while the label is being edited, so the key
                                 ' goes to the text editor instead.
-                                If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteSelectedNode()
+                                If Not Me.UsersTree.ActiveNode.IsEditing Then DeleteSelectedNode()
                             Case workoutsKey
-                                If Not Me.UltraTree4.ActiveNode.IsEditing Then DeleteActiveTreeNode()
+                                If Not Me.UsersTree.ActiveNode.IsEditing Then DeleteActiveTreeNode()
                         End Select
                 End Select
             End If
-            If e.KeyCode = Keys.Enter And Not Me.UltraTree4.ActiveNode Is Nothing Then
-                Select Case Me.UltraTree4.ActiveNode.Level
+            If e.KeyCode = Keys.Enter And Not Me.UsersTree.ActiveNode Is Nothing Then
+                Select Case Me.UsersTree.ActiveNode.Level
                     Case 0
-                        If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else ExpandWorkoutTree()
+                        If Me.UsersTree.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub Else ExpandSelectedUserNode()
                     Case 2
-                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UltraTree4.ActiveNode.Parent.DataKey.ToString()
-                        Select Case Me.UltraTree4.ActiveNode.Parent.Key
+                        Dim historyKey As String = StringResolver.ResolveString(-1776976889) & Me.UsersTree.ActiveNode.Parent.DataKey.ToString()
+                        Dim workoutsKey As String = StringResolver.ResolveString(-1776976844) & Me.UsersTree.ActiveNode.Parent.DataKey.ToString()
+                        Select Case Me.UsersTree.ActiveNode.Parent.Key
                             Case historyKey
-                                If Not Me.UltraTree4.ActiveNode.IsEditing Then RunWorkoutAnalysis()
+                                If Not Me.UsersTree.ActiveNode.IsEditing Then RunWorkoutAnalysis()
                             Case workoutsKey
-                                If Not Me.UltraTree4.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UltraTree4)
+                                If Not Me.UsersTree.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UsersTree)
                         End Select
                 End Select
             End If
@@ -216,19 +216,19 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleTreeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Try
             If e.KeyCode = Keys.Delete Then
-                ' Unlike UltraTree4's handler, this does not test ActiveNode for Nothing before
+                ' Unlike UsersTree's handler, this does not test ActiveNode for Nothing before
                 ' reading its level.
-                Select Case Me.UltraTree6.ActiveNode.Level()
+                Select Case Me.WorkoutsTree.ActiveNode.Level()
                     Case 1
-                        If Not Me.UltraTree6.ActiveNode.IsEditing Then DeleteTreeItem(Me.UltraTree6)
+                        If Not Me.WorkoutsTree.ActiveNode.IsEditing Then DeleteTreeItem(Me.WorkoutsTree)
                 End Select
             End If
             If e.KeyCode = Keys.Enter Then
-                Select Case Me.UltraTree6.ActiveNode.Level
+                Select Case Me.WorkoutsTree.ActiveNode.Level
                     Case 0
-                        Me.UltraTree6.ExpandAll()
+                        Me.WorkoutsTree.ExpandAll()
                     Case 1
-                        If Not Me.UltraTree6.ActiveNode.IsEditing Then PlotWorkoutChart(Me.UltraTree6)
+                        If Not Me.WorkoutsTree.ActiveNode.IsEditing Then PlotWorkoutChart(Me.WorkoutsTree)
                 End Select
             End If
             If e.KeyCode = Keys.F5 Then ReloadWorkoutTree()
@@ -241,7 +241,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub EnableLevel2LabelEdit(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
         Try
             ' Turns level-2 label editing back on after HandleLevel2MouseDown switched it off.
-            Me.UltraTree4.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.True
+            Me.UsersTree.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.True
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
         End Try
@@ -254,13 +254,13 @@ Partial Public NotInheritable Class MainForm
         Try
             ' Right-clicks while a node with this caption is active keep label editing on and
             ' activate no other node.
-            If Me.UltraTree4.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub
+            If Me.UsersTree.ActiveNode.Text = StringResolver.ResolveString(-1776976226) Then Exit Sub
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 ' Label editing is turned off before the node is activated, so that press cannot
                 ' start an edit; EnableLevel2LabelEdit turns it back on.
-                Me.UltraTree4.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.False
+                Me.UsersTree.NodeLevelOverrides(2).LabelEdit = Infragistics.Win.DefaultableBoolean.False
                 ' The node under the pointer becomes the active node before its menu acts.
-                Me.UltraTree4.ActiveNode = If(Me.UltraTree4.GetNodeAt(e.Location), Me.UltraTree4.ActiveNode)
+                Me.UsersTree.ActiveNode = If(Me.UsersTree.GetNodeAt(e.Location), Me.UsersTree.ActiveNode)
             End If
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub EnableLevel1LabelEdit(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
         Try
             ' Turns level-1 label editing back on after HandleLevel1MouseDown switched it off.
-            Me.UltraTree6.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.True
+            Me.WorkoutsTree.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.True
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))
@@ -282,10 +282,10 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleLevel1MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                ' Same sequence as the UltraTree4 handler, without the caption check: disable
+                ' Same sequence as the UsersTree handler, without the caption check: disable
                 ' editing, then activate the node under the pointer.
-                Me.UltraTree6.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.False
-                Me.UltraTree6.ActiveNode = If(Me.UltraTree6.GetNodeAt(e.Location), Me.UltraTree6.ActiveNode)
+                Me.WorkoutsTree.NodeLevelOverrides(1).LabelEdit = Infragistics.Win.DefaultableBoolean.False
+                Me.WorkoutsTree.ActiveNode = If(Me.WorkoutsTree.GetNodeAt(e.Location), Me.WorkoutsTree.ActiveNode)
             End If
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace(), StringResolver.ResolveString(-1777008623))

@@ -295,7 +295,7 @@ Partial Public Class MainForm
             End Try
 
 
-            GetExplorerBar().CreationFilter = Sampler
+            GetExplorerBar().CreationFilter = ExplorerBarFilter
 
             SaveSettingsToRegistry()
 

@@ -165,7 +165,7 @@ Partial Public Class MainForm
             SelItems = DragListView().SelectedItems 'gather any selected rows
             ' Applies the editor values to every selected row, not just the first.
             For Each itm1 As ListViewItem In SelItems
-                itm1.SubItems(1).Text = Me.pro_ComboEx_cls.Text
+                itm1.SubItems(1).Text = Me.StageTimeEditor.Text
                 itm1.SubItems(2).Text = Format((IntensityHR.Value), "#0.00")
                 itm1.SubItems(3).Text = Format((GetNumericEditor1().Value), "#0.00")
                 itm1.SubItems(4).Text = CStr(IntensityBase.Value)
@@ -271,7 +271,7 @@ Partial Public Class MainForm
     Public Sub AdjustIntensityHR()
         Dim totzpoints As Single = 0
         ' Example: a converted intensity of 6 for 1800 seconds gives 6 / 3600 * 1800 = 3.
-        totzpoints = ToMph(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(pro_ComboEx_cls.Text))
+        totzpoints = ToMph(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(StageTimeEditor.Text))
         IntensityBase.Value = Frcm(totzpoints)
         IntensityBase.Update()
     End Sub
@@ -289,7 +289,7 @@ Partial Public Class MainForm
             'do this if value is under minimum
             finlzpwr = 0
         End If
-        pro_ComboEx_cls.Text = TimeSpan.FromSeconds(CLng(finlzpwr)).ToString()
+        StageTimeEditor.Text = TimeSpan.FromSeconds(CLng(finlzpwr)).ToString()
     End Sub
 
     Private Function GetTotalKcalBurnedEstimated() As Double
@@ -475,7 +475,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub OnHeartRateKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub OnTimeKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         Try
             If e.KeyCode = Keys.Return Then
                 ModifySelectedExerciseRecorderRowData()

@@ -186,11 +186,11 @@ Partial Public Class MainForm
     Private Sub DeleteSelectedNode()
         Try
             '-- Confirm they want to do it... --
-            If MsgBox(StringResolver.ResolveString(-1776979911) & MainTree.ActiveNode.Text & StringResolver.ResolveString(-1776979518), MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+            If MsgBox(StringResolver.ResolveString(-1776979911) & UsersTree.ActiveNode.Text & StringResolver.ResolveString(-1776979518), MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
             Dim node As UltraTreeNode
             '-- Set the activenode... --
-            node = MainTree.ActiveNode
+            node = UsersTree.ActiveNode
             '-- Change the caption on the Progress form... --
             AppContext.FormCache.ProgressForm.CaptionLabel.Text = StringResolver.ResolveString(-1776979462)
             '-- Do work... --
@@ -201,15 +201,15 @@ Partial Public Class MainForm
             ' The neighbour has to be read while the active node is still in the tree. The
             ' previous visible node is preferred, then the next one. If neither exists, no node is
             ' activated after the removal.
-            node = MainTree.ActiveNode.PrevVisibleNode
+            node = UsersTree.ActiveNode.PrevVisibleNode
             '-- Set the new active node... --
-            If node Is Nothing Then node = MainTree.ActiveNode.NextVisibleNode
+            If node Is Nothing Then node = UsersTree.ActiveNode.NextVisibleNode
             '-- Remove the active node... --
-            MainTree.ActiveNode.Remove()
+            UsersTree.ActiveNode.Remove()
             '-- Activate the new node... --
             If node Is Nothing = True Then
             Else
-                MainTree.ActiveNode = node
+                UsersTree.ActiveNode = node
                 node.Selected = True
             End If
         Catch ex As Exception

@@ -104,10 +104,10 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnSelectedTabChanged(sender As Object, e As Infragistics.Win.UltraWinTabControl.SelectedTabChangedEventArgs)
         Try
-            ' _configPath still holds the previous tab's key, because it is only overwritten at
+            ' _previousTabKey still holds the previous tab's key, because it is only overwritten at
             ' the end of this handler. A match here means the settings tab is being left. Settings
             ' are saved, and Cancel is re-enabled after being disabled on entry below.
-            If _configPath = StringResolver.ResolveString(-1776959283) Then
+            If _previousTabKey = StringResolver.ResolveString(-1776959283) Then
 
                 SaveSettings()
                 Me.GetCancelButton().Enabled = True
@@ -164,7 +164,7 @@ Partial Public NotInheritable Class MainForm
 
             End If
             ' Recorded for the next change, so the settings check above sees the tab being left.
-            _configPath = e.Tab.Key
+            _previousTabKey = e.Tab.Key
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

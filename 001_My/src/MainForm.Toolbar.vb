@@ -68,7 +68,7 @@ Partial Public NotInheritable Class MainForm
                         GetContentTabControl().Tabs(StringResolver.ResolveString(-1776959283)).Selected = True
                     End If
                 Case StringResolver.ResolveString(-1776959333)
-                    ExpandWorkoutTree()
+                    ExpandSelectedUserNode()
                 Case StringResolver.ResolveString(-1776959338)
                     ' Both fields are set before the modal dialog opens. If no node is active or
                     ' its DataKey is not an integer, CInt or the access throws, the error is
@@ -77,7 +77,7 @@ Partial Public NotInheritable Class MainForm
                     SelectedDataKey = CInt(GetTreeAdmin().ActiveNode.DataKey)
                     AppContext.GetForms().GetEditDialog().ShowDialog()
                 Case StringResolver.ResolveString(-1776959357)
-                    DeleteSelectedWorkout()
+                    DeleteSelectedUser()
                 Case StringResolver.ResolveString(-1776959453)
                     ExportReport()
                 Case StringResolver.ResolveString(-1776959428)
@@ -195,7 +195,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub UpdateOverflowState(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            _isEnabled = GetNavigationBar().NavigationOverflowButtonAreaUIElement.Enabled
+            _overflowAreaEnabled = GetNavigationBar().NavigationOverflowButtonAreaUIElement.Enabled
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
         End Try

@@ -6,7 +6,7 @@ Partial Public NotInheritable Class MainForm
 #Region " Events "
 
 #Region " Context Menu Clicked "
-    Private Sub DeleteSelectedWorkout()
+    Private Sub DeleteSelectedUser()
 
         Dim nextNode As Infragistics.Win.UltraWinTree.UltraTreeNode = Nothing
         Dim skipConfirm As Boolean = False
@@ -108,7 +108,7 @@ Partial Public NotInheritable Class MainForm
 #End Region
 
 #Region " Context Menu 2 "
-    Private Sub ExpandWorkoutTree()
+    Private Sub ExpandSelectedUserNode()
 
         Try
             ' This node is expanded in place, without collapsing others or selecting a user.

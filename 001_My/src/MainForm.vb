@@ -498,7 +498,7 @@ Partial Public NotInheritable Class MainForm
     Private _dataView As System.Data.DataView
     Friend ChannelIndex As Integer = 0
     Friend AppPath As String = String.Empty
-    Private _isEnabled As Boolean = True
+    Private _overflowAreaEnabled As Boolean = True
     Friend EditRequested As Boolean = False
     Friend SelectedDataKey As Integer
     Private _isVisible As Boolean = False
@@ -506,8 +506,8 @@ Partial Public NotInheritable Class MainForm
     ''' ResolveString runs while the form is being constructed. An exception from it propagates out
     ''' of New and the form is never created.
     ''' </summary>
-    Private _configPath As String = StringResolver.ResolveString(-1776958470)
-    Protected Sampler As New ExplorerBarElementFilter()
+    Private _previousTabKey As String = StringResolver.ResolveString(-1776958470)
+    Protected ExplorerBarFilter As New ExplorerBarElementFilter()
     Private _registry As New NGSRegistry.clsNGSRegistry()
     Private _previousTime As Single = 0.0F
     ''' <summary>
