@@ -1106,16 +1106,16 @@ Partial Class MainForm
         AddHandler Me.UsersTree.BeforeExpand, AddressOf HandleBeforeNodeSelect
         AddHandler Me.UsersTree.BeforeActivate, AddressOf HandleBeforeNodeSelect
         AddHandler Me.UsersTree.MouseDoubleClick, AddressOf HandleTreeSelection
-        AddHandler Me.UsersTree.AfterLabelEdit, AddressOf OnWorkoutNodeEdited
-        AddHandler Me.UsersTree.BeforeLabelEdit, AddressOf OnWorkoutNodeBeforeEdit
+        AddHandler Me.UsersTree.AfterLabelEdit, AddressOf OnUsersTreeNodeEdited
+        AddHandler Me.UsersTree.BeforeLabelEdit, AddressOf OnUsersTreeNodeBeforeEdit
         AddHandler Me.WorkoutsTree.KeyDown, AddressOf HandleTreeKeyDown
         AddHandler Me.WorkoutsTree.MouseEnterElement, AddressOf EnableLevel1LabelEdit
         AddHandler Me.WorkoutsTree.MouseDown, AddressOf HandleLevel1MouseDown
         AddHandler Me.WorkoutsTree.BeforeExpand, AddressOf HandleBeforeNodeExpand
         AddHandler Me.WorkoutsTree.AfterSelect, AddressOf ShowWorkoutNodeDetails
         AddHandler Me.WorkoutsTree.MouseDoubleClick, AddressOf OnTreeNodeClick
-        AddHandler Me.WorkoutsTree.AfterLabelEdit, AddressOf OnUserNodeEdited
-        AddHandler Me.WorkoutsTree.BeforeLabelEdit, AddressOf OnUserNodeBeforeEdit
+        AddHandler Me.WorkoutsTree.AfterLabelEdit, AddressOf OnWorkoutsTreeNodeEdited
+        AddHandler Me.WorkoutsTree.BeforeLabelEdit, AddressOf OnWorkoutsTreeNodeBeforeEdit
         AddHandler freeButton.Click, AddressOf SelectDefaultTab
         AddHandler programButton.Click, AddressOf OnFirstTabSelected
         AddHandler raceButton.Click, AddressOf OnSecondTabSelected

@@ -103,7 +103,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     '#Region "workout Tree"
-    Private Sub OnUserNodeEdited(sender As Object, e As Infragistics.Win.UltraWinTree.NodeEventArgs)
+    Private Sub OnWorkoutsTreeNodeEdited(sender As Object, e As Infragistics.Win.UltraWinTree.NodeEventArgs)
 
         Dim node As UltraTreeNode
 
@@ -113,7 +113,7 @@ Partial Public NotInheritable Class MainForm
 
         Try
 
-            ' Compares with the text captured in OnUserNodeBeforeEdit. An unchanged name does
+            ' Compares with the text captured in OnWorkoutsTreeNodeBeforeEdit. An unchanged name does
             ' nothing.
             If _previousNodeText <> GetWorkoutTree().ActiveNode.Text Then
 
@@ -179,7 +179,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnUserNodeBeforeEdit(sender As Object, e As Infragistics.Win.UltraWinTree.CancelableNodeEventArgs)
+    Private Sub OnWorkoutsTreeNodeBeforeEdit(sender As Object, e As Infragistics.Win.UltraWinTree.CancelableNodeEventArgs)
 
         Try
 
@@ -193,7 +193,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnWorkoutNodeEdited(sender As Object, e As Infragistics.Win.UltraWinTree.NodeEventArgs)
+    Private Sub OnUsersTreeNodeEdited(sender As Object, e As Infragistics.Win.UltraWinTree.NodeEventArgs)
 
         Dim workoutName As String
 
@@ -274,7 +274,7 @@ Partial Public NotInheritable Class MainForm
 
                         For Each user In GetDatasetSource().GetUsersTable().Rows
 
-                            ' Same per-user key scheme as in OnUserNodeEdited. Key and text must
+                            ' Same per-user key scheme as in OnWorkoutsTreeNodeEdited. Key and text must
                             ' change together.
                             currentNode = GetToolboxTree().GetNodeByKey(_previousNodeText & user.UsersID.ToString)
 
@@ -307,7 +307,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnWorkoutNodeBeforeEdit(sender As Object, e As Infragistics.Win.UltraWinTree.CancelableNodeEventArgs)
+    Private Sub OnUsersTreeNodeBeforeEdit(sender As Object, e As Infragistics.Win.UltraWinTree.CancelableNodeEventArgs)
 
         Try
 
