@@ -4,11 +4,7 @@ Imports System.Media
 Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Run Away Cart Codes "
-
-    '-------------------------------------------------------------
-    '   Dynamic Variables
-    '-------------------------------------------------------------
+#Region " Unit Conversions "
 
     ' The formulas and the treadmill work in mph, miles, feet, pounds and kcal. With the metric
     ' item of the mode combo (Settings.Metricsystem) the values are shown in km/h, km, metres, kg
