@@ -40,7 +40,7 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     ' Feet climbed to the shown vertical distance.
-    Private Function Frcal(ByVal feet As Single) As Single
+    Private Function ToShownVertDist(ByVal feet As Single) As Single
         If IsMetric() Then Return feet * 0.3048F
         Return feet
     End Function
@@ -72,7 +72,7 @@ Partial Public NotInheritable Class MainForm
         Return mph
     End Function
 
-    Private Function KPHtoMPHConverter(ByVal kph As Single) As Single
+    Private Function KPHToSpeedConverter(ByVal kph As Single) As Single
         If IsMetric() Then Return kph
         Return kph / KmPerMile
     End Function
@@ -262,7 +262,7 @@ Partial Public NotInheritable Class MainForm
             _lapCaloriesStart = _dragStartX
             ' × 5280 converts miles to feet, and Incline × 0.01 turns the grade percent into a
             ' fraction. For example, 0.0167 mi is 88 ft, which at 5% is 4.4.
-            _dragStartX = CType(_currentSample.Incline * 0.01 * Frcal(_distanceDelta * 5280.0F), Single)
+            _dragStartX = CType(_currentSample.Incline * 0.01 * ToShownVertDist(_distanceDelta * 5280.0F), Single)
             _dragStartX += _lapCaloriesStart
             _currentSample.DistBike = _dragStartX
 
@@ -299,7 +299,7 @@ Partial Public NotInheritable Class MainForm
 
             ' This reads _distanceDelta as left by UpdateTotals, not a delta computed from this
             ' lap's own seconds.
-            _lapCaloriesStart = CType(_currentSample.Incline * 0.01 * Frcal(_distanceDelta * 5280.0F), Single)
+            _lapCaloriesStart = CType(_currentSample.Incline * 0.01 * ToShownVertDist(_distanceDelta * 5280.0F), Single)
             _lapCaloriesStart = Samples(_currentIndex).DistBike + _lapCaloriesStart
             Samples(_currentIndex).DistBike = _lapCaloriesStart
 

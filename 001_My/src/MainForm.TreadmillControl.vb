@@ -285,7 +285,7 @@ Partial Public NotInheritable Class MainForm
 
                 _currentSample.Speed = MotorToSpeedConverter(TmCommClient.GetSpeed())
             Else
-                _currentSample.Speed = KPHtoMPHConverter(TmCommClient.GetSpeed())
+                _currentSample.Speed = KPHToSpeedConverter(TmCommClient.GetSpeed())
             End If
 
             TmCommClient.SetIncline(_currentSample.Elevation, 0)
