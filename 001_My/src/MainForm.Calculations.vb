@@ -195,15 +195,15 @@ Partial Public NotInheritable Class MainForm
             Dim valu As String = CType(0, String)
             ' The zero test guards the divisions by speed below. It reads the displayed value,
             ' which stays frozen while the hold box is checked.
-            If CType(GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value, Double) = 0 Then
+            If GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = 0 Then
                 GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = 0
             Else
                 If GetUnitsGroup().Text = StringResolver.ResolveString(-1777004869) Then
                     ' 60 divided by speed per hour gives minutes per unit distance. For example, 8
                     ' per hour gives 7.5.
-                    auxvel = CType(CType(60 / ToMph(CType(_currentSample.velTapis, Single)), Single), Single)
+                    auxvel = 60 / ToMph(_currentSample.velTapis)
                 Else
-                    auxvel = CType(CType(60 / ToKph(CType(_currentSample.velTapis, Single)), Single), Single)
+                    auxvel = 60 / ToKph(_currentSample.velTapis)
                 End If
                 ' Whole minutes and the leftover fraction are split, and the fraction × 60 becomes
                 ' seconds. For example, 7.5 becomes 7 and 30, rebuilt as 7.30 (minutes.seconds,
