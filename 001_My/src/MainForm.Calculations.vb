@@ -191,8 +191,8 @@ Partial Public NotInheritable Class MainForm
                 End If
             End If
 
-            Dim auxvel As Single = 0
-            Dim valu As String = CType(0, String)
+            Dim pace As Single = 0
+            Dim seconds As String = CType(0, String)
             ' The zero test guards the divisions by speed below. It reads the displayed value,
             ' which stays frozen while the hold box is checked.
             If GetLevelGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = 0 Then
@@ -201,39 +201,39 @@ Partial Public NotInheritable Class MainForm
                 If GetUnitsGroup().Text = StringResolver.ResolveString(-1777004869) Then
                     ' 60 divided by speed per hour gives minutes per unit distance. For example, 8
                     ' per hour gives 7.5.
-                    auxvel = 60 / ToMph(_currentSample.velTapis)
+                    pace = 60 / ToMph(_currentSample.velTapis)
                 Else
-                    auxvel = 60 / ToKph(_currentSample.velTapis)
+                    pace = 60 / ToKph(_currentSample.velTapis)
                 End If
                 ' Whole minutes and the leftover fraction are split, and the fraction × 60 becomes
                 ' seconds. For example, 7.5 becomes 7 and 30, rebuilt as 7.30 (minutes.seconds,
                 ' not decimal minutes).
-                Dim cc As String = CType(Int(auxvel), Integer)
-                auxvel = CType(auxvel - CType(cc, Double), Single)
-                valu = CType(Math.Round(CType((auxvel * 60), Double)), String)
-                Dim aux As String
+                Dim minutes As String = CType(Int(pace), Integer)
+                pace = CType(pace - CType(minutes, Double), Single)
+                seconds = CType(Math.Round(CType((pace * 60), Double)), String)
+                Dim paceText As String
 
-                If CType(valu, Double) < 10 Then
+                If CType(seconds, Double) < 10 Then
                     ' Seconds under 10 take a separate branch with an extra prefix before them.
-                    aux = cc & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & StringResolver.ResolveString(-1776956206) & valu
+                    paceText = minutes & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & StringResolver.ResolveString(-1776956206) & seconds
                 Else
-                    aux = cc & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & valu
+                    paceText = minutes & NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & seconds
                 End If
                 ' Parsing uses the current culture, matching the separator inserted above.
-                auxvel = CType(aux, Single)
+                pace = CType(paceText, Single)
 
                 ' Paces above 99.99 drop to one decimal place.
-                If auxvel > 99.99 Then
+                If pace > 99.99 Then
                     GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 1
-                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(auxvel, Double)
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(pace, Double)
                 Else
                     GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Decimals = 2
-                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(auxvel, Double)
+                    GetVoltageGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = CType(pace, Double)
                 End If
             End If
 
             ' Stays 0 when the displayed pace is zero.
-            _currentSample.Pace = auxvel
+            _currentSample.Pace = pace
 
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))
@@ -245,8 +245,8 @@ Partial Public NotInheritable Class MainForm
         Try
             ' The first two characters of the formatted value are dropped for the pointer. A
             ' shorter string throws and is logged.
-            Dim auxvel As String = Format(_currentSample.Work, StringResolver.ResolveString(-1776977393))
-            auxvel = auxvel.Remove(0, 2)
+            Dim workText As String = Format(_currentSample.Work, StringResolver.ResolveString(-1776977393))
+            workText = workText.Remove(0, 2)
             ' The previous total is kept so the new distance accumulates onto it.
             _barWidth = _current
 
@@ -279,7 +279,7 @@ Partial Public NotInheritable Class MainForm
             GetTempGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.Distance
             GetPressureGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.DistBike
 
-            GetSecondaryGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = auxvel
+            GetSecondaryGauge().CircularGauges(StringResolver.ResolveString(-1776996160)).Pointers(StringResolver.ResolveString(-1776996160)).Value = workText
             GetSecondaryGauge().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Work
 
         Catch ex As Exception
@@ -329,15 +329,15 @@ Partial Public NotInheritable Class MainForm
     Private Sub UpdateResistanceFactor()
         Try
             ' 26.822 converts miles per hour to metres per minute.
-            Dim auxiliar As Single = CType(ToMph(_currentSample.velTapis) * 26.822, Single)
+            Dim metresPerMinute As Single = CType(ToMph(_currentSample.velTapis) * 26.822, Single)
             If ToMph(_currentSample.velTapis) >= 5 Then
                 ' At 5 mph and above the running coefficients (0.2 and 0.9) apply, below it the
                 ' walking ones (0.1 and 1.8). Adding the 3.5 resting value and dividing by 3.5
                 ' gives a multiple of rest. For example, 3 mph on the flat gives (3.5 + 8.05) /
                 ' 3.5 = 3.3.
-                _currentSample.WalkFact = CType((3.5 + auxiliar * 0.2 + _currentSample.Incline * 0.01 * auxiliar * 0.9) / 3.5, Single)
+                _currentSample.WalkFact = CType((3.5 + metresPerMinute * 0.2 + _currentSample.Incline * 0.01 * metresPerMinute * 0.9) / 3.5, Single)
             Else
-                _currentSample.WalkFact = CType((3.5 + auxiliar * 0.1 + _currentSample.Incline * 0.01 * auxiliar * 1.8) / 3.5, Single)
+                _currentSample.WalkFact = CType((3.5 + metresPerMinute * 0.1 + _currentSample.Incline * 0.01 * metresPerMinute * 1.8) / 3.5, Single)
             End If
             GetFactorGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.WalkFact
         Catch ex As Exception
