@@ -358,9 +358,6 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub HandleUnusedEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-    End Sub
-
     Private Sub OnRideTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' Settings are saved on every tick; any failure is logged and the timer keeps running.

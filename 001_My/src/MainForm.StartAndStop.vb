@@ -5,10 +5,6 @@ Imports TMCommLib
 Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Private Variables "
-
-#End Region
-
     'Start training button click event
     Private Sub StartWorkout(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Exceptions reaching this outer handler are logged only, and nothing is shown to the
