@@ -242,7 +242,7 @@ Partial Public NotInheritable Class MainForm
 
         End Try
     End Sub
-#Region "GetSpeed"
+#Region "SetSpeed"
     ''' <summary>
     ''' This DoWork handler pushes the sample's speed to the machine. While paused it sends speed 0
     ''' and leaves the incline alone. The metric toggle picks which converter turns the speed into
@@ -375,7 +375,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Function
 
-#Region "StartDataSub"
+#Region "Starting a training session"
     ''' <summary>
     ''' This loads the first interval's speed and incline into the sample and refreshes the gauges
     ''' before StartSession enables polling, so the first poll uses them.
