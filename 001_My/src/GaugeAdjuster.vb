@@ -262,36 +262,36 @@ Module GaugeAdjuster
             ' step of 0.5, the pointer goes to 10 instead of staying at 9.7. At the maximum
             ' neither branch fires.
             If speed + 0.5 <= maxSpeed Then
-                DemoMaxSpeed(speed + 0.5)
+                SetTarget1(speed + 0.5)
             ElseIf speed < maxSpeed Then
-                DemoMaxSpeed(maxSpeed)
+                SetTarget1(maxSpeed)
             End If
             If speedTarget + 0.1 <= maxDispersion Then
-                DemoMaxTarget2(speedTarget + 0.1)
+                SetTarget2(speedTarget + 0.1)
             ElseIf speedTarget < maxDispersion Then
-                DemoMaxTarget2(maxDispersion)
+                SetTarget2(maxDispersion)
             End If
         ElseIf count >= sampleSize - 25 Then
             If speed + 1 <= maxSpeed Then
-                DemoMaxSpeed(speed + 1)
+                SetTarget1(speed + 1)
             ElseIf speed < maxSpeed Then
-                DemoMaxSpeed(maxSpeed)
+                SetTarget1(maxSpeed)
             End If
             If speedTarget + 0.2 <= maxDispersion Then
-                DemoMaxTarget2(speedTarget + 0.2)
+                SetTarget2(speedTarget + 0.2)
             ElseIf speedTarget < maxDispersion Then
-                DemoMaxTarget2(maxDispersion)
+                SetTarget2(maxDispersion)
             End If
         ElseIf count >= sampleSize - 80 Then
             If speed + 1 <= maxSpeed Then
-                DemoMaxSpeed(speed + 1)
+                SetTarget1(speed + 1)
             ElseIf speed < maxSpeed Then
-                DemoMaxSpeed(maxSpeed)
+                SetTarget1(maxSpeed)
             End If
             If speedTarget + 0.4 <= maxDispersion Then
-                DemoMaxTarget2(speedTarget + 0.4)
+                SetTarget2(speedTarget + 0.4)
             ElseIf speedTarget < maxDispersion Then
-                DemoMaxTarget2(maxDispersion)
+                SetTarget2(maxDispersion)
             End If
         End If
     End Sub
@@ -311,21 +311,21 @@ Module GaugeAdjuster
         If count <= sampleSize - 3 Then
             If count >= sampleSize - 6 Then
                 If speedTarget + 0.1 <= maxDispersion Then
-                    DemoMaxTarget2(speedTarget + 0.1)
+                    SetTarget2(speedTarget + 0.1)
                 ElseIf speedTarget < maxDispersion Then
-                    DemoMaxTarget2(maxDispersion)
+                    SetTarget2(maxDispersion)
                 End If
             ElseIf count >= sampleSize - 25 Then
                 If speedTarget + 0.2 <= maxDispersion Then
-                    DemoMaxTarget2(speedTarget + 0.2)
+                    SetTarget2(speedTarget + 0.2)
                 ElseIf speedTarget < maxDispersion Then
-                    DemoMaxTarget2(maxDispersion)
+                    SetTarget2(maxDispersion)
                 End If
             ElseIf count >= sampleSize - 80 Then
                 If speedTarget + 0.4 <= maxDispersion Then
-                    DemoMaxTarget2(speedTarget + 0.4)
+                    SetTarget2(speedTarget + 0.4)
                 ElseIf speedTarget < maxDispersion Then
-                    DemoMaxTarget2(maxDispersion)
+                    SetTarget2(maxDispersion)
                 End If
             End If
         End If
@@ -345,21 +345,21 @@ Module GaugeAdjuster
         If count <= sampleSize - 3 Then
             If count >= sampleSize - 6 Then
                 If speed + 0.5 <= maxSpeed Then
-                    DemoMaxSpeed(speed + 0.5)
+                    SetTarget1(speed + 0.5)
                 ElseIf speed < maxSpeed Then
-                    DemoMaxSpeed(maxSpeed)
+                    SetTarget1(maxSpeed)
                 End If
             ElseIf count >= sampleSize - 25 Then
                 If speed + 1 <= maxSpeed Then
-                    DemoMaxSpeed(speed + 1)
+                    SetTarget1(speed + 1)
                 ElseIf speed < maxSpeed Then
-                    DemoMaxSpeed(maxSpeed)
+                    SetTarget1(maxSpeed)
                 End If
             ElseIf count >= sampleSize - 80 Then
                 If speed + 1 <= maxSpeed Then
-                    DemoMaxSpeed(speed + 1)
+                    SetTarget1(speed + 1)
                 ElseIf speed < maxSpeed Then
-                    DemoMaxSpeed(maxSpeed)
+                    SetTarget1(maxSpeed)
                 End If
             End If
         End If
@@ -372,8 +372,8 @@ Module GaugeAdjuster
         Dim speedTarget As Single = Format(My.Forms.MainForm.numTarget2.Value, "000.0")
         ' Downward steps are not clamped to the minimum: with MinValue 0, a Target 1 at 0.5 cannot
         ' take a step of 1 and stays at 0.5.
-        If speed - 1 >= My.Forms.MainForm.numTarget1.MinValue Then DemoMaxSpeed(speed - 1)
-        If speedTarget - 0.2 >= My.Forms.MainForm.numTarget2.MinValue Then DemoMaxTarget2(speedTarget - 0.2)
+        If speed - 1 >= My.Forms.MainForm.numTarget1.MinValue Then SetTarget1(speed - 1)
+        If speedTarget - 0.2 >= My.Forms.MainForm.numTarget2.MinValue Then SetTarget2(speedTarget - 0.2)
     End Sub
 
     ''' <summary>Moves the Target 2 (leading) pointer one step back toward its start position.</summary>
@@ -382,7 +382,7 @@ Module GaugeAdjuster
         Dim speed As Single = Format(My.Forms.MainForm.numTarget1.Value, "000.0")
         Dim speedTarget As Single = Format(My.Forms.MainForm.numTarget2.Value, "000.0")
         ' With MinValue 0, a Target 2 at 0.1 stays put, since 0.1 - 0.2 falls below the minimum.
-        If speedTarget - 0.2 >= My.Forms.MainForm.numTarget2.MinValue Then DemoMaxTarget2(speedTarget - 0.2)
+        If speedTarget - 0.2 >= My.Forms.MainForm.numTarget2.MinValue Then SetTarget2(speedTarget - 0.2)
     End Sub
 
     ''' <summary>Moves the Target 1 (lagging) pointer one step back toward its start position.</summary>
@@ -391,42 +391,42 @@ Module GaugeAdjuster
         Dim speed As Single = Format(My.Forms.MainForm.numTarget1.Value, "000.0")
         Dim speedTarget As Single = Format(My.Forms.MainForm.numTarget2.Value, "000.0")
         ' Only Target 1 moves; Target 2 is left where it is.
-        If speed - 1 >= My.Forms.MainForm.numTarget1.MinValue Then DemoMaxSpeed(speed - 1)
+        If speed - 1 >= My.Forms.MainForm.numTarget1.MinValue Then SetTarget1(speed - 1)
     End Sub
 
     ''' <summary>Safe Display Change of Gauge and pointers</summary>
-    ''' <param name="di">Target 1 (lagging) Value</param>
+    ''' <param name="value">Target 1 (lagging) Value</param>
     ''' <remarks></remarks>
-    Private Sub DemoMaxSpeed(ByVal di As Single)
+    Private Sub SetTarget1(ByVal value As Single)
         ' Rounding to one decimal here keeps the stored value at the same precision the callers
         ' read back.
-        di = Format(di, "000.0")
+        value = Format(value, "000.0")
         ' TrainerState holds the value the stop tests compare with the maxima; the numeric control
         ' set last is where every routine reads the current position on its next call.
-        My.Forms.MainForm.TrainerState.Target1Speed = di
+        My.Forms.MainForm.TrainerState.Target1Speed = value
         'speed arrows are dundas and inverted
-        My.Forms.MainForm.gaugeTarget1.NumericIndicators.Item("_demo").Value = di
+        My.Forms.MainForm.gaugeTarget1.NumericIndicators.Item("_demo").Value = value
         'danger zone pointer
-        My.Forms.MainForm.gaugeTarget1.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = di
+        My.Forms.MainForm.gaugeTarget1.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = value
         'set numeric controls
-        My.Forms.MainForm.numTarget1.Value = di
-        My.Forms.MainForm._currentSample.Speed = di
+        My.Forms.MainForm.numTarget1.Value = value
+        My.Forms.MainForm._currentSample.Speed = value
     End Sub
 
     ''' <summary>Safe Display Change of Gauge and pointers</summary>
-    ''' <param name="di">Target 2 (leading) Value</param>
+    ''' <param name="value">Target 2 (leading) Value</param>
     ''' <remarks></remarks>
-    Private Sub DemoMaxTarget2(ByVal di As Single)
-        di = Format(di, "000.0")
+    Private Sub SetTarget2(ByVal value As Single)
+        value = Format(value, "000.0")
         ' Written first so the stop tests see the new value even though the gauges and control are
         ' updated after it.
-        My.Forms.MainForm.TrainerState.Target2Speed = di
-        My.Forms.MainForm.gaugeTarget2.NumericIndicators.Item("_demo").Value = di
+        My.Forms.MainForm.TrainerState.Target2Speed = value
+        My.Forms.MainForm.gaugeTarget2.NumericIndicators.Item("_demo").Value = value
         'set bullseye pointers
-        My.Forms.MainForm.gaugeTarget2.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = di
+        My.Forms.MainForm.gaugeTarget2.CircularGauges.Item("_danger").Pointers.Item("_danger").Value = value
         'set numeric controls
-        My.Forms.MainForm.numTarget2.Value = di
-        My.Forms.MainForm._currentSample.Elevation = di
+        My.Forms.MainForm.numTarget2.Value = value
+        My.Forms.MainForm._currentSample.Elevation = value
     End Sub
 
 End Module
