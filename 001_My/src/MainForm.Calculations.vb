@@ -122,7 +122,7 @@ Partial Public NotInheritable Class MainForm
 
 #Region " Update Displays Before Protocols "
 
-    Private Sub UpdatePaceDisplay()
+    Private Sub UpdateSpeedDisplay()
         Try
             ' While hold is checked the speed indicators keep their last values.
             If Not GetHoldCheck().Checked Then
@@ -135,7 +135,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub UpdateSpeedDisplay()
+    Private Sub UpdateInclineDisplay()
         Try
             ' Incline is written to both the numeric indicator and the pointer.
             GetGaugeContainer().NumericIndicators(StringResolver.ResolveString(-1776999653)).Value = _currentSample.Incline
@@ -326,7 +326,7 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-    Private Sub UpdateResistanceFactor()
+    Private Sub UpdateMets()
         Try
             ' 26.822 converts miles per hour to metres per minute.
             Dim metresPerMinute As Single = CType(ToMph(_currentSample.velTapis) * 26.822, Single)

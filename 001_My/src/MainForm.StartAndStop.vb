@@ -457,9 +457,9 @@ Partial Public NotInheritable Class MainForm
         ' An exception in any step skips the remaining steps for this cycle and is only logged.
         Try
             UpdateElapsedDisplay()
-            UpdatePaceDisplay()
             UpdateSpeedDisplay()
-            UpdateResistanceFactor()
+            UpdateInclineDisplay()
+            UpdateMets()
             UpdateTotals()
             UpdateCalorieRate()
             UpdateOutputDisplay()
