@@ -96,7 +96,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OnSessionTick(e As Object, args As System.Timers.ElapsedEventArgs)
+    Private Sub OnSessionTick(sender As Object, e As System.Timers.ElapsedEventArgs)
         Try
             If IsLoadComplete Then
 
@@ -248,7 +248,7 @@ Partial Public NotInheritable Class MainForm
     ''' and leaves the incline alone. The metric toggle picks which converter turns the speed into
     ''' the value sent.
     ''' </summary>
-    Private Sub RunSpeedControl(e As Object, args As System.ComponentModel.DoWorkEventArgs)
+    Private Sub RunSpeedControl(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
 
         _currentSample.HeartRate = TmCommClient.GetHR()
         If _isPaused Then
@@ -278,7 +278,7 @@ Partial Public NotInheritable Class MainForm
     ''' into the sample but still sends the incline. On 58 it only raises the flag and does not zero
     ''' the speed.
     ''' </summary>
-    Private Sub ReadMachineState(e As Object, args As System.ComponentModel.DoWorkEventArgs)
+    Private Sub ReadMachineState(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         _currentSample.HeartRate = TmCommClient.GetHR
         If Not _isPaused Then
             If Not GetMetricSpeedToggle().Checked Then
@@ -304,7 +304,7 @@ Partial Public NotInheritable Class MainForm
     ''' clears the flag, unchecks manual mode so rows resume, closes the dialog and restarts
     ''' polling.
     ''' </summary>
-    Private Sub OnCommsCheck(e As Object, args As System.Timers.ElapsedEventArgs)
+    Private Sub OnCommsCheck(sender As Object, e As System.Timers.ElapsedEventArgs)
 
         If TmCommClient.TestComms() <> 58 Then
             GetExportTimer().Enabled = False
