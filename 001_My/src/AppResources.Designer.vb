@@ -52,7 +52,7 @@ Friend Module AppResources
     '''<summary>
     '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream.
     '''</summary>
-    Friend Function GetStreamResource1() As System.IO.UnmanagedMemoryStream
+    Friend Function GetAlarmSound() As System.IO.UnmanagedMemoryStream
         Return GetResourceManager().GetStream(StringResolver.ResolveString(-1776959632), resourceCulture)
     End Function
 
@@ -122,7 +122,7 @@ Friend Module AppResources
     '''<summary>
     '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream.
     '''</summary>
-    Friend Function GetStreamResource5() As System.IO.UnmanagedMemoryStream
+    Friend Function GetChimeSound() As System.IO.UnmanagedMemoryStream
         Return GetResourceManager().GetStream(StringResolver.ResolveString(-1776960371), resourceCulture)
     End Function
 

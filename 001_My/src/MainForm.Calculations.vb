@@ -28,13 +28,13 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     ' Miles to the shown distance.
-    Private Function Frcm(ByVal miles As Single) As Single
+    Private Function ToShownDistance(ByVal miles As Single) As Single
         If IsMetric() Then Return miles * KmPerMile
         Return miles
     End Function
 
     ' The shown distance back to miles; the recorder turns it into a time at the row's speed.
-    Private Function ConvTime(ByVal distance As Single) As Single
+    Private Function ToMiles(ByVal distance As Single) As Single
         If IsMetric() Then Return distance / KmPerMile
         Return distance
     End Function
@@ -46,13 +46,13 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     ' Kilocalories to the shown work.
-    Private Function Frcw(ByVal kcal As Single) As Single
+    Private Function ToShownWork(ByVal kcal As Single) As Single
         If IsMetric() Then Return kcal * 4.184F
         Return kcal
     End Function
 
     ' Shown weight to pounds.
-    Private Function Oxyp(ByVal weight As Single) As Single
+    Private Function ToPounds(ByVal weight As Single) As Single
         If IsMetric() Then Return weight / 0.45359237F
         Return weight
     End Function
@@ -160,34 +160,34 @@ Partial Public NotInheritable Class MainForm
                     GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = -0.1
                     GetAlertGauge().Refresh()
                     If _alertActive Then
-                        StartupSound.PlayLooping()
-                        _isCalibrating = True
+                        AlarmSound.PlayLooping()
+                        _alarmLooping = True
                     End If
                     _isAlerting = True
                 ElseIf _currentSample.Distance - _baselineDistances(_intervalIndex) > 0.0F And _isAlerting Then
                     GetAlertGauge().StateIndicators(StringResolver.ResolveString(-1776996341)).Value = 0.1
                     GetAlertGauge().Refresh()
                     If _alertActive Then
-                        StartupSound.Stop()
+                        AlarmSound.Stop()
                     End If
-                    _isCalibrating = False
+                    _alarmLooping = False
                     _isAlerting = False
                 End If
                 If _alertActive Then
-                    ' _isCalibrating records that the looping sound has been started. If the alarm
+                    ' _alarmLooping records that the looping sound has been started. If the alarm
                     ' is enabled while already behind, this starts the sound once instead of on
                     ' every call.
-                    If _isAlerting And Not _isCalibrating Then
-                        StartupSound.PlayLooping()
-                        _isCalibrating = True
+                    If _isAlerting And Not _alarmLooping Then
+                        AlarmSound.PlayLooping()
+                        _alarmLooping = True
                     End If
                 Else
                     If _alertActive Then
-                        StartupSound.Stop()
+                        AlarmSound.Stop()
                     End If
                     ' With the alarm disabled the flag is cleared, so re-enabling it during an
                     ' alert starts the sound again.
-                    _isCalibrating = False
+                    _alarmLooping = False
                 End If
             End If
 
@@ -248,7 +248,7 @@ Partial Public NotInheritable Class MainForm
             Dim workText As String = Format(_currentSample.Work, StringResolver.ResolveString(-1776977393))
             workText = workText.Remove(0, 2)
             ' The previous total is kept so the new distance accumulates onto it.
-            _barWidth = _current
+            _barWidth = _runningDistance
 
             ' The field holds the previous total here, so this turns it into the seconds since the
             ' last call. It must run before the reset below.
@@ -256,23 +256,23 @@ Partial Public NotInheritable Class MainForm
             ' 0.00027777778 is 1/3600, turning a per-hour speed over a number of seconds into
             ' distance. For example, 6 per hour for 10 s gives 6 × 10 / 3600 = 0.0167.
             _distanceDelta = ToMph(_currentSample.velTapis) * 0.00027777778F * _lastTickSeconds
-            _current = _barWidth + Frcm(_distanceDelta)
-            _currentSample.Distance = _current
+            _runningDistance = _barWidth + ToShownDistance(_distanceDelta)
+            _currentSample.Distance = _runningDistance
 
-            _lapCaloriesStart = _dragStartX
+            _lapCaloriesStart = _runningVertDist
             ' × 5280 converts miles to feet, and Incline × 0.01 turns the grade percent into a
             ' fraction. For example, 0.0167 mi is 88 ft, which at 5% is 4.4.
-            _dragStartX = CType(_currentSample.Incline * 0.01 * ToShownVertDist(_distanceDelta * 5280.0F), Single)
-            _dragStartX += _lapCaloriesStart
-            _currentSample.DistBike = _dragStartX
+            _runningVertDist = CType(_currentSample.Incline * 0.01 * ToShownVertDist(_distanceDelta * 5280.0F), Single)
+            _runningVertDist += _lapCaloriesStart
+            _currentSample.DistBike = _runningVertDist
 
-            _barHeight = _dragStartY
+            _barHeight = _runningWork
             ' WalkFact × 3.5 × kg / 200 is kilocalories per minute, with 0.4536 converting pounds
             ' to kilograms. Dividing by 60 and multiplying by the tick seconds gives this tick's
             ' share.
-            _dragStartY = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _lastTickSeconds, Single)
-            _dragStartY = Frcw(_dragStartY) + _barHeight
-            _currentSample.Work = _dragStartY
+            _runningWork = CType(_currentSample.WalkFact * 3.5 * CType(ToPounds(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _lastTickSeconds, Single)
+            _runningWork = ToShownWork(_runningWork) + _barHeight
+            _currentSample.Work = _runningWork
 
             _lastTickSeconds = CType(_elapsed.TotalSeconds, Single)
 
@@ -294,7 +294,7 @@ Partial Public NotInheritable Class MainForm
             ' timespan.
             _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds - _elapsedSeconds, Single)
             _barWidth = ToMph(_currentSample.velTapis) * 0.00027777778F * _elapsedSeconds
-            _barWidth = Frcm(_barWidth) + Samples(_currentIndex).Distance
+            _barWidth = ToShownDistance(_barWidth) + Samples(_currentIndex).Distance
             Samples(_currentIndex).Distance = _barWidth
 
             ' This reads _distanceDelta as left by UpdateTotals, not a delta computed from this
@@ -303,8 +303,8 @@ Partial Public NotInheritable Class MainForm
             _lapCaloriesStart = Samples(_currentIndex).DistBike + _lapCaloriesStart
             Samples(_currentIndex).DistBike = _lapCaloriesStart
 
-            _barHeight = CType(_currentSample.WalkFact * 3.5 * CType(Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _elapsedSeconds, Single)
-            _barHeight = Samples(_currentIndex).Work + Frcw(_barHeight)
+            _barHeight = CType(_currentSample.WalkFact * 3.5 * CType(ToPounds(CType(GetWeightEditor().Value, Single)) * 0.4536, Single) / 200 / 60 * _elapsedSeconds, Single)
+            _barHeight = Samples(_currentIndex).Work + ToShownWork(_barHeight)
             Samples(_currentIndex).Work = _barHeight
 
             _elapsedSeconds = CType(_intervals(_currentIndex).TotalSeconds, Single)
@@ -317,7 +317,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub UpdateCalorieRate()
         Try
             ' The per-minute rate × 60 gives a per-hour rate.
-            _currentSample.WorkPerHour = Frcw(CType(_currentSample.WalkFact * 3.5 * (Oxyp(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
+            _currentSample.WorkPerHour = ToShownWork(CType(_currentSample.WalkFact * 3.5 * (ToPounds(CType(GetWeightEditor().Value, Single)) * 0.4536) / 200 * 60, Single))
             GetCalorieGauge().NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _currentSample.WorkPerHour
         Catch ex As Exception
             Logger.WriteLogEntry(ex.Message, ex.StackTrace, StringResolver.ResolveString(-1777008623))

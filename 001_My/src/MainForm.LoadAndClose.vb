@@ -154,7 +154,7 @@ Partial Public Class MainForm
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         Try
-            IsShuttingDown = False
+            IsWorkoutRunning = False
             ' Apply runs before the exit prompt, so pending changes are applied even when the user
             ' then cancels the close.
             GetApplyButton().PerformClick()
@@ -228,14 +228,14 @@ Partial Public Class MainForm
             DisplayFlags.ShowSeries7 = False
 
             'Sounds For Buttons
-            StartupSound = New Media.SoundPlayer
-            StartupSound.Stream = AppResources.GetStreamResource1()
+            AlarmSound = New Media.SoundPlayer
+            AlarmSound.Stream = AppResources.GetAlarmSound()
             ' LoadAsync reads in the background, so the resource streams must stay open.
-            StartupSound.LoadAsync()
+            AlarmSound.LoadAsync()
 
-            ErrorSound = New Media.SoundPlayer
-            ErrorSound.Stream = AppResources.GetStreamResource5()
-            ErrorSound.LoadAsync()
+            ChimeSound = New Media.SoundPlayer
+            ChimeSound.Stream = AppResources.GetChimeSound()
+            ChimeSound.LoadAsync()
 
             'Populate Comports
             RefreshPortList()
@@ -471,7 +471,7 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub ImportFromFile(Optional ByVal resultKey As Object = Nothing)
+    Private Sub ExportResultToFile(Optional ByVal resultKey As Object = Nothing)
 
         Try
             ' A session just saved hands its result; the tool exports the active node's.

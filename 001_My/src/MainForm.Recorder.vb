@@ -260,7 +260,7 @@ Partial Public Class MainForm
             GetDurationLabel().Text = Me.AddAllExerciseTime()
             ' After the loop j equals the row count, so this is the points total for all rows.
             GetIntervalLabel().Text = Format(AccumulatedDistance(j), StringResolver.ResolveString(-1777001431))
-            GetThresholdLabel().Text = Format(Frcw(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
+            GetThresholdLabel().Text = Format(ToShownWork(CSng(GetTotalKcalBurnedEstimated())), StringResolver.ResolveString(-1776995008))
             GetSecondaryChart2().Refresh()
             EnableMainPanel()
         Catch ex As Exception
@@ -272,7 +272,7 @@ Partial Public Class MainForm
         Dim totzpoints As Single = 0
         ' Example: a converted intensity of 6 for 1800 seconds gives 6 / 3600 * 1800 = 3.
         totzpoints = ToMph(CSng(IntensityHR.Value)) / 60 / 60 * CSng(ParseTimeToSeconds(StageTimeEditor.Text))
-        IntensityBase.Value = Frcm(totzpoints)
+        IntensityBase.Value = ToShownDistance(totzpoints)
         IntensityBase.Update()
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class MainForm
         ' Points below 0.01 give zero time.
         If CSng(IntensityBase.Value) >= 0.01 Then
             'do this if value to high for value
-            finlzpwr = (3600 / (ToMph(CSng(IntensityHR.Value)))) * ConvTime(CSng(IntensityBase.Value))
+            finlzpwr = (3600 / (ToMph(CSng(IntensityHR.Value)))) * ToMiles(CSng(IntensityBase.Value))
         Else
             'do this if value is under minimum
             finlzpwr = 0
@@ -312,7 +312,7 @@ Partial Public Class MainForm
 
                 ' Each row adds Fdat * 3.5 * weight * 0.4536 / 200 * minutes, with minutes taken
                 ' from the row's time in seconds / 60.
-                kCalsRevBase = Fdat * 3.5 * (Oxyp(CSng(txtBodyWeight.Value)) * 0.4536) / 200 * (ParseTimeToSeconds(r.SubItems(1).Text) / 60)
+                kCalsRevBase = Fdat * 3.5 * (ToPounds(CSng(txtBodyWeight.Value)) * 0.4536) / 200 * (ParseTimeToSeconds(r.SubItems(1).Text) / 60)
                 TotKcal += kCalsRevBase
             Next
             ' If any row fails to parse, the whole total is 0 rather than a partial sum.

@@ -343,7 +343,7 @@ Partial Public NotInheritable Class MainForm
             _lastTick = currentTime
             ' Interval time builds up only while all four flags hold. Resetting _segmentStart
             ' keeps the next tick from counting the same span again.
-            If enableSpeedChange.Checked And Not _isAddingRow And IsDirty2 And IsShuttingDown Then
+            If enableSpeedChange.Checked And Not _isAddingRow And IsDirty2 And IsWorkoutRunning Then
                 _intervals(_currentIndex) = _intervals(_currentIndex).Add(currentTime.Subtract(_segmentStart))
                 _segmentStart = currentTime
             End If
@@ -355,7 +355,7 @@ Partial Public NotInheritable Class MainForm
                     ' This is the share of the time goal; 90 s of a 300 s goal gives 30.
                     percentDone = _currentSample.Time / ParseTimeToSeconds(TimeMinutes.Text) * 100
                     If percentDone.ToString = Double.NaN.ToString Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -367,10 +367,10 @@ Partial Public NotInheritable Class MainForm
                     If _currentSample.Time >= ParseTimeToSeconds(TimeMinutes.Text) Then
                         UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                         ' Every finishing path does the same steps in order. It clears
-                        ' IsShuttingDown before FinishSession, which stops the interval
+                        ' IsWorkoutRunning before FinishSession, which stops the interval
                         ' accumulation above. It clears IsDirty2 afterwards. It then exits, so no
                         ' other goal is checked in the same tick.
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -379,7 +379,7 @@ Partial Public NotInheritable Class MainForm
                 If checkWatts.CheckState = CheckState.Checked Then
                     percentDone = GetTempGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value / GetThresholdEditor.Value * 100
                     If percentDone.ToString = Double.NaN.ToString Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -388,7 +388,7 @@ Partial Public NotInheritable Class MainForm
                     End If
                     If GetTempGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value >= CDbl(GetThresholdEditor.Text) Then
                         UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -396,7 +396,7 @@ Partial Public NotInheritable Class MainForm
                 End If
                 If checkHR.CheckState = CheckState.Checked Then
                     If percentDone.ToString = Double.NaN.ToString Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -407,7 +407,7 @@ Partial Public NotInheritable Class MainForm
                 ' The heart-rate goal ends the session without touching the progress bar.
                 If checkPulses.CheckState = CheckState.Checked Then
                     If HeartRateGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value >= CDbl(HeartRateEditor.Text) Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -427,7 +427,7 @@ Partial Public NotInheritable Class MainForm
                     GetPrimaryChart2.Series(2).Add(CDbl(_currentSample.tpm), GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
 
                     If percentDone.ToString = Double.NaN.ToString Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -442,17 +442,17 @@ Partial Public NotInheritable Class MainForm
                         ' as long as _intervalSeconds.
                         If _intervalIndex = UBound(_intervalSeconds) Then
                             UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
-                            If _alertActive Then StartupSound.Stop()
+                            If _alertActive Then AlarmSound.Stop()
                             ' The end sound plays unless _isAlerting and _alertActive are both
                             ' set.
-                            If Not _isAlerting Or Not _alertActive Then ErrorSound.Play()
+                            If Not _isAlerting Or Not _alertActive Then ChimeSound.Play()
                             IsConnected = False
-                            IsShuttingDown = False
+                            IsWorkoutRunning = False
                             FinishSession()
                             IsDirty2 = False
                             Exit Sub
                         Else
-                            If Not _isAlerting Or Not _alertActive Then ErrorSound.Play()
+                            If Not _isAlerting Or Not _alertActive Then ChimeSound.Play()
                             _intervalIndex = _intervalIndex + 1
                             ' The interval number is shown 1-based.
                             counterIndex.Text = _intervalIndex + 1
@@ -472,7 +472,7 @@ Partial Public NotInheritable Class MainForm
                     GetPrimaryChart2.Series(2).Add(CDbl(_currentSample.Distance), GetPrimaryChart2.Chart.Axes.Left.MaxYValue)
 
                     If percentDone.ToString = Double.NaN.ToString Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                         Exit Sub
@@ -482,15 +482,15 @@ Partial Public NotInheritable Class MainForm
                     If _cumulativeDistance <= _currentSample.Distance Then
                         If _intervalIndex = UBound(_intervalDistances) Then
                             UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
-                            If _alertActive Then StartupSound.Stop()
+                            If _alertActive Then AlarmSound.Stop()
                             IsConnected = False
-                            IsShuttingDown = False
+                            IsWorkoutRunning = False
                             FinishSession()
                             IsDirty2 = False
-                            If Not _isAlerting Or Not _alertActive Then ErrorSound.Play()
+                            If Not _isAlerting Or Not _alertActive Then ChimeSound.Play()
                             Exit Sub
                         Else
-                            If Not _isAlerting Or Not _alertActive Then ErrorSound.Play()
+                            If Not _isAlerting Or Not _alertActive Then ChimeSound.Play()
                             _intervalIndex = _intervalIndex + 1
                             counterIndex.Text = _intervalIndex + 1
                             GetAuxCaptionLabel.Text = Format(_intervalDistances(_intervalIndex), StringResolver.ResolveString(-1776977190))
@@ -502,23 +502,23 @@ Partial Public NotInheritable Class MainForm
                         End If
                     End If
                 End If
-                ' _isCalibrating latches after PlayLooping, so the loop is not restarted on every
+                ' _alarmLooping latches after PlayLooping, so the loop is not restarted on every
                 ' tick. It is reset only when _alertActive is False.
                 If _alertActive Then
-                    If _isAlerting And Not _isCalibrating Then
-                        StartupSound.PlayLooping()
-                        _isCalibrating = True
+                    If _isAlerting And Not _alarmLooping Then
+                        AlarmSound.PlayLooping()
+                        _alarmLooping = True
                     End If
                 Else
-                    If _alertActive Then StartupSound.Stop()
-                    _isCalibrating = False
+                    If _alertActive Then AlarmSound.Stop()
+                    _alarmLooping = False
                 End If
 
             ElseIf GetMainTabControl.ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then
                 ' Progress is the sample time as a share of _baseline.
                 percentDone = (_currentSample.Time / _baseline) * 100
                 If percentDone.ToString = Double.NaN.ToString Then
-                    IsShuttingDown = False
+                    IsWorkoutRunning = False
                     FinishSession()
                     IsDirty2 = False
                     Exit Sub
@@ -534,8 +534,8 @@ Partial Public NotInheritable Class MainForm
                     GetBackupGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _baselineDistances(_intervalIndex)
                     ComparisonGauge.NumericIndicators(StringResolver.ResolveString(-1776996225)).Value = _currentSample.Distance - _baselineDistances(_intervalIndex)
                     UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
-                    If _alertActive Then StartupSound.Stop()
-                    IsShuttingDown = False
+                    If _alertActive Then AlarmSound.Stop()
+                    IsWorkoutRunning = False
                     FinishSession()
                     IsDirty2 = False
                 End If

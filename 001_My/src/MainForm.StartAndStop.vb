@@ -104,7 +104,7 @@ Partial Public NotInheritable Class MainForm
 
             ' Set True at start and False in StopWorkout. RunUpdateCycle updates laps only while
             ' it is True.
-            IsShuttingDown = True
+            IsWorkoutRunning = True
 
             If GetCancelButton().Enabled Then
                 GetCancelButton().Enabled = False
@@ -175,9 +175,9 @@ Partial Public NotInheritable Class MainForm
             GetLogoPicture().Parent.ResumeLayout(False)
 
             'If there is a chime and it's playing, turning it off
-            If _alertActive Then StartupSound.Stop()
+            If _alertActive Then AlarmSound.Stop()
 
-            _isCalibrating = False
+            _alarmLooping = False
 
             Try
                 ' Nothing is saved or deleted unless the session is dirty and the apply button is
@@ -315,7 +315,7 @@ Partial Public NotInheritable Class MainForm
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Visible = True
                             GetResultsTabControl().Tabs(StringResolver.ResolveString(-1777001176)).Selected = True
                             GetExplorerBar().Groups(StringResolver.ResolveString(-1777001176)).Visible = True
-                            ImportFromFile(newResultID)
+                            ExportResultToFile(newResultID)
                             GetPrimaryChart().Cursor = Cursors.Default
                             GetSecondaryChart().Cursor = Cursors.Default
                         End If
@@ -370,7 +370,7 @@ Partial Public NotInheritable Class MainForm
 
             ' Cleared before FinishSession so that RunUpdateCycle skips the lap updates while
             ' FinishSession waits on the workers. StartWorkout sets this flag back to True.
-            IsShuttingDown = False
+            IsWorkoutRunning = False
 
             FinishSession()
 
@@ -467,7 +467,7 @@ Partial Public NotInheritable Class MainForm
 
             ' Lap data is updated only with external sessions on, no row being added, a dirty
             ' session and a started workout. And evaluates all four conditions every cycle.
-            If GetExternalSessionsCheckBox().Checked And Not _isAddingRow And IsDirty2 And IsShuttingDown Then
+            If GetExternalSessionsCheckBox().Checked And Not _isAddingRow And IsDirty2 And IsWorkoutRunning Then
                 UpdateCurrentLap()
                 UpdateLapTotals()
             End If

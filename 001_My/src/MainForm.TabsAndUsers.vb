@@ -377,10 +377,10 @@ Partial Public NotInheritable Class MainForm
                         Me.GetExplorerTabControl().Tabs(Me.GetExplorerTabControl().SelectedTab.Key).TabControl.Select()
                     End If
                 Else
-                    ' An active session is finished before the workout is shown. IsShuttingDown is
+                    ' An active session is finished before the workout is shown. IsWorkoutRunning is
                     ' cleared before FinishSession, and IsDirty2 is cleared after it.
                     If _isActive Then
-                        IsShuttingDown = False
+                        IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
                     End If
@@ -508,10 +508,10 @@ Partial Public NotInheritable Class MainForm
         _isAlerting = False
         _defaultText = CStr(0)
         _barWidth = 0
-        _current = 0
+        _runningDistance = 0
         _barHeight = 0
-        _dragStartY = 0
-        _dragStartX = 0
+        _runningWork = 0
+        _runningVertDist = 0
         _lapCaloriesStart = 0
         _intervalIndex = 0
         _distanceDelta = 0

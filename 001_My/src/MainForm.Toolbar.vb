@@ -87,7 +87,7 @@ Partial Public NotInheritable Class MainForm
                 Case StringResolver.ResolveString(-1776992604)
                     LoadWorkoutForTab(2)
                 Case StringResolver.ResolveString(-1776959204)
-                    ImportFromFile()
+                    ExportResultToFile()
                 Case StringResolver.ResolveString(-1776959465)
                     RunWorkoutAnalysis()
                 Case StringResolver.ResolveString(-1776959031)

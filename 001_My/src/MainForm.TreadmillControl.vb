@@ -141,7 +141,7 @@ Partial Public NotInheritable Class MainForm
                 ' each stored tick adds _elapsedIncrement to it. With an increment of 1000 and a
                 ' 10 minute _elapsed, at most 600 ticks are recorded. _isAddingRow must be False
                 ' or the tick is skipped.
-                If IsDirty2 And IsShuttingDown And _elapsedMilliseconds < _elapsed.TotalMilliseconds And Not _isAddingRow Then
+                If IsDirty2 And IsWorkoutRunning And _elapsedMilliseconds < _elapsed.TotalMilliseconds And Not _isAddingRow Then
 
                     Dim NewDataRow = _resultsTable.NewDataResultsRow()
 
@@ -434,7 +434,7 @@ Partial Public NotInheritable Class MainForm
 
                 GetStatusBar().Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 0
 
-                ErrorSound.Play()
+                ChimeSound.Play()
 
 
             ElseIf GetMainTabControl().ActiveTab.Key = StringResolver.ResolveString(-1776999744) Then

@@ -94,7 +94,7 @@ Partial Public NotInheritable Class MainForm
             Else
                 _alertActive = False
                 ' Unchecking the box also stops any sound that is already playing.
-                StartupSound.Stop()
+                AlarmSound.Stop()
             End If
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)

@@ -467,10 +467,10 @@ Partial Public NotInheritable Class MainForm
     Private _progress As Single
     Private _captureBitmap As System.Drawing.Bitmap
     Friend WithEvents PrintDocument As New System.Drawing.Printing.PrintDocument()
-    Private StartupSound As System.Media.SoundPlayer
-    Private ErrorSound As System.Media.SoundPlayer
+    Private AlarmSound As System.Media.SoundPlayer
+    Private ChimeSound As System.Media.SoundPlayer
     Private _isAlerting As Boolean = False
-    Private IsShuttingDown As Boolean = False
+    Private IsWorkoutRunning As Boolean = False
     Friend IsLoadComplete As Boolean = False
     Private SkipExitPrompt As Boolean = False
     ''' <summary>
@@ -517,9 +517,9 @@ Partial Public NotInheritable Class MainForm
     Private _barWidth As Single = 0.0F
     Private _barHeight As Single = 0.0F
     Private _lapCaloriesStart As Single = 0.0F
-    Private _current As Single = 0.0F
-    Private _dragStartX As Single = 0.0F
-    Private _dragStartY As Single = 0.0F
+    Private _runningDistance As Single = 0.0F
+    Private _runningVertDist As Single = 0.0F
+    Private _runningWork As Single = 0.0F
     Private _pointCount As Integer = 0
     Private IsDirty2 As Boolean = False
     Private _columnIndex As Integer
@@ -559,7 +559,7 @@ Partial Public NotInheritable Class MainForm
     Private _resampledY As Double()
     Private _heartRate As Double()
     Private _pace As Double()
-    Private _isCalibrating As Boolean = False
+    Private _alarmLooping As Boolean = False
     Private _previousNodeText As String
     ''' <summary>
     ''' Short holds -32768 to 32767; converting a larger Integer with CShort throws
