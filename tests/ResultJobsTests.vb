@@ -121,7 +121,7 @@ Public Class ResultJobsTests
         Assert.Equal("5.00 At 3.00", report.PeakSpeed)
         Assert.Equal({3.0, 4, 5, 4}, YValues(form.GetChart(), 1))
         ' The chart image is written under the name the code builds (the report reads it by the same name).
-        Assert.True(IO.File.Exists(AppContext.Application.Info.DirectoryPath & "\graph.PNG"))
+        Assert.True(IO.File.Exists(Global.My.Application.Info.DirectoryPath & "\graph.PNG"))
         Assert.Equal("TTLPReports.rpt_Target.rdlc", form.GetReportViewer().LocalReport.ReportEmbeddedResource)
         Assert.Equal("ReportsDataSource", form.GetReportViewer().LocalReport.DataSources(0).Name)
         Assert.Contains("4.00 MPH", form.GetReportViewer().Controls(0).Text)

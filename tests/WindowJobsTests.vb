@@ -183,7 +183,7 @@ Public Class WindowJobsTests
         Finally
             ProgramHarness.FillIn = Nothing
         End Try
-        Assert.Equal(AppContext.fi().Info.ProductName, about.TitleLabel.Text)
+        Assert.Equal(Global.My.Application.Info.ProductName, about.TitleLabel.Text)
         Assert.Equal(GetType(AboutDialog).Assembly.GetName().Version.ToString(), about.VersionLabel.Text)
         Assert.False(about.Visible)
     End Sub

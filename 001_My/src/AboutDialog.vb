@@ -6,19 +6,19 @@ Partial Public NotInheritable Class AboutDialog
     Private Sub AboutDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the form.
         Dim applicationTitle As String
-        If AppContext.fi().Info.Title <> String.Empty Then
-            applicationTitle = AppContext.fi().Info.Title
+        If My.Application.Info.Title <> String.Empty Then
+            applicationTitle = My.Application.Info.Title
         Else
             ' A title that is empty or Nothing (VB compares both equal to String.Empty) falls back
             ' to the assembly file name without its extension.
-            applicationTitle = System.IO.Path.GetFileNameWithoutExtension(AppContext.fi().Info.AssemblyName)
+            applicationTitle = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
         End If
         Me.Text = String.Format(StringResolver.ResolveString(-1776955893), applicationTitle)
-        TitleLabel.Text = AppContext.fi().Info.ProductName
-        VersionLabel.Text = AppContext.fi().Info.Version.ToString
-        CopyrightLabel.Text = AppContext.fi().Info.Copyright
-        CompanyLabel.Text = AppContext.fi().Info.CompanyName
-        DescriptionBox.Text = AppContext.fi().Info.Description
+        TitleLabel.Text = My.Application.Info.ProductName
+        VersionLabel.Text = My.Application.Info.Version.ToString
+        CopyrightLabel.Text = My.Application.Info.Copyright
+        CompanyLabel.Text = My.Application.Info.CompanyName
+        DescriptionBox.Text = My.Application.Info.Description
     End Sub
 
 

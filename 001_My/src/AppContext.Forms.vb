@@ -3,8 +3,9 @@
 ''' of the form that does the job (My.Forms), so all names of one form reach the same instance:
 ''' GetSettingsDialog the About box, GetCommanderForm the options form; GetProgressDialog,
 ''' GetWaitForm and ProgressForm the progress dialog.
+''' Declared in the global namespace, so the name wins over System.AppContext.
 ''' </summary>
-Partial Friend NotInheritable Class AppContext
+Friend NotInheritable Class AppContext
     Private Shared ReadOnly _forms As New FormSet()
 
     Public Shared Function GetForms() As FormSet

@@ -239,7 +239,7 @@ Partial Public NotInheritable Class MainForm
             CType(GetChart().Export.Image.PNG, Steema.TeeChart.Export.ImageExportFormat).Height = 314
             ' The file has a fixed name in the application folder and is overwritten on every
             ' export.
-            CType(GetChart().Export.Image.PNG, Steema.TeeChart.Export.ImageExportFormat).Save(AppContext.Application.Info.DirectoryPath & "\graph.PNG")
+            CType(GetChart().Export.Image.PNG, Steema.TeeChart.Export.ImageExportFormat).Save(My.Application.Info.DirectoryPath & "\graph.PNG")
             GetReportViewer().Visible = True
             GetReportViewer().RefreshReport()
             GetDetailTabControl().Cursor = Cursors.Default
