@@ -1054,9 +1054,6 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     ' Names the older pieces use for the same controls.
-    Private Function UltraStatusBar1() As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
-        Return StatusBar
-    End Function
     Private Function ComparisonGauge() As Dundas.Gauges.WinControl.GaugeContainer
         Return BarGauge
     End Function

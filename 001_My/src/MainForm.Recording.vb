@@ -362,10 +362,10 @@ Partial Public NotInheritable Class MainForm
                     Else
                         ' Values above 100 leave the bar unchanged; the check below sets it to
                         ' 100.
-                        If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                        If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                     End If
                     If _currentSample.Time >= ParseTimeToSeconds(TimeMinutes.Text) Then
-                        UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
+                        StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                         ' Every finishing path does the same steps in order. It clears
                         ' IsWorkoutRunning before FinishSession, which stops the interval
                         ' accumulation above. It clears IsDirty2 afterwards. It then exits, so no
@@ -384,10 +384,10 @@ Partial Public NotInheritable Class MainForm
                         IsDirty2 = False
                         Exit Sub
                     Else
-                        If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                        If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                     End If
                     If GetTempGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value >= CDbl(GetThresholdEditor.Text) Then
-                        UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
+                        StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                         IsWorkoutRunning = False
                         FinishSession()
                         IsDirty2 = False
@@ -401,7 +401,7 @@ Partial Public NotInheritable Class MainForm
                         IsDirty2 = False
                         Exit Sub
                     Else
-                        If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                        If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                     End If
                 End If
                 ' The heart-rate goal ends the session without touching the progress bar.
@@ -432,7 +432,7 @@ Partial Public NotInheritable Class MainForm
                         IsDirty2 = False
                         Exit Sub
                     Else
-                        If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                        If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                     End If
                     ' _cumulativeTime is where the current interval ends. Each step adds the next
                     ' interval's length, so intervals of 60 and 120 s move it from 60 to 180.
@@ -441,7 +441,7 @@ Partial Public NotInheritable Class MainForm
                         ' _inclineProfile are read with the same index, so they must be at least
                         ' as long as _intervalSeconds.
                         If _intervalIndex = UBound(_intervalSeconds) Then
-                            UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
+                            StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                             If _alertActive Then AlarmSound.Stop()
                             ' The end sound plays unless _isAlerting and _alertActive are both
                             ' set.
@@ -477,11 +477,11 @@ Partial Public NotInheritable Class MainForm
                         IsDirty2 = False
                         Exit Sub
                     Else
-                        If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                        If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                     End If
                     If _cumulativeDistance <= _currentSample.Distance Then
                         If _intervalIndex = UBound(_intervalDistances) Then
-                            UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
+                            StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                             If _alertActive Then AlarmSound.Stop()
                             IsConnected = False
                             IsWorkoutRunning = False
@@ -523,7 +523,7 @@ Partial Public NotInheritable Class MainForm
                     IsDirty2 = False
                     Exit Sub
                 Else
-                    If percentDone <= 100 Then UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
+                    If percentDone <= 100 Then StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = percentDone
                 End If
                 ' The session finishes once the last entry of _finishTimes is reached. The gauges
                 ' show current distance minus _baselineDistances at _intervalIndex; 1.2 against
@@ -533,7 +533,7 @@ Partial Public NotInheritable Class MainForm
                     ComparisonGauge.StateIndicators(StringResolver.ResolveString(-1776996341)).Value = _currentSample.Distance - _baselineDistances(_intervalIndex)
                     GetBackupGauge.NumericIndicators(StringResolver.ResolveString(-1776995547)).Value = _baselineDistances(_intervalIndex)
                     ComparisonGauge.NumericIndicators(StringResolver.ResolveString(-1776996225)).Value = _currentSample.Distance - _baselineDistances(_intervalIndex)
-                    UltraStatusBar1.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
+                    StatusBar.Panels(StringResolver.ResolveString(-1777007193)).ProgressBarInfo.Value = 100
                     If _alertActive Then AlarmSound.Stop()
                     IsWorkoutRunning = False
                     FinishSession()
