@@ -27,7 +27,7 @@ Partial Public NotInheritable Class AboutDialog
     End Sub
 
     ' Open the corresponding URL when a user clicks on the link
-    Private Sub CloseLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles WebsiteLink.LinkClicked
+    Private Sub WebsiteLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles WebsiteLink.LinkClicked
         Try
             PlayAndOpenLink()
         Catch ' An error occurred (the User is displayed a message)
