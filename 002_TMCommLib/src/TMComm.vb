@@ -200,7 +200,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -248,7 +248,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -301,7 +301,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -339,7 +339,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -386,7 +386,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -433,12 +433,12 @@ Public Class TMComm
                 'Clear out and Buffer 
                 serialComm.InBufferCount = 0
                 serialComm.OutBufferCount = 0
-                'Send the Get Speed Command to TM      
+                'Send the Get Left Speed Command to TM
                 serialComm.Output = Trim(Chr(&HCE))
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -485,7 +485,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -535,7 +535,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -583,7 +583,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -641,7 +641,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -682,7 +682,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -722,7 +722,7 @@ Public Class TMComm
             System.Threading.Thread.Sleep(120)
             'Set buffer to empty string   
             results = Nothing
-            'Display the buffer   
+            'Read the buffer
             results = serialComm.Input()
             'if no results, data = 0 
             If results IsNot Nothing Then
@@ -762,7 +762,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0. 
                 If results IsNot Nothing Then
@@ -805,7 +805,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0. 
                 If results IsNot Nothing Then
@@ -849,7 +849,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
@@ -895,7 +895,7 @@ Public Class TMComm
                 System.Threading.Thread.Sleep(120)
                 'Set buffer to empty string   
                 results = Nothing
-                'Display the buffer   
+                'Read the buffer
                 results = serialComm.Input()
                 'if no results, data = 0 
                 If results IsNot Nothing Then
