@@ -75,12 +75,12 @@ Partial Public Class MainForm
                     ' visibility blocks below depend on the same order. Each Y array is paired
                     ' index by index with _sampleTimes.
                     GetPrimaryChart.Series(0).Add(_sampleTimes, _distances)
-                    GetPrimaryChart.Series(1).Add(_sampleTimes, _filteredY)
+                    GetPrimaryChart.Series(1).Add(_sampleTimes, _speeds)
                     GetPrimaryChart.Series(2).Add(_sampleTimes, _elevations2)
                     GetPrimaryChart.Series(3).Add(_sampleTimes, _heartRate)
                     GetPrimaryChart.Series(4).Add(_sampleTimes, _pace)
                     GetPrimaryChart.Series(5).Add(_sampleTimes, _mets)
-                    GetPrimaryChart.Series(6).Add(_sampleTimes, _resampledY)
+                    GetPrimaryChart.Series(6).Add(_sampleTimes, _workPerHour)
 
                     ' Each label's old text moves to the secondary label before it is overwritten.
                     ' This keeps the captions in step with the chart shift above.
@@ -100,12 +100,12 @@ Partial Public Class MainForm
                     GetPrimaryChart.Series(6).Clear()
 
                     GetPrimaryChart.Series(0).Add(_sampleTimes, _distances)
-                    GetPrimaryChart.Series(1).Add(_sampleTimes, _filteredY)
+                    GetPrimaryChart.Series(1).Add(_sampleTimes, _speeds)
                     GetPrimaryChart.Series(2).Add(_sampleTimes, _elevations2)
                     GetPrimaryChart.Series(3).Add(_sampleTimes, _heartRate)
                     GetPrimaryChart.Series(4).Add(_sampleTimes, _pace)
                     GetPrimaryChart.Series(5).Add(_sampleTimes, _mets)
-                    GetPrimaryChart.Series(6).Add(_sampleTimes, _resampledY)
+                    GetPrimaryChart.Series(6).Add(_sampleTimes, _workPerHour)
 
                     GetLabel16.Text = StringResolver.ResolveString(-1776979867) & result.UserName
                     GetLabel12.Text = StringResolver.ResolveString(-1776979946) & result.CustomName
@@ -122,12 +122,12 @@ Partial Public Class MainForm
                     GetSecondaryChart.Series(6).Clear()
 
                     GetSecondaryChart.Series(0).Add(_sampleTimes, _distances)
-                    GetSecondaryChart.Series(1).Add(_sampleTimes, _filteredY)
+                    GetSecondaryChart.Series(1).Add(_sampleTimes, _speeds)
                     GetSecondaryChart.Series(2).Add(_sampleTimes, _elevations2)
                     GetSecondaryChart.Series(3).Add(_sampleTimes, _heartRate)
                     GetSecondaryChart.Series(4).Add(_sampleTimes, _pace)
                     GetSecondaryChart.Series(5).Add(_sampleTimes, _mets)
-                    GetSecondaryChart.Series(6).Add(_sampleTimes, _resampledY)
+                    GetSecondaryChart.Series(6).Add(_sampleTimes, _workPerHour)
 
                     GetLabel15.Text = StringResolver.ResolveString(-1776979867) & result.UserName
                     GetLabel11.Text = StringResolver.ResolveString(-1776979946) & result.CustomName

@@ -302,20 +302,20 @@ Partial Public NotInheritable Class MainForm
             ' Clear the data arrays
             _sampleTimes = Nothing
             _distances = Nothing
-            _filteredY = Nothing
+            _speeds = Nothing
             _elevations2 = Nothing
             _mets = Nothing
-            _resampledY = Nothing
+            _workPerHour = Nothing
             _heartRate = Nothing
             _pace = Nothing
 
             ' Create new data arrays
             ReDim _sampleTimes(0 To readings.Rows.Count - 1)
             ReDim _distances(0 To readings.Rows.Count - 1)
-            ReDim _filteredY(0 To readings.Rows.Count - 1)
+            ReDim _speeds(0 To readings.Rows.Count - 1)
             ReDim _elevations2(0 To readings.Rows.Count - 1)
             ReDim _mets(0 To readings.Rows.Count - 1)
-            ReDim _resampledY(0 To readings.Rows.Count - 1)
+            ReDim _workPerHour(0 To readings.Rows.Count - 1)
             ReDim _heartRate(0 To readings.Rows.Count - 1)
             ReDim _pace(0 To readings.Rows.Count - 1)
 
@@ -384,19 +384,19 @@ Partial Public NotInheritable Class MainForm
 
             _sampleTimes = Nothing
             _distances = Nothing
-            _filteredY = Nothing
+            _speeds = Nothing
             _elevations2 = Nothing
             _heartRate = Nothing
             _pace = Nothing
             _mets = Nothing
-            _resampledY = Nothing
+            _workPerHour = Nothing
 
             ReDim _sampleTimes(0 To readings.Rows.Count - 1)
             ReDim _distances(0 To readings.Rows.Count - 1)
-            ReDim _filteredY(0 To readings.Rows.Count - 1)
+            ReDim _speeds(0 To readings.Rows.Count - 1)
             ReDim _elevations2(0 To readings.Rows.Count - 1)
             ReDim _mets(0 To readings.Rows.Count - 1)
-            ReDim _resampledY(0 To readings.Rows.Count - 1)
+            ReDim _workPerHour(0 To readings.Rows.Count - 1)
             ReDim _heartRate(0 To readings.Rows.Count - 1)
             ReDim _pace(0 To readings.Rows.Count - 1)
 
@@ -408,12 +408,12 @@ Partial Public NotInheritable Class MainForm
                 _sampleTimes(intLoop) = CType(dtrowResults.Time * 0.01666, Single)
                 ' Distance is rounded through gcstrDoubleFormat here, just as it is for the chart.
                 _distances(intLoop) = CType(Format(dtrowResults.Distance, gcstrDoubleFormat), Double)
-                _filteredY(intLoop) = dtrowResults.Speed
+                _speeds(intLoop) = dtrowResults.Speed
                 _elevations2(intLoop) = dtrowResults.Elevation
                 _heartRate(intLoop) = dtrowResults.HeartRate
                 _pace(intLoop) = dtrowResults.Pace
                 _mets(intLoop) = dtrowResults.METs
-                _resampledY(intLoop) = dtrowResults.WorkPerHour
+                _workPerHour(intLoop) = dtrowResults.WorkPerHour
             Next
         Catch ex As Exception
             Call Logger.WriteLogEntry(ex.Message, ex.StackTrace, AppException)

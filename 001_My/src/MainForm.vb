@@ -553,10 +553,10 @@ Partial Public NotInheritable Class MainForm
     Private _baseline As Single = 0.0F
     Private _sampleTimes As Single()
     Private _distances As Double()
-    Private _filteredY As Double()
+    Private _speeds As Double()
     Private _elevations2 As Double()
     Private _mets As Double()
-    Private _resampledY As Double()
+    Private _workPerHour As Double()
     Private _heartRate As Double()
     Private _pace As Double()
     Private _alarmLooping As Boolean = False
