@@ -177,14 +177,33 @@ Public Class WindowJobsTests
         Assert.True(strips.All(Function(s) s.Right <= form.ClientSize.Width))
         Press(tool.Owner, tool.Owner.OverflowButton)
         Dim about As AboutDialog = Nothing
-        ProgramHarness.FillIn = Sub(dialog) about = TryCast(dialog, AboutDialog)
+        Dim messages As New List(Of String)
+        ' The box stays open while its link is clicked as the mouse does; with no browser here the
+        ' program tells its failure message, and once that is answered OK closes the box.
+        ProgramHarness.FillIn = Sub(dialog)
+                                    If about Is Nothing Then
+                                        about = TryCast(dialog, AboutDialog)
+                                        ProgramHarness.Answer = DialogResult.None
+                                        about.BeginInvoke(Sub()
+                                                              For Each handler As String In {"OnMouseDown", "OnMouseUp"}
+                                                                  GetType(LinkLabel).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(about.WebsiteLink, {New MouseEventArgs(MouseButtons.Left, 1, 8, 5, 0)})
+                                                              Next
+                                                          End Sub)
+                                    ElseIf dialog IsNot about Then
+                                        messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)))
+                                        ProgramHarness.Answer = DialogResult.OK
+                                    End If
+                                End Sub
         Try
             Press(tool.Owner.OverflowButton.DropDown, tool)
         Finally
             ProgramHarness.FillIn = Nothing
+            ProgramHarness.Answer = DialogResult.OK
         End Try
         Assert.Equal(Global.My.Application.Info.ProductName, about.TitleLabel.Text)
         Assert.Equal(GetType(AboutDialog).Assembly.GetName().Version.ToString(), about.VersionLabel.Text)
+        Assert.Equal({Id(-1776955859)}, messages)
+        Assert.True(about.WebsiteLink.LinkVisited)
         Assert.False(about.Visible)
     End Sub
 End Class

@@ -42,8 +42,6 @@ Partial Public NotInheritable Class AboutDialog
         }
         player.LoadAsync()
         player.Play()
-        player.Stream.Dispose()
-        player.Dispose()
         WebsiteLink.LinkVisited = True
         Process.Start(StringResolver.ResolveString(-1776955399))
 
